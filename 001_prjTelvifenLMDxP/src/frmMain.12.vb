@@ -1,0 +1,158 @@
+Imports System.IO.Ports
+Imports System.Threading
+Imports System.Convert
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Private Sub mnuToolBalloonType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuToolOff.Click, mnuToolOn.Click, mnuToolBalloonType.Click
+        Try
+            ' Matches on the sender's Name, so the three menu item names must stay exactly as
+            ' written. The other two items are unchecked so only one tooltip style stays selected.
+            Select Case sender.name
+                Case Is = "mnuToolOff"
+                    mnuToolOn.Checked = False
+                    mnuToolBalloonType.Checked = False
+                    tooltip1.Active = False
+                Case Is = "mnuToolOn"
+                    mnuToolOff.Checked = False
+                    mnuToolBalloonType.Checked = False
+                    tooltip1.Active = True
+                    tooltip1.ShowAlways = True
+                    tooltip1.IsBalloon = False
+                Case Is = "mnuToolBalloonType"
+                    mnuToolOff.Checked = False
+                    mnuToolOn.Checked = False
+                    tooltip1.Active = True
+                    tooltip1.ShowAlways = True
+                    tooltip1.IsBalloon = True
+            End Select
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub chkPScan_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPScan.CheckedChanged
+        Dim intPress As Integer = 0
+        Try
+            If chkPScan.Checked = True Then
+                intPress = MsgBox("Warning: Parameter ‘Set’ will be disabled while scan is enabled. A ‘Recall’" & vbNewLine & "or ‘Find Com’ click will disable a running scan. Uncheck parameter scan" & vbNewLine & "    to resume write ability. Do you want to proceed?", vbOKCancel + vbCritical, "Dynamic parameter scan")
+                If intPress <> vbOK Then
+                    ' Unchecking here raises CheckedChanged again, and its Else branch resets the
+                    ' scan flag, heartbeat, colours and Set button.
+                    chkPScan.Checked = False
+                    blnDPscan = False
+                    Exit Sub
+                End If
+                ' The recall runs while blnDPscan is still False, so the scan is not yet active
+                ' during this read.
+                cmdRecall_Click(sender, e)
+                ' If the recall left the port closed, no scan is started.
+                If tsslblComStat.Text = "Closed" Then
+                    chkPScan.Checked = False
+                    Exit Sub
+                End If
+                fraAI.ForeColor = clrLBLscanColor
+                lblC1.ForeColor = clrLBLscanColor
+                lblC2.ForeColor = clrLBLscanColor
+                fraError.ForeColor = clrLBLscanColor
+                lblLL.ForeColor = clrLBLscanColor
+                lblLR.ForeColor = clrLBLscanColor
+                fraMotionFlags.ForeColor = clrLBLscanColor
+                fraST.ForeColor = clrLBLscanColor
+                lblT.ForeColor = clrLBLscanColor
+
+                ' While scanning, Set stays disabled so no parameter writes reach the drive.
+                blnDPscan = True
+                cmdSet.Enabled = False
+                mnuHartBeatEnb.Checked = True
+                tsslHartBeatInd.Image = imgBlankLED
+                tmrHeartBeat.Enabled = True
+                blnHeartBeat = True
+            Else
+                blnDPscan = False
+                mnuHartBeatEnb.Checked = False
+                tsslHartBeatInd.Image = Nothing
+                blnHeartBeat = False
+                ' Restores the same controls recoloured when the scan started; keep both lists in
+                ' step.
+                fraAI.ForeColor = clrLBLdefColor
+                lblC1.ForeColor = clrLBLdefColor
+                lblC2.ForeColor = clrLBLdefColor
+                fraError.ForeColor = clrLBLdefColor
+                lblLL.ForeColor = clrLBLdefColor
+                lblLR.ForeColor = clrLBLdefColor
+                fraMotionFlags.ForeColor = clrLBLdefColor
+                fraST.ForeColor = clrLBLdefColor
+                lblT.ForeColor = clrLBLdefColor
+                cmdSet.Enabled = True
+            End If
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+            cmdRecall.Enabled = True
+        End Try
+    End Sub
+
+    Private Sub mnuRCLdisable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRCLdisable.Click
+        ' blnRecallOnSet is the inverse of the item's checked state when Click runs.
+        If mnuRCLdisable.Checked = False Then
+            blnRecallOnSet = True
+        Else
+            blnRecallOnSet = False
+        End If
+    End Sub
+
+    Private Sub mnuSVdisable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSVdisable.Click
+        If mnuSVdisable.Checked = False Then
+            lblSVdisabled.Visible = False
+        Else
+            lblSVdisabled.Visible = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Needs an open port; "Closed" in the status label is the only connection check made before
+    ''' sending.
+    ''' </summary>
+    Private Sub cmdAppDefs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAppDefs.Click
+        Try
+            If tsslblComStat.Text = "Closed" Then
+                MsgBox("Com port is not connected.", vbCritical, "Connect then retry")
+                Exit Sub
+            End If
+            intPress = MsgBox("Are you sure you want to restore to application defaults?" & vbNewLine & _
+              "       Previous data values will be lost.", vbYesNo + vbCritical + vbQuestion, "Restore Defaults")
+            If intPress = vbYes Then
+                cmdRecall.Enabled = False
+                Dim delay As Integer
+                delay = 1000
+                msDelay(delay)
+                ' The factory-default command is sent only after a one-second pause, and the drive
+                ' gets two seconds before its reply is read.
+                serWrite("FD" & Chr(iMsgTerm))
+                delay = 2000
+                msDelay(delay)
+                ' Drains whatever answered the default command so the following read holds only
+                ' the reply to PR ER.
+                Garbage = serRead()
+                delay = 50
+                msDelay(delay)
+                serWrite("PR ER" & vbCr)
+                delay = 150
+                msDelay(delay)
+                ' A reply of "72" is treated as the drive being in motion; only otherwise does the
+                ' Find Com routine run again.
+                If SendToScript(serRead(), "PR ER", False, False) = "72" Then
+                    MsgBox("Stop motion before setting application defaults.", vbExclamation, "Restore Defaults While in Motion Error")
+                Else
+                    cmdFindCom_Click(0, e)
+                End If
+                ' The restore-previous option is cleared after either outcome, since the values it
+                ' referred to may no longer match the drive.
+                radRestoPrev.Enabled = False
+                radRestoPrev.Checked = False
+            End If
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+End Class

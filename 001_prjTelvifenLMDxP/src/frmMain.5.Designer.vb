@@ -1,0 +1,63 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkAO8192 As System.Windows.Forms.CheckBox
+    Friend WithEvents tbgFactory As System.Windows.Forms.TabPage
+    Friend WithEvents TabMotion As System.Windows.Forms.TabControl
+    Friend WithEvents tpgMotion1 As System.Windows.Forms.TabPage
+    Friend WithEvents fraHCDT As System.Windows.Forms.GroupBox
+    Friend WithEvents nupdnMT As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtMT As System.Windows.Forms.TextBox
+    Friend WithEvents lblMT As System.Windows.Forms.Label
+    Friend WithEvents nupdnHT As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtHT As System.Windows.Forms.TextBox
+    Friend WithEvents lblHT As System.Windows.Forms.Label
+    Friend WithEvents fraDE As System.Windows.Forms.GroupBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents radDEdis As System.Windows.Forms.RadioButton
+    Friend WithEvents radDEenb As System.Windows.Forms.RadioButton
+    Friend WithEvents txtDE As System.Windows.Forms.TextBox
+    Friend WithEvents fraRCHC As System.Windows.Forms.GroupBox
+    Friend WithEvents nupdnMSEL As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nupdnHC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nupdnRC As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtMSEL As System.Windows.Forms.TextBox
+    Friend WithEvents txtHC As System.Windows.Forms.TextBox
+    Friend WithEvents txtRC As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents lblHC As System.Windows.Forms.Label
+    Friend WithEvents lblRC As System.Windows.Forms.Label
+    Friend WithEvents tpgMotion2 As System.Windows.Forms.TabPage
+    Friend WithEvents fraMotionFlags As System.Windows.Forms.GroupBox
+    Friend WithEvents txtV As System.Windows.Forms.TextBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents txtVC As System.Windows.Forms.TextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents txtMV As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents fraAccDecl As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdSL As System.Windows.Forms.Button
+    Friend WithEvents txtSL As System.Windows.Forms.TextBox
+    Friend WithEvents lblSL As System.Windows.Forms.Label
+    Friend WithEvents nupdnVM As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtVM As System.Windows.Forms.TextBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents nupdnVI As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtVI As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents nupdnD As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtD As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents nupdnA As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtA As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents fraVEL As System.Windows.Forms.GroupBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents tpgMotion3 As System.Windows.Forms.TabPage
+    Friend WithEvents fraAI As System.Windows.Forms.GroupBox
+    Friend WithEvents txtAI As System.Windows.Forms.TextBox
+    Friend WithEvents fraAnaCts As System.Windows.Forms.GroupBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents txtAF As System.Windows.Forms.TextBox
+
+End Class

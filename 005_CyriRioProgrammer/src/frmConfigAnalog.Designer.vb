@@ -1,0 +1,181 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmConfigAnalog
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.txtComment = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.txtLabel = New System.Windows.Forms.TextBox
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.cboActive = New System.Windows.Forms.ComboBox
+        Me.cboType = New System.Windows.Forms.ComboBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.txtPgmComment = New System.Windows.Forms.TextBox
+        Me.btnCancel = New System.Windows.Forms.Button
+        Me.btnSet = New System.Windows.Forms.Button
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(12, 57)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(31, 13)
+        Me.Label1.TabIndex = 105
+        Me.Label1.Text = "Type"
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(12, 159)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(51, 13)
+        Me.Label6.TabIndex = 104
+        Me.Label6.Text = "Comment"
+        '
+        'txtComment
+        '
+        Me.txtComment.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.txtComment.Location = New System.Drawing.Point(11, 175)
+        Me.txtComment.Name = "txtComment"
+        Me.txtComment.Size = New System.Drawing.Size(179, 20)
+        Me.txtComment.TabIndex = 5
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(12, 9)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(33, 13)
+        Me.Label2.TabIndex = 101
+        Me.Label2.Text = "Label"
+        '
+        'txtLabel
+        '
+        Me.txtLabel.Location = New System.Drawing.Point(11, 25)
+        Me.txtLabel.Name = "txtLabel"
+        Me.txtLabel.Size = New System.Drawing.Size(34, 20)
+        Me.txtLabel.TabIndex = 1
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = True
+        Me.Label12.Location = New System.Drawing.Point(12, 108)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(33, 13)
+        Me.Label12.TabIndex = 116
+        Me.Label12.Text = "Level"
+        '
+        'cboActive
+        '
+        Me.cboActive.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboActive.FormattingEnabled = True
+        Me.cboActive.Location = New System.Drawing.Point(11, 124)
+        Me.cboActive.Name = "cboActive"
+        Me.cboActive.Size = New System.Drawing.Size(69, 21)
+        Me.cboActive.TabIndex = 4
+        '
+        'cboType
+        '
+        Me.cboType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboType.FormattingEnabled = True
+        Me.cboType.Items.AddRange(New Object() {"Volts", "Current"})
+        Me.cboType.Location = New System.Drawing.Point(11, 73)
+        Me.cboType.Name = "cboType"
+        Me.cboType.Size = New System.Drawing.Size(69, 21)
+        Me.cboType.TabIndex = 3
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(65, 9)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(51, 13)
+        Me.Label5.TabIndex = 118
+        Me.Label5.Text = "Comment"
+        '
+        'txtPgmComment
+        '
+        Me.txtPgmComment.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.txtPgmComment.Location = New System.Drawing.Point(66, 25)
+        Me.txtPgmComment.Name = "txtPgmComment"
+        Me.txtPgmComment.Size = New System.Drawing.Size(124, 20)
+        Me.txtPgmComment.TabIndex = 2
+        '
+        'btnCancel
+        '
+        Me.btnCancel.Location = New System.Drawing.Point(119, 211)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(71, 23)
+        Me.btnCancel.TabIndex = 120
+        Me.btnCancel.Text = "Cancel"
+        Me.btnCancel.UseVisualStyleBackColor = True
+        '
+        'btnSet
+        '
+        Me.btnSet.Location = New System.Drawing.Point(15, 211)
+        Me.btnSet.Name = "btnSet"
+        Me.btnSet.Size = New System.Drawing.Size(71, 23)
+        Me.btnSet.TabIndex = 119
+        Me.btnSet.Text = "Set"
+        Me.btnSet.UseVisualStyleBackColor = True
+        '
+        'frmConfigAnalog
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.ClientSize = New System.Drawing.Size(206, 246)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.btnSet)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.txtPgmComment)
+        Me.Controls.Add(Me.Label12)
+        Me.Controls.Add(Me.cboActive)
+        Me.Controls.Add(Me.cboType)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.txtComment)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtLabel)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.Name = "frmConfigAnalog"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Configure Analog Input"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtComment As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtLabel As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cboActive As System.Windows.Forms.ComboBox
+    Friend WithEvents cboType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtPgmComment As System.Windows.Forms.TextBox
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnSet As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,465 @@
+Option Explicit On
+Imports System
+Imports System.Drawing
+Imports CommPort
+Imports RTBExVB
+Imports System.ComponentModel
+Imports System.Windows.Forms.DataVisualization.Charting
+Partial Public Class frmCyriRioProgrammer
+    Inherits System.Windows.Forms.Form
+
+    Private Sub Close_Tab(ByVal iTab As Integer)                                ' Close tab (MUST NOT BE PARENT [Document] TAB) - does NOT actually close the file
+        Dim bChangeTerminal As Boolean = False                                  ' Change Active Tab?
+        Dim iTabType As Integer
+        Dim i As Integer
+        For i = 1 To iTabCt
+            If i = iTab Then                                                                         ' Tab to be removed found
+                bChangeTerminal = True
+                If TabType(iTab).Type = 1 Then                                                       ' processing Editor
+                    iTabType = 1
+                    If Doc_Win(TabType(iTab).TypePtr).Changed Then
+                        QuerySaveEdit(TabType(iTab).TypePtr, Doc_Win(TabType(iTab).TypePtr).Name)    ' Check to single save
+                    End If
+                    ' Remove Editor
+                    For X As Integer = TabType(iTab).TypePtr To (CTLe.Length - 1)
+                        ' The last slot has no successor, so it is left as a duplicate until the
+                        ' ReDim below trims it.
+                        If X + 1 <= CTLe.Length - 1 Then
+                            CTLe(X) = CTLe(X + 1)
+                            ' Each editor after the removed one moves down a slot, so its stored
+                            ' document number drops by one to match.
+                            CTLe(X).iDocNum -= 1
+                        End If
+                    Next X
+                    For X As Integer = TabType(iTab).TypePtr To (Doc_Win.Length - 1)
+                        If X + 1 <= Doc_Win.Length - 1 Then
+                            Doc_Win(X) = Doc_Win(X + 1)
+                            Doc_Win(X).Tab -= 1
+                        End If
+                    Next X
+                    ' The counters never go below zero, and each array is resized to count + 1
+                    ' because slot 0 is kept.
+                    If iDoc_Ct > 0 Then iDoc_Ct -= 1
+                    ReDim Preserve Doc_Win(iDoc_Ct)
+                    ReDim Preserve CTLe(iDoc_Ct)
+                    If iActiveDoc > 0 Then iActiveDoc -= 1
+                Else                                                                                ' processing Terminal
+                    iTabType = 2
+                    ' Disconnects the active terminal before the terminal arrays are shifted down.
+                    CTLt(iActiveCom).Connect_Comm(False)
+                    For X As Integer = TabType(iTab).TypePtr To (CTLt.Length - 1)
+                        If X + 1 <= CTLt.Length - 1 Then
+                            ' The index is decremented before the move, so the shifted terminal
+                            ' carries its new position.
+                            CTLt(X + 1).iComCt -= 1
+                            CTLt(X) = CTLt(X + 1)
+                        End If
+                    Next X
+                    For X As Integer = TabType(iTab).TypePtr To (ANSI_Win.Length - 1)
+                        If X + 1 <= ANSI_Win.Length - 1 Then
+                            ANSI_Win(X) = ANSI_Win(X + 1)
+                            ANSI_Win(X).Tab -= 1
+                        End If
+                    Next X
+                    If iComm_Ct > 0 Then iComm_Ct -= 1
+                    ReDim Preserve ANSI_Win(iComm_Ct)
+                    ReDim Preserve CTLt(iComm_Ct)
+                    If iActiveCom > 0 Then iActiveCom -= 1
+                End If
+            End If
+            ' Once the closed tab is found, every later TabType entry moves down one place. Only
+            ' entries of the same kind as the closed tab get their TypePtr lowered, because only
+            ' that kind's array was shifted.
+            If bChangeTerminal Then                                                              ' shift Tabs down if changing
+                ' The final TabType entry has no successor and is dropped by the ReDim that
+                ' follows.
+                If i < (TabType.Length - 1) Then
+                    TabType(i) = TabType(i + 1)
+                    If iTabType = TabType(i).Type Then TabType(i).TypePtr -= 1
+                End If
+            End If
+        Next i
+        If bChangeTerminal Then                                                                  ' remove Tab if changing
+            If iTabCt > 0 Then iTabCt -= 1
+            ReDim Preserve TabType(iTabCt)
+            ' TabType is 1-based but TabPages is 0-based, so tab 3 is TabPages index 2.
+            tbEditor_Terminal.TabPages.RemoveAt(iTab - 1)
+        End If
+        Configure_Main_Menu(iSelectedTab)
+    End Sub
+
+    Private Sub Load_Settings()                                                 ' Open Setup File (Load default values if no file found)
+        ' Load User Settings
+        GetSetupInfo()
+
+        ' Turn Drive Signal Off
+        ReDim bPgmming(0)
+        ReDim bGlobal(0)
+        bPgmming(0) = False
+        bGlobal(0) = True
+
+        Set_Views()
+
+        bFileLoading = False
+        InitSettings()
+
+        ' A saved position of -1 means none was stored, and the form keeps its default placement.
+        If lCyriRioPgmmr_Left <> -1 And lCyriRioPgmmr_Top <> -1 Then
+            Me.Left = lCyriRioPgmmr_Left
+            Me.Top = lCyriRioPgmmr_Top
+        End If
+        Setup_Preferences()
+
+        ' Select Doc tabs view and highlight first doc (current)
+        tbEditor_Terminal.SelectedIndex = 0
+        ' The first tab decides the starting state. Breakpoints are enabled only when it is an
+        ' editor.
+        If TabType(1).Type = 1 Then
+            iActiveDoc = TabType(1).TypePtr
+            tsbtnBP.Enabled = True
+        Else
+            iActiveCom = TabType(1).TypePtr
+            tsbtnBP.Enabled = False
+        End If
+        Configure_Main_Menu(TabType(1).Type)
+
+        ' Fill Program Labels
+        Fill_Program_Labels()
+
+        ' Update Input Buttons
+        SelectButtons()
+
+        strResponse = ""
+
+        iFindCt = 0                                                             ' although set in findform at startup
+        iReplaceCt = 0
+
+        cboGraphType.SelectedIndex = 0
+    End Sub
+
+    Private Sub cut_Click(ByVal sender As Object, _
+                          ByVal e As System.EventArgs) Handles cut.Click, tsbtnCut.Click
+
+        With CTLe(iActiveDoc).rtbEditor
+            ' Cut acts only when text is selected.
+            If .SelectionLength > 0 Then .Cut()
+        End With
+    End Sub
+
+    Private Sub copy_Click(ByVal sender As Object, _
+                           ByVal e As System.EventArgs) Handles copy.Click, tsbtnCopy.Click
+
+        If TabType(iSelectedTab).Type = 1 Then                                                  ' in editor
+            With CTLe(iActiveDoc).rtbEditor
+                If .SelectionLength > 0 Then .Copy()
+            End With
+        Else                                                                                    ' in Terminal
+            With CTLt(iActiveCom).vellenoComm
+                ' The terminal selection is copied only when it is not empty.
+                If .SelLength > 0 Then
+                    Clipboard.Clear()
+                    Clipboard.SetText(strParseCopy(.SelText), TextDataFormat.Text)
+                End If
+            End With
+        End If
+    End Sub
+
+    Private Function strParseCopy(ByVal strTerm As String) As String            ' Copy highlighted input to clipboard
+        Dim strReturn As String = ""
+
+        ' Empty input returns an empty string.
+        If strTerm.Length = 0 Then Return strReturn
+
+        For x As Integer = 1 To strTerm.Length
+            ' A CR goes in front of every LF, so "A" LF "B" becomes "A" CR LF "B". Text that
+            ' already has CR LF comes out as CR CR LF.
+            If Mid(strTerm, x, 1) = vbLf Then
+                strReturn = strReturn & vbCr
+            End If
+            strReturn = strReturn & Mid(strTerm, x, 1)
+        Next x
+
+        Return strReturn
+    End Function
+
+    Private Sub paste_Click(ByVal sender As Object, _
+                            ByVal e As System.EventArgs) Handles paste.Click, tsbtnPaste.Click
+
+        If TabType(iSelectedTab).Type = 1 Then                                                  ' in editor
+            With CTLe(iActiveDoc)
+                .PasteClipboard()
+            End With
+        Else                                                                                    ' in Terminal
+            With CTLt(iActiveCom).vellenoComm
+                If .SelLength > 0 Then
+                    Clipboard.Clear()
+                    Clipboard.SetText(strParseCopy(.SelText), TextDataFormat.Text)
+                End If
+            End With
+        End If
+    End Sub
+
+    Private Sub mnuUpgrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUpgrade.Click
+        Dim dr As DialogResult
+        dr = drGet_File(2, 4, strUpgd_File)
+        ' Yes means an accepted file, No means the wrong file type, and anything else means the
+        ' user cancelled.
+        If dr = Windows.Forms.DialogResult.Yes Then
+            If strUpgd_File.Length > 0 Then
+                dr = frmUnlock.ShowDialog(Me)
+                ' The upgrade dialog opens only after the unlock dialog returns OK. A No result
+                ' from the upgrade dialog reports a failure.
+                If dr = Windows.Forms.DialogResult.OK Then
+                    dr = frmUpgrade.ShowDialog(Me)
+                    If dr = Windows.Forms.DialogResult.No Then
+                        MDMsgBox("Update Firmware Failed." & vbCr _
+                          & "Make sure Drive is properly" & vbCr _
+                          & "CONNECTED and in UPGRADE Mode and try again.", MsgBoxStyle.Exclamation, "Upgrading")
+                    End If
+                End If
+            End If
+        ElseIf dr = Windows.Forms.DialogResult.No Then                                                                        ' Wrong Type file Selected
+            MDMsgBox("Illegal File Selected!" & vbCr & "Select ""LMDxM-----.SEM"" and try again.", MsgBoxStyle.Exclamation, "Upgrading")
+        Else
+            ' Nothing Selected
+        End If
+    End Sub
+
+    Private Sub tsbtnClearTerminal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnClearTerminal.Click
+        CTLt(iActiveCom).vellenoComm.ctlText = ""                                   ' clear terminal
+    End Sub
+
+    Private Sub tsbtnProperties_Click(ByVal sender As Object, _
+                                      ByVal e As System.EventArgs) Handles tsbtnProperties.Click
+        ' SelectedIndex is 0-based while TabType is 1-based, hence the + 1.
+        If TabType(tbEditor_Terminal.SelectedIndex + 1).Type = 1 Then
+            CTLe(iActiveDoc).Get_Set_Editor_Settings()
+        Else
+            CTLt(iActiveCom).Get_Set_Terminal_Settings(sender)
+        End If
+    End Sub
+
+    Private Sub tsbtnErrorLog_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnErrorLog.Click
+        With CTLe(iActiveDoc)
+            For i As Integer = 1 To .iErCt
+                txtPrintConsole.SelectedText = Format(.ErLog(i).ErrLine, "00000") & ": " & _
+                                                "[" & .ErLog(i).Er.ToString & "] - " & .ErLog(i).ErrMsg & vbCrLf
+            Next i
+        End With
+    End Sub
+
+    Private Sub tsbtnStackViewer_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnStackViewer.Click
+        frmStackViewer.Show()
+    End Sub
+
+    Private Sub txtPosition_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPosition.TextChanged
+        ' bLoaded keeps the handler from acting while the form is still being set up.
+        If bLoaded Then
+            With txtPosition
+                If IsNumeric(.Text) Then
+                    .ForeColor = Color.Black
+                    lCurPos = Val(.Text)
+                    CTLe(iActiveDoc).strReadSet_Var(False, "P", .Text, True)
+                Else
+                    ' Non-numeric text is shown in red, and the last valid position and simulator
+                    ' variable stay unchanged.
+                    .ForeColor = Color.Red
+                End If
+            End With
+        End If
+    End Sub
+
+    Private Sub tsmnuCopy_Click(ByVal sender As System.Object, _
+                                ByVal e As System.EventArgs) Handles tsmnuPosCopy.Click
+        Clipboard.Clear()
+        Clipboard.SetText(txtPosition.Text)
+    End Sub
+
+    Private Sub tsmnuPaste_Click(ByVal sender As System.Object, _
+                        ByVal e As System.EventArgs) Handles tsmnuPosPaste.Click
+        If Clipboard.ContainsText() Then
+            ' Non-numeric clipboard text is ignored.
+            If IsNumeric(Clipboard.GetText) Then
+                txtPosition.Text = Clipboard.GetText
+                lCurPos = Val(txtPosition.Text)
+                CTLe(iActiveDoc).strReadSet_Var(False, "P", txtPosition.Text, True)
+            End If
+        End If
+    End Sub
+
+    Private Sub tsmnuSetZero_Click(ByVal sender As System.Object, _
+                        ByVal e As System.EventArgs) Handles tsmnuPosSetZero.Click
+        txtPosition.Text = "0"
+        lCurPos = 0
+        CTLe(iActiveDoc).strReadSet_Var(False, "P", txtPosition.Text, True)
+    End Sub
+
+    Private Sub tsmnuVelCopy_Click(ByVal sender As System.Object, _
+                                   ByVal e As System.EventArgs) Handles tsmnuVelCopy.Click
+        Clipboard.Clear()
+        Clipboard.SetText(txtVelocity.Text)
+    End Sub
+
+    Private Sub tsmnuVelPaste_Click(ByVal sender As System.Object, _
+                           ByVal e As System.EventArgs) Handles tsmnuVelPaste.Click
+        If Clipboard.ContainsText() Then
+            If IsNumeric(Clipboard.GetText) Then
+                txtVelocity.Text = Clipboard.GetText
+                lCurVel = Val(txtVelocity.Text)
+                CTLe(iActiveDoc).strReadSet_Var(False, "V", txtVelocity.Text, True)
+                ' The "mv" flag follows velocity: "0" when the velocity is zero and "1" otherwise.
+                If lCurVel = 0 Then
+                    CTLe(iActiveDoc).strReadSet_Var(False, "mv", "0", True)
+                Else
+                    CTLe(iActiveDoc).strReadSet_Var(False, "mv", "1", True)
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub tsmnuVelSetZero_Click(ByVal sender As System.Object, _
+                           ByVal e As System.EventArgs) Handles tsmnuVelSetZero.Click
+        txtVelocity.Text = "0"
+        lCurVel = 0
+        CTLe(iActiveDoc).strReadSet_Var(False, "V", txtVelocity.Text, True)
+        ' Zeroing velocity also clears the "mv" flag so the two stay consistent.
+        CTLe(iActiveDoc).strReadSet_Var(False, "mv", "0", True)
+    End Sub
+
+    Private Sub txtPrintConsole_KeyPress(ByVal sender As Object, _
+                            ByVal e As System.Windows.Forms.KeyPressEventArgs) _
+                            Handles txtPrintConsole.KeyPress
+
+        ' Keys are used only while a program input is waiting. Only digit keys are collected.
+        If bInputPending Then
+            If e.KeyChar = ControlChars.Cr Then
+                bInputPending = False
+                ' The "if" flag is cleared before the typed value is written to the waiting
+                ' variable.
+                CTLe(iActiveDoc).strReadSet_Var(False, "if", "0", True)
+                CTLe(iActiveDoc).strReadSet_Var(False, strInputVar, CInt(strInputResponse).ToString, True)
+            Else
+                If IsNumeric(e.KeyChar) Then
+                    strInputResponse &= e.KeyChar
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub lblAnalog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblAnalog.Click
+        Dim iActive As Integer
+        Dim Port As Integer
+        Dim iCount As Integer
+        Dim InData As Single
+
+        Port = INPS(iLine).Type
+        ' Type 0 is handled the same as port 9.
+        If Port = 0 Then Port = 9
+        iActive = INPS(iLine).Active
+
+        ' The label text decides which way to convert: units to counts, or counts back to units.
+        If lblAnalog.Text = "Analog" Or lblAnalog.Text = "Volts In" Or lblAnalog.Text = "mA In" Then          ' Set to digital, need to convert to digital values
+            InData = CSng(nudAnalogIn.Value)
+            If Port = 9 Then                                                    ' Analog-9 Input?
+                ' 4096 counts span the full scale. For example, 2.5 with a maximum of 5 gives 2.5
+                ' / 5 * 4096 = 2048.
+                iCount = Math.Round(InData / CSng(nudAnalogIn.Maximum) * 4096)
+            Else
+                ' The mA span is Maximum minus Minimum. For 12 mA on 4 to 20, that is 12 / 16 *
+                ' 4096 = 3072, plus 205 for the 4 mA offset gives 3277.
+                iCount = Math.Round(InData / CSng((nudAnalogIn.Maximum - nudAnalogIn.Minimum)) * 4096)
+                If nudAnalogIn.Minimum = 4 Then                                 ' if mA
+                    iCount += 205
+                    nudAnalogIn.Minimum = 205
+                Else                                                            ' Volts
+                    nudAnalogIn.Minimum = 0
+                End If
+            End If
+
+            lblAnalog.Text = "Counts"
+            ' The Minimum is changed before the Maximum, and the Value is set only once both
+            ' limits hold the counts range.
+            nudAnalogIn.Maximum = 4095
+            nudAnalogIn.Value = iCount
+            nudAnalogIn.Increment = 1
+            nudAnalogIn.DecimalPlaces = 0
+        Else                                                                    ' Convert Count to display
+            iCount = System.Convert.ToInt32(nudAnalogIn.Value)
+            If Port = 9 Then
+                lblAnalog.Text = "Volts In"
+                If iActive = 0 Then
+                    ' This divides by the counts Maximum (4095) before it is replaced. For
+                    ' example, 2048 / 4095 * 5 is about 2.501 V. Active 0 uses a 0 to 5 V scale,
+                    ' and any other value uses 0 to 10 V.
+                    InData = (iCount / System.Convert.ToSingle(nudAnalogIn.Maximum) * 5.0)
+                    nudAnalogIn.Maximum = 5
+                Else
+                    InData = (iCount / System.Convert.ToSingle(nudAnalogIn.Maximum) * 10.0)
+                    nudAnalogIn.Maximum = 10
+                End If
+                nudAnalogIn.Minimum = 0
+            Else                                                                ' mA
+                lblAnalog.Text = "mA In"
+                If iActive = 0 Then
+                    InData = (iCount / System.Convert.ToSingle(nudAnalogIn.Maximum) * 20.0)
+                    nudAnalogIn.Maximum = 20
+                    nudAnalogIn.Minimum = 0
+                Else
+                    ' The 205-count offset is added back before scaling, and the floor becomes 4
+                    ' mA.
+                    InData = ((iCount + 205) / System.Convert.ToSingle(nudAnalogIn.Maximum) * 20.0)
+                    nudAnalogIn.Maximum = 20
+                    nudAnalogIn.Minimum = 4
+                End If
+            End If
+
+            ' Units are shown to three decimals with a 0.001 step. Counts use whole steps.
+            nudAnalogIn.Value = Math.Round(CDbl(InData), 3)
+            nudAnalogIn.Increment = 0.001D
+            nudAnalogIn.DecimalPlaces = 3
+        End If
+    End Sub
+
+    Private Sub mnuUseCurrent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUseCurrent.Click
+        iComm_Ct += 1
+        ReDim Preserve ANSI_Win(iComm_Ct)
+        ' The new terminal slot takes its settings from the active terminal.
+        ANSI_Win(iComm_Ct) = ANSI_Win(iActiveCom)
+        ' The count is appended to the name, so "Terminal1" becomes "Terminal1(3)" when there are
+        ' three terminals.
+        ANSI_Win(iComm_Ct).Window.Name = ANSI_Win(iActiveCom).Window.Name & "(" & iComm_Ct.ToString & ")"
+        ' The new tab starts disconnected.
+        ANSI_Win(iComm_Ct).Connected = False
+        AddNewTermTab(iComm_Ct, ANSI_Win(iComm_Ct).Window.Name)
+    End Sub
+
+    Private Sub mnuUseDefaults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUseDefaults.Click
+        iComm_Ct += 1
+        ReDim Preserve ANSI_Win(iComm_Ct)
+        ' Slot 0 holds the default terminal settings.
+        ANSI_Win(iComm_Ct) = ANSI_Win(0)
+        ANSI_Win(iComm_Ct).Window.Name = "Terminal" & iComm_Ct.ToString
+        AddNewTermTab(iComm_Ct, ANSI_Win(iComm_Ct).Window.Name)
+    End Sub
+
+    Private Sub mnuErrorLists_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuErrorLists.Click
+        frmErrorLists.Show()
+    End Sub
+
+    Private Sub mnuFindComm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFindComm.Click
+        frmFindCommSetting.ShowDialog(Me)
+    End Sub
+
+    Private Sub mnuFile_DropDownItemClicked(ByVal sender As Object, _
+                                ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) _
+                                Handles mnuFile.DropDownItemClicked
+
+        ' File history items are named by their index. Items with non-numeric names are ignored
+        ' here.
+        If IsNumeric(e.ClickedItem.Name) Then
+            PutDocInCurDocTab(strFile_History(Val(e.ClickedItem.Name)))
+        End If
+    End Sub
+
+
+End Class
