@@ -1294,6 +1294,9 @@ Public Class SerComm
     End Sub
     Private Sub ShowNewCaret()
 
+        ' user32's caret calls exist only on Windows; Mono's RichTextBox draws its own caret.
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Exit Sub
+
         With rtfTerm
             ' recalculate caret and then display
 

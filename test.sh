@@ -1,0 +1,29 @@
+#!/usr/bin/env bash
+# Builds every part in Parts.sln and runs every test project under Mono inside Xvfb.
+# Usage: bash test.sh [filter]   (filter: a part number such as 001 runs only that test project)
+# Ends with the line "N passed, N failed" summed over the test projects; exits non-zero on a failure.
+set -u
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+. stubs/mono-pty.sh
+log=${TMPDIR:-/tmp}/test-logs; mkdir -p "$log"
+if ! dotnet build Parts.sln -nologo -v q -clp:ErrorsOnly > "$log/build.txt" 2>&1; then
+    cat "$log/build.txt"; echo "0 passed, 1 failed"; exit 1
+fi
+passed=0; failed=0
+for proj in tests/*/*.vbproj; do
+    case "$proj" in *"${1:-}"*) ;; *) continue ;; esac
+    name=$(basename "$(dirname "$proj")")
+    xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$proj" --no-build -nologo > "$log/$name.txt" 2>&1
+    rc=$?
+    line=$(grep -E '(Passed|Failed)! +- Failed:' "$log/$name.txt" | tail -1)
+    p=$(echo "$line" | sed -n 's/.*Passed: *\([0-9]*\).*/\1/p'); f=$(echo "$line" | sed -n 's/.*Failed: *\([0-9]*\),.*/\1/p')
+    [ -n "$p" ] || p=0
+    [ -n "$f" ] || f=0
+    if [ $rc -ne 0 ] && [ "$f" -eq 0 ]; then f=1; fi   # a crash or an aborted run counts as a failure
+    [ $rc -ne 0 ] && grep -E '^\s+(Failed |Error Message|Stack Trace)|^\s+at |Assert|Exception' "$log/$name.txt" | head -60
+    echo "$name: $p passed, $f failed"
+    passed=$((passed + p)); failed=$((failed + f))
+done
+echo "$passed passed, $failed failed"
+[ $failed -eq 0 ]
