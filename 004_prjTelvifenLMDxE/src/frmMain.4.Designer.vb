@@ -574,7 +574,7 @@ Partial Class frmMain
         Me.MenuStrip1.Size = New System.Drawing.Size(710, 24)
         Me.MenuStrip1.TabIndex = 13
         Me.MenuStrip1.Text = "MenuStrip1"
-        Me.MenuStrip1.Visible = False
+        Me.MenuStrip1.Visible = True
         '
         'FileToolStripMenuItem
         '

@@ -428,7 +428,7 @@ Partial Public Class frmMain
                     ' caller.
                     strCaller = ""
                 End If
-                If chkElberia.Checked = True Then
+                If chkClark.Checked = True Then
                     dblClrkEndTime = Microsoft.VisualBasic.DateAndTime.Timer
                     iDbgWait = 1
                 End If

@@ -84,8 +84,8 @@ Partial Public Class frmMain
     Private ucPDU_07val As Byte
     Private ucPDU_08val As Byte
     Private ucPDU_09val As Byte
-    Private dblGarrarelStrtTime As Double
-    Private dblGarrarelEndTime As Double
+    Private dblClrkStrtTime As Double
+    Private dblClrkEndTime As Double
     ''' <summary>
     ''' Like the byte buffers above, these arrays are Nothing until assigned. Indexing them before
     ''' the network interfaces have been read throws NullReferenceException.

@@ -31,7 +31,7 @@ Module modEthernet
     Public blnByteBnage As Boolean = False
     Public blnPROFIenb As Boolean = False
 
-    Public blnFLEXLINKadded As Boolean = False
+    Public blnZENNENIXadded As Boolean = False
 
     Public lngRcvPktCnt As Long = 0
     Public lngTxPktCnt As Long = 0
