@@ -14,13 +14,13 @@ passed=0; failed=0
 for proj in tests/*/*.vbproj; do
     case "$proj" in *"${1:-}"*) ;; *) continue ;; esac
     name=$(basename "$(dirname "$proj")")
-    xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$proj" --no-build -nologo > "$log/$name.txt" 2>&1
+    timeout 900 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$proj" --no-build -nologo > "$log/$name.txt" 2>&1
     rc=$?
     line=$(grep -E '(Passed|Failed)! +- Failed:' "$log/$name.txt" | tail -1)
     p=$(echo "$line" | sed -n 's/.*Passed: *\([0-9]*\).*/\1/p'); f=$(echo "$line" | sed -n 's/.*Failed: *\([0-9]*\),.*/\1/p')
     [ -n "$p" ] || p=0
     [ -n "$f" ] || f=0
-    if [ $rc -ne 0 ] && [ "$f" -eq 0 ]; then f=1; fi   # a crash or an aborted run counts as a failure
+    if [ $rc -ne 0 ] && [ "$f" -eq 0 ]; then f=1; fi   # a crash, a hang or an aborted run counts as a failure
     [ $rc -ne 0 ] && grep -E '^\s+(Failed |Error Message|Stack Trace)|^\s+at |Assert|Exception' "$log/$name.txt" | head -60
     echo "$name: $p passed, $f failed"
     passed=$((passed + p)); failed=$((failed + f))

@@ -87,6 +87,8 @@ Public Class SerComm
     Private _ForeColor As Integer
     Private _colors() As Array
     Private _iAutoProcess As Integer
+    ' Mono never raises SerialPort.DataReceived: this timer polls the port on the UI thread instead.
+    Private WithEvents tmrRxPoll As New Timer With {.Interval = 20}
     Private lCursorRow As Long
     Private lCursorCol As Long
     Private strSettings As String = "9600,n,8,1"
@@ -819,6 +821,7 @@ Public Class SerComm
                 If Value Then
 
                     SerPort.Open()
+                    tmrRxPoll.Enabled = (Environment.OSVersion.Platform <> PlatformID.Win32NT)
 
                 Else
 
@@ -935,11 +938,9 @@ Public Class SerComm
 
                         SerPort.DataBits() = 8  ' "8",
 
-                        iComma(3) = InStr(iComma(2) + 1, strSettings, ",", 0)
+                        If iComma(2) < Len(strSettings) Then
 
-                        If iComma(3) Then
-
-                            strVal = Mid(strSettings, iComma(1) + 1, 1)    ' "1"
+                            strVal = Mid(strSettings, iComma(2) + 1, 1)    ' "1"
 
                             If Val(strVal) < 2 Then
 
@@ -1751,6 +1752,10 @@ Public Class SerComm
 
                                         FindSemi(strESC_Cmd)
 
+                                        ' the final letter's position closes the last parameter
+                                        ReDim Preserve iSemi(UBound(iSemi) + 1)
+                                        iSemi(UBound(iSemi)) = Len(strESC_Cmd)
+
                                         If iSemi(1) > 3 Then ' (three chars guaranteed in command: 2 lead & final escape char )
 
                                             iEnd = UBound(iSemi)
@@ -2120,6 +2125,15 @@ L_ERR:
 
             RaiseEvent OnComm(DATA_RECEIVED, e.EventType)
 
+        End If
+
+    End Sub
+    Private Sub tmrRxPoll_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrRxPoll.Tick
+
+        If Not SerPort.IsOpen Then
+            tmrRxPoll.Enabled = False
+        ElseIf SerPort.BytesToRead > 0 And _iAutoProcess = False Then
+            RaiseEvent OnComm(DATA_RECEIVED, System.IO.Ports.SerialData.Chars)
         End If
 
     End Sub

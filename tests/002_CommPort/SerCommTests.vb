@@ -1,9 +1,102 @@
+Imports System.Diagnostics
+Imports System.Drawing
+Imports System.IO
+Imports System.IO.Ports
+Imports System.Reflection
+Imports System.Text
+Imports System.Windows.Forms
 Imports Xunit
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The SerComm control as its example program joins it, against the far end of a socat pty pair.
+''' The example opens "Com7", which Mono opens as the relative file ./Com7 in the working folder.
+''' </summary>
 Public Class SerCommTests
-    <Fact>
-    Public Sub Probe()
-        Dim s As New CommPort.SerComm()
-        Assert.NotNull(s)
+    Implements IDisposable
+
+    Private ReadOnly work As String = Path.Combine(Path.GetTempPath(), "sercomm-tests-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly socat As Process
+    Private ReadOnly far As SerialPort
+    Private ReadOnly frm As SerCommExample.frmExample
+
+    Public Sub New()
+        Directory.CreateDirectory(work)
+        Directory.SetCurrentDirectory(work)
+        socat = Process.Start("socat", "pty,raw,echo=0,link=Com7 pty,raw,echo=0,link=far")
+        Dim t As DateTime = Now.AddSeconds(5)
+        While Not (File.Exists("Com7") AndAlso File.Exists("far")) And Now < t
+            Threading.Thread.Sleep(50)
+        End While
+        Threading.Thread.Sleep(100)
+        far = New SerialPort(Path.Combine(work, "far"), 9600) With {.ReadTimeout = 3000}
+        far.Open()
+        frm = New SerCommExample.frmExample(7, "9600,n,8,1")
+        frm.Show()
     End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        frm.scTerm.PortOpen = False
+        frm.Close()
+        far.Close()
+        socat.Kill()
+        socat.WaitForExit()
+    End Sub
+
+    Private ReadOnly Property Screen As RichTextBox
+        Get
+            Return CType(frm.scTerm.Controls(0), RichTextBox)
+        End Get
+    End Property
+
+    Private Function WaitFor(cond As Func(Of Boolean)) As Boolean
+        Dim t As DateTime = Now.AddSeconds(5)
+        While Not cond() And Now < t
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Return cond()
+    End Function
+
+    <Fact>
+    Public Sub BytesFromTheFarEndRaiseOnCommAndReachTheScreen()
+        far.Write("hello" & vbCr & vbLf & "world")
+        Assert.True(frm.scTerm.PortOpen)
+        Assert.True(WaitFor(Function() Screen.Text.Contains("world")), "screen: " & Screen.Text)
+        Assert.Contains("hello", Screen.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TypedKeysReachTheFarEnd()
+        Dim onKeyPress As MethodInfo = GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each ch As Char In "pr ver" & vbCr
+            onKeyPress.Invoke(Screen, New Object() {New KeyPressEventArgs(ch)})
+        Next
+        Dim got As New StringBuilder
+        While got.Length < 7
+            got.Append(Chr(far.ReadByte()))
+        End While
+        Assert.Equal("pr ver" & vbCr, got.ToString())
+    End Sub
+
+    <Fact>
+    Public Sub AnsiColourSequencesApplyEveryParameterAndTakeALoneOne()
+        Dim esc As String = Chr(27)
+        frm.scTerm.WriteDisp(Encoding.ASCII.GetBytes(esc & "[1;31mRED"))
+        frm.scTerm.WriteDisp(Encoding.ASCII.GetBytes(esc & "[0mN"))
+        Dim rtf As RichTextBox = Screen
+        rtf.Select(rtf.Text.IndexOf("R"), 1)
+        Assert.Equal(Color.FromArgb(128, 0, 0).ToArgb(), rtf.SelectionColor.ToArgb())
+        Assert.True(rtf.SelectionFont.Bold)
+        Assert.EndsWith("N", rtf.Text)   ' a lone parameter (ESC[0m) once stopped here with an error box
+    End Sub
+
+    <Fact>
+    Public Sub SettingsReachTheStopBits()
+        ' Stop bits 0 (None) reaches the port, which refuses it; before, the stop bits were never read.
+        frm.scTerm.PortOpen = False
+        Assert.Throws(Of ArgumentOutOfRangeException)(Sub() frm.scTerm.Settings = "9600,n,8,0")
+    End Sub
+
 End Class
