@@ -1,0 +1,108 @@
+''' <summary>
+''' The editor's RichTextBox, with bold and italic setters for the selection and page-by-page
+''' printing. A format set on the selection is also kept for the text inserted next through
+''' SelectedText, as MakeLoad_Cmd expects when it sets a field's colours and then inserts it:
+''' Mono's RichTextBox ignores a format set on an empty selection.
+''' </summary>
+Public Class RichTextBoxEx
+    Inherits RichTextBox
+
+    Private clrNextFore As Color?
+    Private clrNextBack As Color?
+    Private bNextBold As Boolean?
+    Private bNextItalic As Boolean?
+
+    Public Shadows Property SelectionColor As Color
+        Get
+            Return MyBase.SelectionColor
+        End Get
+        Set(ByVal value As Color)
+            clrNextFore = value
+            If SelectionLength > 0 Then MyBase.SelectionColor = value
+        End Set
+    End Property
+
+    Public Shadows Property SelectionBackColor As Color
+        Get
+            Return MyBase.SelectionBackColor
+        End Get
+        Set(ByVal value As Color)
+            clrNextBack = value
+            If SelectionLength > 0 Then MyBase.SelectionBackColor = value
+        End Set
+    End Property
+
+    Public Sub SetSelectionBold(ByVal bBold As Boolean)
+        bNextBold = bBold
+        If SelectionLength > 0 Then ApplyFontStyle()
+    End Sub
+
+    Public Sub SetSelectionItalic(ByVal bItalic As Boolean)
+        bNextItalic = bItalic
+        If SelectionLength > 0 Then ApplyFontStyle()
+    End Sub
+
+    ''' <summary>
+    ''' Inserts the text in place of the selection and gives it the format set last.
+    ''' </summary>
+    Public Shadows Property SelectedText As String
+        Get
+            Return MyBase.SelectedText
+        End Get
+        Set(ByVal value As String)
+            Dim iStart As Integer = SelectionStart
+            ' The box may store a line break shorter than given, so the length comes from the text.
+            Dim iLength As Integer = TextLength - SelectionLength
+            MyBase.SelectedText = value
+            iLength = TextLength - iLength
+            If iLength <= 0 Then Exit Property
+            [Select](iStart, iLength)
+            If clrNextFore.HasValue Then MyBase.SelectionColor = clrNextFore.Value
+            If clrNextBack.HasValue Then MyBase.SelectionBackColor = clrNextBack.Value
+            ApplyFontStyle()
+            [Select](iStart + iLength, 0)
+        End Set
+    End Property
+
+    Private Sub ApplyFontStyle()
+        Dim fntSel As Font = If(MyBase.SelectionFont, Font)
+        Dim fsStyle As FontStyle = fntSel.Style
+        If bNextBold.HasValue Then fsStyle = If(bNextBold.Value, fsStyle Or FontStyle.Bold, fsStyle And Not FontStyle.Bold)
+        If bNextItalic.HasValue Then fsStyle = If(bNextItalic.Value, fsStyle Or FontStyle.Italic, fsStyle And Not FontStyle.Italic)
+        If fsStyle <> fntSel.Style Then MyBase.SelectionFont = New Font(fntSel, fsStyle)
+    End Sub
+
+    ''' <summary>
+    ''' Draws the text from charFrom on one page, line by line inside the page's margins, and
+    ''' returns the index of the first character that did not fit (charTo once all is printed).
+    ''' With measureOnly nothing is drawn.
+    ''' </summary>
+    Public Function FormatRange(ByVal measureOnly As Boolean, ByVal e As Printing.PrintPageEventArgs,
+                                ByVal charFrom As Integer, ByVal charTo As Integer) As Integer
+        Dim rcArea As Rectangle = e.MarginBounds
+        Dim sngTop As Single = rcArea.Top
+        Dim iPos As Integer = charFrom
+        Dim strText As String = Text
+        Do While iPos < charTo
+            Dim iEnd As Integer = strText.IndexOf(vbLf, iPos, charTo - iPos)
+            If iEnd < 0 Then iEnd = charTo Else iEnd += 1
+            Dim strLine As String = strText.Substring(iPos, iEnd - iPos).TrimEnd(ChrW(10), ChrW(13))
+            Dim sngHeight As Single = Math.Max(e.Graphics.MeasureString(strLine, Font, rcArea.Width).Height, Font.GetHeight(e.Graphics))
+            ' A line taller than a whole page is still printed, so every page moves on.
+            If sngTop + sngHeight > rcArea.Bottom And iPos > charFrom Then Exit Do
+            If Not measureOnly Then
+                e.Graphics.DrawString(strLine, Font, Brushes.Black, New RectangleF(rcArea.Left, sngTop, rcArea.Width, sngHeight))
+            End If
+            sngTop += sngHeight
+            iPos = iEnd
+        Loop
+        Return iPos
+    End Function
+
+    ''' <summary>
+    ''' FormatRange keeps no state between pages, so there is nothing to release.
+    ''' </summary>
+    Public Sub FormatRangeDone()
+    End Sub
+
+End Class
