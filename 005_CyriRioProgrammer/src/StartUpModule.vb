@@ -566,32 +566,8 @@ Module StartUpModule
     Friend iFunc_Index As Integer
     Friend bFuncAbort As Boolean
     Friend lFuncOrigin As Long
-    'Declares used to read and write ini files.
-    Declare Function GetPrivateProfileInt Lib "kernel32" _
-        Alias "GetPrivateProfileIntA" (ByVal lpSectionName As String, _
-        ByVal lpKeyName As String, _
-        ByVal nDefault As Integer, _
-        ByVal lpFileName As String) As Integer
-    ''' <summary>
-    ''' For this call, lpReturnedString must already be a string nSize characters long, because the
-    ''' call writes into it. The return value is the number of characters copied.
-    ''' </summary>
-    Declare Function GetPrivateProfileString Lib "kernel32" _
-        Alias "GetPrivateProfileStringA" (ByVal lpSectionName As String, _
-        ByVal lpKeyName As String, _
-        ByVal lpDefault As String, _
-        ByVal lpReturnedString As String, _
-        ByVal nSize As Integer, _
-        ByVal lpFileName As String) As Integer
-    Declare Function WritePrivateProfileString Lib "kernel32" _
-        Alias "WritePrivateProfileStringA" (ByVal lpSectionName As String, _
-        ByVal lpKeyName As String, _
-        ByVal lpString As String, _
-        ByVal lpFileName As String) As Integer
-    Declare Function WritePrivateProfileSection Lib "kernel32" _
-        Alias "WritePrivateProfileSectionA" (ByVal lpSectionName As String, _
-        ByVal lpKeyName As String, _
-        ByVal lpFileName As String) As Integer
+    'The INI file functions GetPrivateProfileInt, GetPrivateProfileString, WritePrivateProfileString and
+    'WritePrivateProfileSection come from the kernel32 stand-in (stubs/005-kernel32ini).
     'Maximum number of command line arguments.
     Friend Const MAX_ARGS As Integer = 4
     Friend strPref_FileName As String
