@@ -1,3 +1,11 @@
+''' <summary>
+''' Result of the CANLight wrapper; the values are PCAN_USB's CAN_ERR_* codes.
+''' </summary>
+Public Enum CANResult
+    ERR_OK = PCAN_USB.CAN_ERR_OK
+    ERR_QRCVEMPTY = PCAN_USB.CAN_ERR_QRCVEMPTY
+End Enum
+
 Public Class CANLight
 
     ''' <summary>

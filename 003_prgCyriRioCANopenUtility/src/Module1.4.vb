@@ -293,7 +293,7 @@ Partial Module Module1
 
     End Function
 
-    Function CAN_Rx_Sdo(ByRef NodeId, ByRef Msg As TCLightMsg) As Object
+    Function CAN_Rx_Sdo(ByRef NodeId As Object, ByRef Msg As TCLightMsg) As Object
 
         ' routine loops here until a valid can msg is received
 
@@ -358,7 +358,7 @@ Partial Module Module1
 
     End Function
 
-    Function CAN_Rx_Misc(ByRef TimeoutMs, ByRef NodeId, ByRef Msg As TCLightMsg, ByRef tTime As Single) As Object
+    Function CAN_Rx_Misc(ByRef TimeoutMs As Object, ByRef NodeId As Object, ByRef Msg As TCLightMsg, ByRef tTime As Single) As Object
 
         Dim reply_ok As Boolean, reply_empty As Boolean
         Dim tstart, dTime
@@ -424,13 +424,13 @@ Partial Module Module1
 
     End Function
 
-    Sub Script_Check_And_Display(ByRef nn, ByRef Prefix, ByRef Msg As TCLightMsg, ByRef tTimer)
+    Sub Script_Check_And_Display(ByRef nn As Object, ByRef Prefix As Object, ByRef Msg As TCLightMsg, ByRef tTimer As Object)
 
         System.Windows.Forms.Application.DoEvents()
 
     End Sub
 
-    Sub Script_Text_vbCrLf_Display(ByRef nn, ByRef strText As String)
+    Sub Script_Text_vbCrLf_Display(ByRef nn As Object, ByRef strText As String)
     End Sub
 
     Sub Pdo_If_On_Display(ByRef sPrefix As String, ByRef Msg As TCLightMsg, ByRef tTime As Single)
@@ -469,7 +469,7 @@ Partial Module Module1
 
     End Function
 
-    Function PopQueIfNotEmpty(ByRef tQue As CANque, ByRef Msg As TCLightMsg, ByRef tTime) As Boolean
+    Function PopQueIfNotEmpty(ByRef tQue As CANque, ByRef Msg As TCLightMsg, ByRef tTime As Object) As Boolean
 
         If (tQue.In_Renamed <> tQue.Ot) Then
 

@@ -220,6 +220,7 @@ ErrHandler:
   End Function
 
   Public Sub Main()
+    Application.Run(frmCyriRioCANopenIntLIGHT)
   End Sub
 
 End Module

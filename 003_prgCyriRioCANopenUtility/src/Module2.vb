@@ -4,7 +4,7 @@ Imports Microsoft.VisualBasic.Compatibility
 Imports VB = Microsoft.VisualBasic
 Module Module2
 
-  Public Function Extract_Value_From_Msg_If_Match_CobId_Idx_SubIdx(ByRef Msg As TCLightMsg, ByRef cobid, ByRef Index, ByRef SubIndex, ByRef NumSigned As Boolean, ByRef RetValue) As Object
+  Public Function Extract_Value_From_Msg_If_Match_CobId_Idx_SubIdx(ByRef Msg As TCLightMsg, ByRef cobid As Object, ByRef Index As Object, ByRef SubIndex As Object, ByRef NumSigned As Boolean, ByRef RetValue As Object) As Object
     Dim msgid
     Dim msgindex
     Dim msgsubindex
@@ -72,7 +72,7 @@ Module Module2
     End If
     Convert_d4to7_Value = Value
   End Function
-  Public Function Read_Index_Direct(ByRef bScript As Boolean, ByRef NodeId, ByRef Index, ByRef SubIndex, ByRef TimeoutMs, ByRef NumSigned As Boolean, ByRef vValue) As Object
+  Public Function Read_Index_Direct(ByRef bScript As Boolean, ByRef NodeId As Object, ByRef Index As Object, ByRef SubIndex As Object, ByRef TimeoutMs As Object, ByRef NumSigned As Boolean, ByRef vValue As Object) As Object
     Dim RetCode
     Dim Msg As TCLightMsg
     RetCode = CAN_Tx_SDO_Request_Read(NodeId, Index, SubIndex, bScript)
@@ -87,7 +87,7 @@ Module Module2
     Read_Index_Direct = RetCode
   End Function
 
-  Public Function Write_Index_Direct(ByRef bScript As Boolean, ByRef NodeId, ByRef Index, ByRef SubIndex, ByRef TimeoutMs, ByRef vValue, ByRef DataLen) As Object
+  Public Function Write_Index_Direct(ByRef bScript As Boolean, ByRef NodeId As Object, ByRef Index As Object, ByRef SubIndex As Object, ByRef TimeoutMs As Object, ByRef vValue As Object, ByRef DataLen As Object) As Object
     Dim RetCode
     Dim Msg As TCLightMsg
     RetCode = CAN_Tx_SDO_Request_Write(NodeId, Index, SubIndex, vValue, DataLen)

@@ -1,0 +1,51 @@
+Imports prgCyriRioCANopenUtility
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The helpers that every SDO job rests on: value decoding, adapter status text, the receive
+''' queues.
+''' </summary>
+Public Class HelperTests
+
+    Private Shared Function Reply(ParamArray Data() As Byte) As TCLightMsg
+        Dim Msg As New TCLightMsg()
+        Array.Copy(Data, Msg.DATA, Data.Length)
+        Return Msg
+    End Function
+
+    <Fact>
+    Public Sub SdoValueDecodesLengthAndSign()
+        Assert.Equal(-2, CInt(Module2.Convert_d4to7_Value(Reply(&H4B, &H41, &H60, 0, &HFE, &HFF, &H12, &H34), True)))
+        Assert.Equal(65534, CInt(Module2.Convert_d4to7_Value(Reply(&H4B, &H41, &H60, 0, &HFE, &HFF, &H12, &H34), False)))
+        Assert.Equal(&H12345678, CInt(Module2.Convert_d4to7_Value(Reply(&H43, &H64, &H60, 0, &H78, &H56, &H34, &H12), True)))
+        Assert.Equal(&H80, CInt(Module2.Convert_d4to7_Value(Reply(&H4F, &H61, &H60, 0, &H80, &HFF, &HFF, &HFF), False)))
+    End Sub
+
+    <Fact>
+    Public Sub StatusCodeNamesTheBits()
+        Assert.Equal("0h = ok", Module1.Code_To_Status(0))
+        Assert.Equal("20h = QRCVEMPTY", Module1.Code_To_Status(&H20))
+        Assert.Equal("10h = BUSOFF", Module1.Code_To_Status(&H10))
+    End Sub
+
+    <Fact>
+    Public Sub QueueKeepsOrderHoldsFifteenAndWraps()
+        Dim Que As New Module1.CANque()
+        Que.Initialize()
+        Dim Out As TCLightMsg = Nothing, tTime As Object = Nothing
+        For Round = 1 To 2
+            For i = 1 To 15
+                Assert.True(Module1.PushQueIfNotFull(Que, Reply(CByte(i))))
+            Next
+            Assert.False(Module1.PushQueIfNotFull(Que, Reply(99)))
+            For i = 1 To 15
+                Assert.True(Module1.PopQueIfNotEmpty(Que, Out, tTime))
+                Assert.Equal(CByte(i), Out.DATA(0))
+            Next
+            Assert.False(Module1.PopQueIfNotEmpty(Que, Out, tTime))
+        Next
+    End Sub
+
+End Class
