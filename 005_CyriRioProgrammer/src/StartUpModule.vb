@@ -494,6 +494,53 @@ Module StartUpModule
         DONE
     End Enum
     ''' <summary>
+    ''' The evaluator's names for the FieldType values that ftFindNextField returns. FT_DVF and
+    ''' FT_KEYWORD are never produced.
+    ''' </summary>
+    Public Enum FIELD_TYPES
+        FT_NONE = FieldType.NDFND
+        FT_LABEL = FieldType.VAR
+        FT_SYMBOL = FieldType.SYM
+        FT_NUMBER = FieldType.NUM
+        FT_COMMENT = FieldType.CMNT
+        FT_DVF = 10
+        FT_KEYWORD = 11
+    End Enum
+    ''' <summary>
+    ''' TabType().Type values: 1 an editor tab, 2 a terminal tab.
+    ''' </summary>
+    Public Enum TabID
+        eDocument = 1
+        eCommunication = 2
+    End Enum
+    Public Enum WinType
+        Terminal = TabID.eCommunication
+    End Enum
+    ''' <summary>
+    ''' LMD_Device values 0 and 3, which lack input I1 (the same test frmPrint, frmConfigInput and
+    ''' frmInpTrip write as the literals 0 and 3).
+    ''' </summary>
+    Public Enum LMDType
+        lmdLDM0 = 0
+        lmdLDM3 = 3
+    End Enum
+    Public Enum DEVICE
+        FIVEESI = LMDType.lmdLDM0
+        SCII = LMDType.lmdLDM3
+    End Enum
+    ''' <summary>
+    ''' The open-loop models (LMD_DEVICE 3-5 and 9-11, which SelectButtons shows without encoder
+    ''' and HMT): they have no closed-loop status bits.
+    ''' </summary>
+    Public Enum DEVICE_TYPES
+        IM483 = LMD_DEVICE.LMDOM42
+        IM483I = LMD_DEVICE.LMDOM57
+        IM483AS = LMD_DEVICE.LMDOM85
+        IM805 = LMD_DEVICE.LMDOP42
+        IM805I = LMD_DEVICE.LMDOP57
+        IM805AS = LMD_DEVICE.LMDOP85
+    End Enum
+    ''' <summary>
     ''' Len is the number of characters consumed from the source line. ftFindNextField can make it
     ''' differ from Field.Length.
     ''' </summary>
@@ -713,12 +760,12 @@ Module StartUpModule
         sVersion = Mid(strVersion, 1, InStrRev(strVersion, ".") - 1)
         'Set Executing directory.
         strApp_Dir = My.Application.Info.DirectoryPath
-        strStart_Dir = My.Application.GetEnvironmentVariable("APPDATA")
+        strStart_Dir = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
         ' Reports any error raised so far in this routine, then carries on.
         If Err.Number > 0 Then
             MsgBox(Err.Description, MsgBoxStyle.OkOnly, "error")
         End If
-        strStart_Dir = strStart_Dir & "\Example Motion\Motion Control Programmer"
+        strStart_Dir = Path.Combine(strStart_Dir, "Example Motion", "Motion Control Programmer")
         ' The folder must exist before the preferences file can be read or written there.
         If Not My.Computer.FileSystem.DirectoryExists(strStart_Dir) Then
             My.Computer.FileSystem.CreateDirectory(strStart_Dir)
@@ -726,7 +773,7 @@ Module StartUpModule
         bFactory = False
         With My.Application
             iNumArgs = .CommandLineArgs.Count
-            strINI_FileName = strStart_Dir & "\MDrivPgmmr.ltm"
+            strINI_FileName = Path.Combine(strStart_Dir, "MDrivPgmmr.ltm")
             If iNumArgs > 0 Then
                 For i = 0 To iNumArgs - 1   ' process args
                     ' -c, -d, -f and -s set flags. Any other argument, including an unknown
@@ -741,10 +788,10 @@ Module StartUpModule
                         Case "-s"
                             bSPI_Enabled = True
                         Case Else
-                            ' Without a colon, the name is taken inside the app-data folder. With
-                            ' one, it is a full path and its folder becomes strStart_Dir.
-                            If InStr(1, .CommandLineArgs(i), ":") = 0 Then 'appdata
-                                strINI_FileName = strStart_Dir & "\" & .CommandLineArgs(i)
+                            ' A relative name is taken inside the app-data folder. A rooted one is
+                            ' a full path and its folder becomes strStart_Dir.
+                            If Not Path.IsPathRooted(.CommandLineArgs(i)) Then 'appdata
+                                strINI_FileName = Path.Combine(strStart_Dir, .CommandLineArgs(i))
                             Else
                                 strINI_FileName = .CommandLineArgs(i)
                                 myFileInfo = My.Computer.FileSystem.GetFileInfo(strINI_FileName)
@@ -1104,20 +1151,20 @@ Module StartUpModule
         Select Case iPgm
             Case ILOWCOST       'If motor is an MDxM
                 bSet_EditorSettings = False
-                If My.Computer.FileSystem.FileExists(strApp_Dir & "\ILOWCOST_ALL.rw") Then
-                    iRet = iLoad_RWs(strApp_Dir & "\ILOWCOST_ALL.rw", IRWVars)
+                If My.Computer.FileSystem.FileExists(Path.Combine(strApp_Dir, "ILOWCOST_ALL.rw")) Then
+                    iRet = iLoad_RWs(Path.Combine(strApp_Dir, "ILOWCOST_ALL.rw"), IRWVars)
                     If iRet = 0 Then
                         bSet_EditorSettings = True
                     End If
                 End If
-                If My.Computer.FileSystem.FileExists(strApp_Dir & "\ILOWCOST_ECs.txt") Then
-                    iRet = iLoad_ECs(strApp_Dir & "\ILOWCOST_ECs.txt", IECs)
+                If My.Computer.FileSystem.FileExists(Path.Combine(strApp_Dir, "ILOWCOST_ECs.txt")) Then
+                    iRet = iLoad_ECs(Path.Combine(strApp_Dir, "ILOWCOST_ECs.txt"), IECs)
                     If iRet = 0 Then
                         bSet_EditorSettings = True
                     End If
                 End If
-                If My.Computer.FileSystem.FileExists(strApp_Dir & "\ILOWCOST_IOTYPs.txt") Then
-                    iRet = iLoad_TYPs(strApp_Dir & "\ILOWCOST_IOTYPs.txt", ITYPs)
+                If My.Computer.FileSystem.FileExists(Path.Combine(strApp_Dir, "ILOWCOST_IOTYPs.txt")) Then
+                    iRet = iLoad_TYPs(Path.Combine(strApp_Dir, "ILOWCOST_IOTYPs.txt"), ITYPs)
                     If iRet = 0 Then
                         bSet_EditorSettings = True
                     End If
@@ -2062,5 +2109,22 @@ L0:
         strTitle = strTtl
         MDMsgBox = frmMDMsgBox.ShowDialog(frmCyriRioProgrammer)
     End Function
+
+    ''' <summary>
+    ''' Logs a program error in the active editor's error log (shown by the Error Log button): the
+    ''' error code comes from the error-code list by name, the line is the current program line.
+    ''' </summary>
+    Friend Sub Set_USER_Error(ByVal strErr As String, ByVal strMsg As String, ByVal strExtra As String)
+        With CTLe(iActiveDoc)
+            Dim ec As ErrCode = .ecReadSet_Error(strErr, "")
+            .iErCt += 1
+            ReDim Preserve .ErLog(.iErCt)
+            .ErLog(.iErCt).Er = CInt(Val(ec.Code))
+            .ErLog(.iErCt).ErrCode = strErr
+            .ErLog(.iErCt).ErrLine = .iPgmCurLine
+            .ErLog(.iErCt).ErrMsg = strMsg & strExtra
+        End With
+        frmCyriRioProgrammer.tsbtnErrorLog.Enabled = True
+    End Sub
 
 End Module

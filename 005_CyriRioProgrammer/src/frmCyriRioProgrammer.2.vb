@@ -107,6 +107,8 @@ Partial Public Class frmCyriRioProgrammer
     ''' CTLe entry.
     ''' </summary>
     Private Sub ReturnFocusToEditor()
+        ' A dialog that disposes itself leaves its owner disabled under Mono.
+        Me.Enabled = True
         With CTLe(iActiveDoc).rtbEditor
             .ScrollToCaret()
             .Focus()

@@ -490,6 +490,7 @@ Partial Public Class frmCyriRioProgrammer
         strNewFileName = ""
         Dim Result As DialogResult
         Result = frmNewDocument.ShowDialog(Me)
+        Me.Enabled = True
 
         ' bLoaded is False while the document is added and loaded, and is set again only when the
         ' dialog returns OK.

@@ -448,6 +448,7 @@ Partial Public Class frmCyriRioProgrammer
 
     Private Sub mnuFindComm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFindComm.Click
         frmFindCommSetting.ShowDialog(Me)
+        Me.Enabled = True
     End Sub
 
     Private Sub mnuFile_DropDownItemClicked(ByVal sender As Object, _
@@ -461,5 +462,74 @@ Partial Public Class frmCyriRioProgrammer
         End If
     End Sub
 
+
+    ''' <summary>
+    ''' Enables the menu and toolbar items that act on the kind of tab selected (TabID): the editing
+    ''' items for a program, the terminal items for a terminal.
+    ''' </summary>
+    Friend Sub Configure_Main_Menu(ByVal iTabType As Integer)
+        Dim bDoc As Boolean = (iTabType = TabID.eDocument)
+        For Each tsi As ToolStripItem In New ToolStripItem() {undo, redo, delete, find, findnext, replace, tsmEditor}
+            tsi.Enabled = bDoc
+        Next
+        tsmTerminal.Enabled = Not bDoc
+        tsbtnClearTerminal.Enabled = Not bDoc
+        mnuCapture.Enabled = Not bDoc
+    End Sub
+
+    ''' <summary>
+    ''' Fills the program selector with "no labels" and then the active program's labels, so that
+    ''' item i is ProgUV(i).
+    ''' </summary>
+    Friend Sub Fill_Program_Labels()
+        bLoadingPgmLbl = True
+        With tscboSelectProgram
+            .Items.Clear()
+            .Items.Add("no labels")
+            For i As Integer = 1 To CTLe(iActiveDoc).iProgUV_Ct
+                .Items.Add(CTLe(iActiveDoc).ProgUV(i).UV_Name)
+            Next
+            .SelectedIndex = 0
+            .Enabled = (.Items.Count > 1)
+        End With
+        bLoadingPgmLbl = False
+    End Sub
+
+    ''' <summary>
+    ''' Shows the active program's watch list (1-based) with the values last stored.
+    ''' </summary>
+    Friend Sub FillWatchWindow()
+        lvWatchList.Items.Clear()
+        With Doc_Win(iActiveDoc)
+            For i As Integer = 1 To .WatchCt
+                lvWatchList.Items.Add(.WatchList(i).Name).SubItems.Add(.WatchList(i).Value)
+            Next
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' The program results (graph, print console, watch list, I/O) show while simulating a
+    ''' program tab.
+    ''' </summary>
+    Friend Sub Init_Result_Window(ByVal bSimulate As Boolean)
+        pnlPgmDisplay.Visible = bSimulate And (TabType(iSelectedTab).Type = TabID.eDocument)
+    End Sub
+
+    ''' <summary>
+    ''' Lists the file history in the File menu after tssPrevFiles. The items are named by their
+    ''' index in strFile_History, which mnuFile_DropDownItemClicked opens.
+    ''' </summary>
+    Friend Sub Fill_FileHistory()
+        Dim iFirst As Integer = mnuFile.DropDownItems.IndexOf(tssPrevFiles) + 1
+        Do While mnuFile.DropDownItems.Count > iFirst
+            mnuFile.DropDownItems.RemoveAt(iFirst)
+        Loop
+        For i As Integer = 1 To iFile_History_Ct
+            If strFile_History(i) <> "" Then
+                mnuFile.DropDownItems.Add(New ToolStripMenuItem(i.ToString & " " & strFile_History(i)) With {.Name = i.ToString})
+            End If
+        Next
+        tssPrevFiles.Visible = (mnuFile.DropDownItems.Count > iFirst)
+    End Sub
 
 End Class

@@ -1,10 +1,6 @@
 Public Class frmErrorLists
     Friend ECs() As ErrCode
 
-    Private Sub frmErrorLists_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        Me.Dispose()
-    End Sub
-
     Private Sub frmErrorLists_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim iTemp As Integer = 0
 

@@ -22,7 +22,6 @@ Public Class frmFindCommSetting
             Winsock1.Close()
         End If
         scFindComm.PortOpen = False
-        Me.Dispose()
     End Sub
 
     Private Sub frmFindCommSetting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -241,18 +240,18 @@ Public Class frmFindCommSetting
             If ANSI_Win(iActiveCom).TCPIPEnabled Then
                 Select Case ANSI_Win(iActiveCom).Device
                     Case 1, 2, 3
-                        strTail(1) = Chr$(13) & "pr em,"" "",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr$(13)
-                        strTail(2) = Chr$(13) & Chr$(42) & "pr em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr$(10)
-                        strTail(3) = Chr$(13) & "pr em,"" "",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(239) & Chr$(13)
-                        strTail(4) = Chr$(13) & Chr$(42) & "pr em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(197) & Chr$(10)
+                        strTail(1) = Chr(13) & "pr em,"" "",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr(13)
+                        strTail(2) = Chr(13) & Chr(42) & "pr em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr(10)
+                        strTail(3) = Chr(13) & "pr em,"" "",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(239) & Chr(13)
+                        strTail(4) = Chr(13) & Chr(42) & "pr em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(197) & Chr(10)
                 End Select
             Else
                 Select Case ANSI_Win(iActiveCom).Device
                     Case 1, 2, 3
-                        strTail(1) = "pr bd," & Chr(34) & " " & Chr(34) & ",em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr$(13)
-                        strTail(2) = Chr$(42) & "pr bd," & Chr(34) & " " & Chr(34) & ",em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr$(10)
-                        strTail(3) = "pr bd," & Chr(34) & " " & Chr(34) & ",em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(239) & Chr$(13)
-                        strTail(4) = Chr$(42) & "pr bd," & Chr(34) & " " & Chr(34) & ",em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(197) & Chr$(10)
+                        strTail(1) = "pr bd," & Chr(34) & " " & Chr(34) & ",em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr(13)
+                        strTail(2) = Chr(42) & "pr bd," & Chr(34) & " " & Chr(34) & ",em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr(10)
+                        strTail(3) = "pr bd," & Chr(34) & " " & Chr(34) & ",em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(239) & Chr(13)
+                        strTail(4) = Chr(42) & "pr bd," & Chr(34) & " " & Chr(34) & ",em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(197) & Chr(10)
                 End Select
             End If
 

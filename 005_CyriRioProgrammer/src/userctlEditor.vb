@@ -170,6 +170,7 @@ Public Class userctlEditor
                         End If
 
                         e.Handled = True
+                        e.SuppressKeyPress = True
                     Case Keys.Delete
                         If bShift Then
                             .Cut()                          'Add to Clipboard

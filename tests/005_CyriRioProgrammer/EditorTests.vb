@@ -1,0 +1,49 @@
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The program's start and its editor: the main window with the default tabs, and lines entered
+''' through MakeLoad_Cmd, each field in the colour of its kind.
+''' </summary>
+Public Class EditorTests
+    Public Sub New()
+        Start()
+    End Sub
+
+    ''' <summary>The colour of the text at [start, start + len) of the editor.</summary>
+    Private Function ColourAt(ed As userctlEditor, start As Integer, len As Integer) As Color
+        ed.rtbEditor.Select(start, len)
+        Return ed.rtbEditor.SelectionColor
+    End Function
+
+    <Fact>
+    Public Sub StartShowsOneProgramAndOneTerminalTab()
+        Dim tabs As String = Run(Function() String.Join(",", Frm.tbEditor_Terminal.TabPages.Cast(Of TabPage).Select(Function(t) t.Text)))
+        Assert.StartsWith("Program1,Terminal1", tabs)
+        Assert.True(Run(Function() Frm.Visible And Frm.Opacity = 1 And Frm.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub MakeLoadCmdColoursEachFieldInItsOwnColour()
+        Dim ed As userctlEditor = NewProgram()
+        Run(Sub() MakeLoad_Cmd("Ma 1000", "go there", True, False))
+        Dim text As String = Run(Function() ed.rtbEditor.Text)
+        Assert.StartsWith("Ma 1000", text)
+        Dim vw = ed.DOCView
+        Assert.Equal(vw.KWdFGnd.ToArgb, Run(Function() ColourAt(ed, 0, 2).ToArgb))
+        Assert.Equal(vw.NumFGnd.ToArgb, Run(Function() ColourAt(ed, 3, 4).ToArgb))
+        Assert.Equal(vw.CmtFGnd.ToArgb, Run(Function() ColourAt(ed, text.IndexOf("'"), 5).ToArgb))
+    End Sub
+
+    <Fact>
+    Public Sub EnterReentersTheTypedLineColoured()
+        Dim ed As userctlEditor = NewProgram()
+        Run(Sub()
+                ed.rtbEditor.Focus()
+                ed.rtbEditor.SelectedText = "mr 50"
+                GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ed.rtbEditor, {New KeyEventArgs(Keys.Enter)})
+            End Sub)
+        Assert.Equal({"Mr 50", ""}, Run(Function() ed.rtbEditor.Lines))
+        Assert.Equal(ed.DOCView.KWdFGnd.ToArgb, Run(Function() ColourAt(ed, 0, 2).ToArgb))
+    End Sub
+End Class
