@@ -16,7 +16,7 @@
 '   7D : FF.. / 7D : "6102" : a b c d    TFTP server address -> '}'+4 / "`OK"
 '   7C : FF.. / 7C : "6102" : name       upgrade file name   -> '|'+name / "~OK"
 '   23 : ...           enter firmware-upgrade mode -> "#OK"
-'   84 : ...           gateway baud sync -> 84 "OK" + the 2-digit code of setting 02
+'   84 ...             gateway baud sync -> 84 "OK" + the 2-digit code of setting 02
 '   7D "02" : d d      setting 02 (the buttons call it the baud rate): "00" reads it; -> d d CR
 '   83 : 2F / 83 : + record (>= 85 bytes)    assembly object -> 83 ':' record / 83 "OK" (83 "ERLN")
 '   83 ; 2F / 83 ; + 144 characters          PROFINET IO map -> 83 ';' map / 83 "ok" (83 "erln")
@@ -259,6 +259,7 @@ Public Class ModuleStandIn
                 If text.Substring(4, 2) <> "00" Then setting02 = text.Substring(4, 2)
                 Return Ascii(setting02 & vbCr)
             End If
+            If f(0) = &H84 Then Return New Byte() {&H84}.Concat(Ascii("OK" & setting02)).ToArray
             Dim write = text.Length >= 7 AndAlso text.Substring(1, 6) = ":6102:"
             Dim data = f.Skip(7).ToArray
             If n >= 2 AndAlso f(1) = &H3A Then
@@ -287,8 +288,6 @@ Public Class ModuleStandIn
                     Case &H23
                         upgradeMode = True
                         Return Ascii("#OK")
-                    Case &H84
-                        Return New Byte() {&H84}.Concat(Ascii("OK" & setting02)).ToArray
                     Case &H83
                         If n = 3 Then Return New Byte() {&H83, &H3A}.Concat(assembly).ToArray
                         If n < 85 Then Return New Byte() {&H83}.Concat(Ascii("ERLN")).ToArray
