@@ -4,7 +4,7 @@ Partial Friend Class Form1
     Public WithEvents Text402State As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
 
 #Region "Testing"
-    Private Sub Label22_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Label22_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Label22.Click
         glbCycleModeOfOperations = True
         ' -1 lies outside the 0..7 range that Text6061 can produce.
         glbDesiredMode = -1
@@ -27,7 +27,7 @@ Partial Friend Class Form1
 
 #Region "TextOf..."
 
-    Public Sub Text1_NodeId_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Public Sub Text1_NodeId_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text1_NodeId.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Dim strVal As String
         With Text1_NodeId
@@ -46,7 +46,7 @@ Partial Friend Class Form1
         If KeyAscii = 0 Then eventArgs.Handled = True
     End Sub
 
-    Private Sub Text402State_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Text402State_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text402State.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Dim Index As Short = Text402State.GetIndex(CType(eventSender, System.Windows.Forms.TextBox))
         ' Only the first box of the array records its last typed character in Tag.
@@ -59,7 +59,7 @@ Partial Friend Class Form1
         If KeyAscii = 0 Then eventArgs.Handled = True
     End Sub
 
-    Private Sub Text6061_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Text6061_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text6061.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' Only digits 0..7 select a mode, e.g. '3' (51) gives mode 3. Other keys are ignored.
         If (48 <= KeyAscii) And (KeyAscii <= 55) Then
@@ -83,7 +83,7 @@ Partial Friend Class Form1
 
 #Region "Timer Event"
 
-    Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         ' This adds a fixed 100 ms per tick, so the count matches real time only while the timer
         ' interval is 100 ms.
         Call Inc_lngGlbTimerMs(100)
@@ -186,7 +186,7 @@ Partial Friend Class Form1
             ' appended.
             If Len(strMsg2) > 22 Then MsgBox(strMsg2) Else MsgBox("No NodeIds Identified")
 
-            CANinit(RetPcan)
+            CANinit(Baud)
 
             MsgBox("Test Complete. Press OK and make appropiate settings.")
             Exit Sub

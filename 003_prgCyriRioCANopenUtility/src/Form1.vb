@@ -22,7 +22,7 @@ Partial Friend Class Form1
     Public WithEvents LabelCanStatus As System.Windows.Forms.Label
     Public WithEvents Label2 As System.Windows.Forms.Label
 
-    Sub CAN_VersionInfoKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub CAN_VersionInfoKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CAN_VersionInfoKey.Click
         Try
             Dim CAN_Version As System.Text.StringBuilder, CANRet As CANResult
             Dim Version As String
@@ -48,7 +48,7 @@ Partial Friend Class Form1
             MsgBox("CANopen Utility has encountered an error: " & vbCrLf & exc.ToString, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
-    Sub CAN_InitKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub CAN_InitKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CAN_InitKey.Click
         ' While this form is hidden, frmCyriRioCANopenIntLIGHT drives it, so the baud index comes
         ' from that form's combo box instead of this list.
         If Me.Visible = False Then
@@ -79,14 +79,14 @@ Partial Friend Class Form1
         frmCyriRioCANopenIntLIGHT.lblLabelCanStatus.Text = ""
         Me.LabelCanStatus.Text = ""
     End Sub
-    Sub CAN_StatusKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub CAN_StatusKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CAN_StatusKey.Click
         '   Gets the current bus status
         glbRetCanStatus = PCAN_USB.Status
         LabelCanStatus.Text = Code_To_Status(glbRetCanStatus)
         frmCyriRioCANopenIntLIGHT.lblLabelCanStatus.Text = LabelCanStatus.Text
 
     End Sub
-    Sub CAN_CloseKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub CAN_CloseKey_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CAN_CloseKey.Click
         ' Monitoring is switched off first. The loop ends once glbBackgroundOn is false or 0.311 s
         ' have passed, and the channel is closed either way.
         CheckMonitorSdo.CheckState = System.Windows.Forms.CheckState.Unchecked
@@ -124,13 +124,17 @@ Partial Friend Class Form1
         frmCyriRioCANopenIntLIGHT.lblLabelCanStatus.Text = LabelCanStatus.Text
     End Sub
 
+    Private Sub CheckMonitorSdo_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CheckMonitorSdo.CheckStateChanged
+        ' The background loop runs once; while Form1 is shown it repeats until this is unchecked.
+        If CheckMonitorSdo.Checked And Not glbBackgroundOn Then Background_Form00_All()
+    End Sub
     Private Sub Check6041BitLatch_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
     End Sub
     Private Sub Cmd1_MotorConfiguration_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
     End Sub
 
-    Private Sub Cmd1DisplayForm2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Cmd1DisplayForm2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cmd1DisplayForm2.Click
         If Cmd1DisplayForm2.Text = "Display Graph" Then
             Form2.Show()
             Form2.Visible = True
@@ -139,6 +143,8 @@ Partial Friend Class Form1
             Form2.Visible = False
             Cmd1DisplayForm2.Text = "Display Graph"
         End If
+        ' Form2 lives in the MDI window, which shows and hides with it.
+        frmMDImain.Visible = (Cmd1DisplayForm2.Text = "Remove Graph")
     End Sub
     Private Sub Cmd1DisplayIOwindow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
@@ -151,7 +157,7 @@ Partial Friend Class Form1
             MsgBox(exc.ToString)
         End Try
     End Sub
-    Private Sub Cmd1Exercise_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Cmd1Exercise_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cmd1Exercise.Click
         With Cmd1Exercise
             If .Text = "Exercise Unit Is Off" Then
                 .Text = "Exercise Unit Is On"
@@ -162,7 +168,7 @@ Partial Friend Class Form1
     End Sub
     Private Sub Cmd1HelpResetAndNMT_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
     End Sub
-    Private Sub Cmd1LoadWindow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Cmd1LoadWindow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cmd1LoadWindow.Click
         ' With SDO monitoring on, only the Tag flag is set. The restore itself runs only when
         ' monitoring is off.
         If Not CheckMonitorSdo.CheckState = System.Windows.Forms.CheckState.Unchecked Then
@@ -172,7 +178,7 @@ Partial Friend Class Form1
             ReStore_To_NVM_Protocal()
         End If
     End Sub
-    Private Sub Cmd1SaveWindow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Cmd1SaveWindow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cmd1SaveWindow.Click
         ' Same rule as the load button: the store runs only when monitoring is off.
         If Not CheckMonitorSdo.CheckState = System.Windows.Forms.CheckState.Unchecked Then
             Cmd1SaveWindow.Tag = "W"
@@ -182,7 +188,7 @@ Partial Friend Class Form1
         End If
     End Sub
 
-    Public Sub Cmd1SetNodeId_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Public Sub Cmd1SetNodeId_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cmd1SetNodeId.Click
         ' The "&h" prefix makes the typed node id read as hex, e.g. "1F" gives &h1F = 31.
         Dim TmpNodeId As String : TmpNodeId = "&h" & Text1_NodeId.Text
         Dim MsgResponse As Object : MsgResponse = MsgBoxResult.Yes
@@ -244,7 +250,7 @@ Partial Friend Class Form1
         End If
     End Sub
 
-    Private Sub Cmd1UpgradeMode_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Cmd1UpgradeMode_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cmd1UpgradeMode.Click
         CheckMonitorSdo.CheckState = System.Windows.Forms.CheckState.Unchecked
         DelayMs(300)
     End Sub
@@ -255,20 +261,20 @@ Partial Friend Class Form1
     Private Sub CmdCaptInTripOut_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
     End Sub
-    Private Sub CmdClearScreen1MsgBds_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmdClearScreen1MsgBds_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdClearScreen1MsgBds.Click
         List1.Items.Clear()
         List2MotorState.Items.Clear()
     End Sub
     Private Sub CmdDeviceCntrl_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
     End Sub
-    Private Sub CmdDisplayTestWindow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmdDisplayTestWindow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdDisplayTestWindow.Click
         Form15.Show()
     End Sub
     Private Sub CmdFactorGroup_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
     End Sub
     '---------------------------------------------------------------------
-    Private Sub cmdHalt_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdHalt_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHalt.Click
         Dim outval, RetVal As Object
         ' The caption is toggled first, and the new caption then decides which way bit 8 of &H6040
         ' is written.
@@ -293,7 +299,7 @@ Partial Friend Class Form1
         End If
     End Sub
     '---------------------------------------------------------------------
-    Private Sub cmdImed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdImed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdImed.Click
         If cmdImed.Text = "Finish First" Then
             cmdImed.Text = "Immediate"
         Else
@@ -305,7 +311,7 @@ Partial Friend Class Form1
     Private Sub CmdNVM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
     End Sub
     '---------------------------------------------------------------------
-    Private Sub cmdOperToggle_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdOperToggle_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOperToggle.Click
         ' With monitoring on, the toggle is only flagged in Tag.
         If Not CheckMonitorSdo.CheckState = System.Windows.Forms.CheckState.Unchecked Then
             cmdOperToggle.Tag = "W"
@@ -316,7 +322,7 @@ Partial Friend Class Form1
     Private Sub CmdPosVelCntrl_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
     End Sub
     '---------------------------------------------------------------------
-    Private Sub cmdRelAbsN_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdRelAbsN_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRelAbsN.Click
         If cmdRelAbsN.Text = "Absolute" Then
             cmdRelAbsN.Text = "Relative"
         Else
@@ -328,10 +334,10 @@ Partial Friend Class Form1
     Private Sub Cmd6041BitLatchClear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Dim outvalMsg As Object
     End Sub
-    Private Sub Form1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Form1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Click
         System.Windows.Forms.Application.DoEvents()
     End Sub
-    Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         glbExecuteDir = strGetAndOrEstablish_AppUserDataLocation()
 
@@ -351,7 +357,7 @@ Partial Friend Class Form1
             Case Else
         End Select
 
-        WinFileName = glbExecuteDir & "\" & "CANupgrader.ini"
+        WinFileName = IO.Path.Combine(glbExecuteDir, "CANupgrader.ini")
         ' Any failure from here on, including a missing file, jumps to FileDidntOpen and the
         ' designer defaults stay in place.
         On Error GoTo FileDidntOpen
@@ -388,14 +394,18 @@ Partial Friend Class Form1
             End Select
         Loop Until LineItem = ""
         FileClose(FileNum)
+        Init_Of_Glb_Parameters()
         Exit Sub
 FileDidntOpen:
         FileClose(FileNum)
+        ' Sets up the receive queues and glbNodeId from the node box for the jobs that run without
+        ' the background.
+        Init_Of_Glb_Parameters()
     End Sub
     Public Sub EndThis()
         Me.Close()
     End Sub
-    Public Sub Form1_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs)
+    Public Sub Form1_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         Dim str1(100) As String
@@ -413,7 +423,7 @@ FileDidntOpen:
             Label2.Text = "Closed, " & glbRetCanStatus
         End If
         cmdBackground.Text = "Background is Off"
-        WinFileName = glbExecuteDir & "\" & "CANupgrader.ini"
+        WinFileName = IO.Path.Combine(glbExecuteDir, "CANupgrader.ini")
         'Setting Initial file values
         On Error GoTo NoFileFormClose
         ' The existing ini is read into str1 before it is opened for Output, because opening for
@@ -443,7 +453,7 @@ NoFileFormClose:
         Me.Hide()
         eventArgs.Cancel = Cancel
     End Sub
-    Private Sub Form1_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub Form1_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Runs only if a later handler lets the close go through, since this form's own handler
         ' always cancels it.
         Timer1.Enabled = False

@@ -193,7 +193,7 @@ Partial Module Module1
             End If
             Write_Index(Idx6040h, Idx6040h0, Idx6040h0_Controlword, IdxSize642)
 
-            Form1.cmdHalt.Tag = "" 'signal that Button_HaltVsMotion event has been attended.
+            frmCyriRioCANopenIntLIGHT.Button_HaltVsMotion.Tag = "" 'signal that Button_HaltVsMotion event has been attended.
         End If
 
 

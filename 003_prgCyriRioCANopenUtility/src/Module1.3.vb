@@ -173,6 +173,7 @@ Partial Module Module1
                 IdxVal = Math.Round(Result / 1.6777216, 1)                               'VELACTUAL
             End If
 
+            StatusWord = Read_Index(&H6041, 0, True)                                        'statusword
             If (StatusWord And &H10) Then
                 Temp = Value
             Else

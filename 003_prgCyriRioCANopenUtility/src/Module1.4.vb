@@ -97,7 +97,8 @@ Partial Module Module1
                         BackgroundVariablesToRead = 1
                     End If
 
-                    BackgroundVariablesToRead = 0
+                    ' Form 0, the LIGHT panel, is served while Form1 is hidden; Form1 gets the cycle.
+                    If Not Form1.Visible Then BackgroundVariablesToRead = 0
 
                     If Not (frmForm3.Visible) Then
                         Call Background_Variable_ReadWrite(BackgroundVariablesToRead)

@@ -210,9 +210,9 @@ ErrHandler:
   ''' </summary>
   Function strGetAndOrEstablish_AppUserDataLocation() As String
     Dim strTemp As String
-    strTemp = My.Application.GetEnvironmentVariable("APPDATA")
+    strTemp = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
     If Err.Number > 0 Then MsgBox(Err.Description, , "error")
-    strTemp = strTemp & "\Example Motion\CANopen"
+    strTemp = IO.Path.Combine(strTemp, "Example Motion", "CANopen")
     If Not FileIO.FileSystem.DirectoryExists(strTemp) Then
       FileIO.FileSystem.CreateDirectory(strTemp)
     End If

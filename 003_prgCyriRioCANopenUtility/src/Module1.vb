@@ -154,7 +154,7 @@ Partial Module Module1
                 ' Text1Overtime keeps the longest wait seen so far, and each new maximum is
                 ' counted.
                 If TimeDelMs > Val(Form1.Text1Overtime.Text) Then
-                    Form1.Text1Overtime.Text = FormatNumber(TimeDelMs, 0)
+                    Form1.Text1Overtime.Text = FormatNumber(TimeDelMs, 0, , , TriState.False)
                     glbRxOverTime = glbRxOverTime + 1
                     Form1.Lbl1RxOverTime.Text = FormatNumber(glbRxOverTime, 0)
                 End If

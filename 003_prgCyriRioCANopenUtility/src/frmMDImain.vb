@@ -1,6 +1,6 @@
 ''' <summary>
-''' The MDI window that Form2 (the graph) names as its parent. It shows itself when a child is
-''' shown, and like Form1 and Form2 it only hides when closed, so the graph stays alive.
+''' The MDI window that Form2 (the graph) names as its parent; Form1's graph button shows and hides
+''' it with the graph. Like Form1 and Form2 it only hides when closed, so the graph stays alive.
 ''' </summary>
 Friend Class frmMDImain
     Inherits System.Windows.Forms.Form
@@ -8,11 +8,7 @@ Friend Class frmMDImain
     Public Sub New()
         IsMdiContainer = True
         Text = "CANopen Utility"
-        ClientSize = New System.Drawing.Size(850, 470)
-    End Sub
-
-    Private Sub frmMDImain_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate
-        If ActiveMdiChild IsNot Nothing Then Show()
+        ClientSize = New System.Drawing.Size(860, 500)
     End Sub
 
     Private Sub frmMDImain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

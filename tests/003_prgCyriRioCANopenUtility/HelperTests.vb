@@ -31,6 +31,23 @@ Public Class HelperTests
     End Sub
 
     <Fact>
+    Public Sub Dsp402TextsNameStatesBitsAndModes()
+        Assert.Equal("Switch on disabled", Module1.DSP402_State_Description(&H250))
+        Assert.Equal("Ready to switch on", Module1.DSP402_State_Description(&H231))
+        Assert.Equal("Operation enabled", Module1.DSP402_State_Description(&H1637))
+        Assert.Equal("Quick stop active", Module1.DSP402_State_Description(&H217))
+        Assert.Equal("Fault", Module1.DSP402_State_Description(&H28))
+        ' The background reads the bit number back from characters 4 and 5.
+        For Each Bit In {4, 12}
+            Dim Text = Module1.DSP402_State_Bit_Describe(&H1010, Bit, 1)
+            Assert.Equal(Bit, CInt(Val(Mid(Text, 4, 2))))
+        Next
+        Assert.Equal("Bit12=1 Set-point acknowledge", Module1.DSP402_State_Bit_Describe(&H1000, 12, 1))
+        Assert.Equal("Bit12=0 Speed, Bit13=1 Max slippage error", Module1.DSP402_Mode_Specific_Description(&H2000, 3))
+        Assert.Equal("3", Left(Module1.Idx6061_Modes_of_Operations_Describe(3), 1))
+    End Sub
+
+    <Fact>
     Public Sub QueueKeepsOrderHoldsFifteenAndWraps()
         Dim Que As New Module1.CANque()
         Que.Initialize()

@@ -1,0 +1,174 @@
+Imports prgCyriRioCANopenUtility
+Imports Xunit
+
+''' <summary>
+''' The jobs of the LIGHT panel and of Form1, as the program joins them, against the adapter
+''' stand-in (one drive, node 41h at 1 Mbit/s).
+''' </summary>
+Public Class ProgramTests
+    Implements IDisposable
+
+    Public Sub New()
+        Ui.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Reset()
+    End Sub
+
+    ''' <summary>Opens the adapter from Form1 at 1 Mbit/s, with monitoring off.</summary>
+    Private Shared Sub OpenFromForm1()
+        Run(Sub()
+                Main.Show()
+                Main.ListBox1_BaudSelect.TopIndex = 0
+                Main.CAN_InitKey.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StartShowsLightPanelWhichOpensForm1()
+        Assert.True(Run(Function() Light.Visible And Not Main.Visible))
+        Run(Sub() Light.Button_Form1.PerformClick())
+        Assert.True(Run(Function() Main.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub OpenStatusVersionClose()
+        OpenFromForm1()
+        Assert.Equal("Initted, 0, 1M", Run(Function() Main.Label2.Text))
+        Run(Sub() Main.CAN_StatusKey.PerformClick())
+        Assert.Equal("0h = ok", Run(Function() Main.LabelCanStatus.Text))
+        Run(Sub() Main.CAN_VersionInfoKey.PerformClick())
+        Assert.Contains("stand-in", Run(Function() Main.List1.Items(0).ToString()))
+        Assert.Contains("stand-in", Run(Function() Light.txtInfo.Text))
+        Run(Sub() Main.CAN_CloseKey.PerformClick())
+        Assert.Equal("Closed, 0", Run(Function() Main.Label2.Text))
+        Assert.Equal("Closed, 0", Run(Function() Light.lblLabel2.Text))
+    End Sub
+
+    <Fact>
+    Public Sub DetectFindsBaudAndNodeAndReopensAtThatBaud()
+        Run(Sub()
+                Main.Show()
+                Main.cmdDetermineBaudAndNodeId.PerformClick()
+            End Sub)
+        Assert.Contains("Baud of 1M Detected!", Msgs)
+        Assert.Contains("NodeId(s) detected are 41h", Msgs)
+        Assert.Equal("Initted, 0, 1M", Run(Function() Main.Label2.Text))
+    End Sub
+
+    <Fact>
+    Public Sub SdoFramesWriteReadAndUploadStrings()
+        OpenFromForm1()
+        Assert.Equal(0, CInt(Run(Function() Write_Index(&H607A, 0, -1000, 4))))
+        Assert.Equal(-1000, CInt(Run(Function() Read_Index(&H607A, 0, True))))
+        Assert.NotEqual(0, CInt(Run(Function() Write_Index(&H6041, 0, 1, 2))))
+        Assert.Equal("1.0", Run(Function() Read_Index_Vstring(&H1009, 0, True)))
+        Assert.Equal("V5.43", Run(Function() Read_Index_Vstring(&H100A, 0, False)))
+        Assert.Equal("00012345", Run(Function() Read_Index_Vstring(&H5002, 1, True)))
+    End Sub
+
+    <Fact>
+    Public Sub SetNodeIdMovesTheNodeByLss()
+        OpenFromForm1()
+        Run(Sub()
+                Main.Text1_NodeId.Text = "42"
+                Main.Cmd1SetNodeId.PerformClick()
+                glbNodeId = &H42
+            End Sub)
+        Assert.Equal(&H1234, CInt(Run(Function() Read_Index(&H1018, 1, False))))
+        Run(Sub()
+                Main.Text1_NodeId.Text = "41"
+                Main.Cmd1SetNodeId.PerformClick()
+                glbNodeId = &H41
+            End Sub)
+        Assert.Equal(&H1234, CInt(Run(Function() Read_Index(&H1018, 1, False))))
+    End Sub
+
+    <Fact>
+    Public Sub StoreKeepsParametersAndRestoreBringsDefaults()
+        OpenFromForm1()
+        Run(Sub()
+                Write_Index(&H6060, 0, 3, 1)
+                Main.Cmd1SaveWindow.PerformClick()
+            End Sub)
+        Assert.Equal("00000000", Run(Function() Main.Text1Idx1010h1Status.Text))
+        Run(Sub() PCAN_USB.Init(&H14, 0))
+        Assert.Equal("3 = Profile_Velocity_Mode", Run(Function() Idx6061_Modes_of_Operations_Describe(Read_Index(&H6061, 0, True))))
+        Run(Sub() Main.Cmd1LoadWindow.PerformClick())
+        Assert.Equal("00000000", Run(Function() Main.Text1Idx1010h1Status.Text))
+        Run(Sub() PCAN_USB.Init(&H14, 0))
+        Assert.Equal(1, CInt(Run(Function() Read_Index(&H6061, 0, True))))
+    End Sub
+
+    <Fact>
+    Public Sub OperationToggleWalksThe402StatesAndHaltSetsBit8()
+        OpenFromForm1()
+        Run(Sub() Main.cmdOperToggle.PerformClick())
+        Assert.Equal("Operation enabled", Run(Function() DSP402_State_Description(Read_Index(&H6041, 0, True))))
+        Run(Sub() Main.cmdHalt.PerformClick())
+        Assert.Equal("Halt", Run(Function() Main.cmdHalt.Text))
+        Assert.Equal(&H10F, CInt(Run(Function() Read_Index(&H6040, 0, True))))
+        Run(Sub() Main.cmdHalt.PerformClick())
+        Assert.Equal(&HF, CInt(Run(Function() Read_Index(&H6040, 0, True))))
+        Run(Sub() Main.cmdOperToggle.PerformClick())
+        Assert.Equal("Switched on", Run(Function() DSP402_State_Description(Read_Index(&H6041, 0, True))))
+    End Sub
+
+    <Fact>
+    Public Sub LightPanelShowsTheNodeAndServesHaltAndOutputs()
+        Run(Sub()
+                Light.ComboBox1_BaudSelect.SelectedIndex = 0
+                Light.CheckBox2.Checked = True
+                Light.Button_CanInit.PerformClick()
+            End Sub)
+        Assert.True(WaitFor(Function() Light.Label_SerialNumber.Text = "00012345"))
+        Assert.Equal("STAND-IN", Run(Function() Light.Label_PartNumber.Text))
+        Assert.Equal("V5.43", Run(Function() Light.Label_AppVersion.Text))
+        Assert.Equal("00001234", Run(Function() Light.Label_VendorId.Text))
+        Assert.Equal("0640h = Switch on disabled", Run(Function() Light.TextBox_StatusWord.Text))
+        Run(Sub() Light.Button_HaltVsMotion.PerformClick())
+        Assert.True(WaitFor(Function() Light.Button_HaltVsMotion.Tag = ""))
+        Run(Sub() Main.CheckMonitorSdo.Checked = False)
+        WaitFor(Function() Not glbBackgroundOn)
+        Assert.Equal(&H100, CInt(Run(Function() Read_Index(&H6040, 0, True))))
+        Assert.Equal(&H20000, CInt(Run(Function() Read_Index(&H60FE, 1, False))))
+    End Sub
+
+    <Fact>
+    Public Sub GraphIsFedWithTheMovingPosition()
+        OpenFromForm1()
+        Run(Sub()
+                Main.cmdOperToggle.PerformClick()
+                New_Position_Setpoint(300000, 0, 255)
+                Main.Cmd1DisplayForm2.PerformClick()
+            End Sub)
+        Post(Sub() Main.CheckMonitorSdo.Checked = True)
+        Dim Pos = GetType(Form1).Assembly.GetType("prgCyriRioCANopenUtility.Module1").GetField("glbPos", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+        Assert.True(WaitFor(Function() CDbl(CType(Pos.GetValue(Nothing), Object(,))(1, 50)) > 0))
+        Dim First = Run(Function() CDbl(CType(Pos.GetValue(Nothing), Object(,))(1, 50)))
+        Assert.True(WaitFor(Function() CDbl(CType(Pos.GetValue(Nothing), Object(,))(1, 50)) > First + 10000))
+        Assert.True(Run(Function() Global.prgCyriRioCANopenUtility.My.MyProject.Forms.Form2.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub SettingsAreWrittenOnCloseAndReadOnLoad()
+        Dim Ini = IO.Path.Combine(Ui.ConfigHome, "Example Motion", "CANopen", "CANupgrader.ini")
+        Run(Sub()
+                Main.Show()
+                Main.Text1_NodeId.Text = "3A"
+                Main.Close()
+            End Sub)
+        Assert.Contains("NodeId=3A", IO.File.ReadAllLines(Ini))
+        IO.File.WriteAllText(Ini, IO.File.ReadAllText(Ini).Replace("NodeId=3A", "NodeId=2B"))
+        Dim Other = Run(Function()
+                            Dim f As New Form1()
+                            f.Show()
+                            f.Hide()
+                            Return f.Text1_NodeId.Text
+                        End Function)
+        Assert.Equal("2B", Other)
+        Run(Sub() Main.Text1_NodeId.Text = "41")
+    End Sub
+
+End Class
