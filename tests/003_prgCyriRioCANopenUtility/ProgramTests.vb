@@ -74,13 +74,13 @@ Public Class ProgramTests
         Run(Sub()
                 Main.Text1_NodeId.Text = "42"
                 Main.Cmd1SetNodeId.PerformClick()
-                glbNodeId = &H42
+                Main.Text1_NodeId_KeyPress(Main.Text1_NodeId, New Windows.Forms.KeyPressEventArgs(ChrW(13)))
             End Sub)
         Assert.Equal(&H1234, CInt(Run(Function() Read_Index(&H1018, 1, False))))
         Run(Sub()
                 Main.Text1_NodeId.Text = "41"
                 Main.Cmd1SetNodeId.PerformClick()
-                glbNodeId = &H41
+                Main.Text1_NodeId_KeyPress(Main.Text1_NodeId, New Windows.Forms.KeyPressEventArgs(ChrW(13)))
             End Sub)
         Assert.Equal(&H1234, CInt(Run(Function() Read_Index(&H1018, 1, False))))
     End Sub
