@@ -160,6 +160,17 @@ Partial Public Class frmMain
         If strPWnew = strPW Then fraPWMft.ForeColor = Color.Black
     End Sub
 
+    ''' <summary>
+    ''' Sends the typed code as a flash-table key, the one key-taking command the drive has. The
+    ''' drive does the checking; the box shows its answer in the colours VerifyWrite gives.
+    ''' </summary>
+    Private Sub cmdUnLock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUnLock.Click
+        Garbage = serRead()
+        serWrite("FT=" & txtUnlock.Text & Chr(iMsgTerm))
+        msDelay(150)
+        txtUnlock.ForeColor = VerifyWrite("FT=")
+    End Sub
+
     Private Sub cmdSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSet.Click
         Dim timeoutTime As Double       'Catch ALL time-out condition for output to drive
 
@@ -367,6 +378,13 @@ Partial Public Class frmMain
     Private Sub cmdCF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCF.Click
         serWrite("CF=1" & Chr(iMsgTerm))        'Set Configuration Switches "ON"
         msDelay(150)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the last raw reply, as SendToScript received it.
+    ''' </summary>
+    Private Sub zzzlblDebug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zzzlblDebug.Click
+        lblDebug.Text = strSend2ScptDbg
     End Sub
 
     Private Sub cmdRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRestore.Click
