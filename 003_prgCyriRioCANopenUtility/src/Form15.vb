@@ -3,8 +3,4 @@
 ''' </summary>
 Friend Class Form15
     Inherits System.Windows.Forms.Form
-
-    Public Sub New()
-        Text = "Test Window"
-    End Sub
 End Class

@@ -50,10 +50,6 @@ Friend Class frmCyriRioCANopenIntLIGHT
         Form1.Show()
     End Sub
 
-    Private Sub tDelay_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tDelay.Tick
-        iTimed_Out = True
-    End Sub
-
     ''' <summary>
     ''' While Form1 is hidden the background makes one pass a call, so this timer repeats it.
     ''' </summary>

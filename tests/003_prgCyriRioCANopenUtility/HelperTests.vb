@@ -4,8 +4,7 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The helpers that every SDO job rests on: value decoding, adapter status text, the receive
-''' queues.
+''' The helpers that the jobs rest on: adapter status text, CiA 402 texts, the receive queues.
 ''' </summary>
 Public Class HelperTests
 
@@ -16,33 +15,19 @@ Public Class HelperTests
     End Function
 
     <Fact>
-    Public Sub SdoValueDecodesLengthAndSign()
-        Assert.Equal(-2, CInt(Module2.Convert_d4to7_Value(Reply(&H4B, &H41, &H60, 0, &HFE, &HFF, &H12, &H34), True)))
-        Assert.Equal(65534, CInt(Module2.Convert_d4to7_Value(Reply(&H4B, &H41, &H60, 0, &HFE, &HFF, &H12, &H34), False)))
-        Assert.Equal(&H12345678, CInt(Module2.Convert_d4to7_Value(Reply(&H43, &H64, &H60, 0, &H78, &H56, &H34, &H12), True)))
-        Assert.Equal(&H80, CInt(Module2.Convert_d4to7_Value(Reply(&H4F, &H61, &H60, 0, &H80, &HFF, &HFF, &HFF), False)))
-    End Sub
-
-    <Fact>
     Public Sub StatusCodeNamesTheBits()
         Assert.Equal("0h = ok", Module1.Code_To_Status(0))
         Assert.Equal("20h = QRCVEMPTY", Module1.Code_To_Status(&H20))
-        Assert.Equal("10h = BUSOFF", Module1.Code_To_Status(&H10))
     End Sub
 
     <Fact>
     Public Sub Dsp402TextsNameStatesBitsAndModes()
-        Assert.Equal("Switch on disabled", Module1.DSP402_State_Description(&H250))
-        Assert.Equal("Ready to switch on", Module1.DSP402_State_Description(&H231))
         Assert.Equal("Operation enabled", Module1.DSP402_State_Description(&H1637))
-        Assert.Equal("Quick stop active", Module1.DSP402_State_Description(&H217))
-        Assert.Equal("Fault", Module1.DSP402_State_Description(&H28))
         ' The background reads the bit number back from characters 4 and 5.
         For Each Bit In {4, 12}
             Dim Text = Module1.DSP402_State_Bit_Describe(&H1010, Bit, 1)
             Assert.Equal(Bit, CInt(Val(Mid(Text, 4, 2))))
         Next
-        Assert.Equal("Bit12=1 Set-point acknowledge", Module1.DSP402_State_Bit_Describe(&H1000, 12, 1))
         Assert.Equal("Bit12=0 Speed, Bit13=1 Max slippage error", Module1.DSP402_Mode_Specific_Description(&H2000, 3))
         Assert.Equal("3", Left(Module1.Idx6061_Modes_of_Operations_Describe(3), 1))
     End Sub

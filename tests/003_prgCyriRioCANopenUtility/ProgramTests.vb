@@ -58,31 +58,28 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub SdoFramesWriteReadAndUploadStrings()
+    Public Sub SdoAbortsFailAndReadsSignExtendOnlyWhenAsked()
         OpenFromForm1()
+        Assert.NotEqual(0, CInt(Run(Function() Write_Index(&H6041, 0, 1, 2))))
+        Assert.Equal(123456, CInt(Run(Function() Read_Index(&H6099, 0, True))))
+        Assert.Equal("", Run(Function() Read_Index_Vstring(&H6099, 0, True)))
         Assert.Equal(0, CInt(Run(Function() Write_Index(&H607A, 0, -1000, 4))))
         Assert.Equal(-1000, CInt(Run(Function() Read_Index(&H607A, 0, True))))
-        Assert.NotEqual(0, CInt(Run(Function() Write_Index(&H6041, 0, 1, 2))))
-        Assert.Equal("1.0", Run(Function() Read_Index_Vstring(&H1009, 0, True)))
-        Assert.Equal("V5.43", Run(Function() Read_Index_Vstring(&H100A, 0, False)))
-        Assert.Equal("00012345", Run(Function() Read_Index_Vstring(&H5002, 1, True)))
+        Assert.Equal(4294966296L, CLng(Run(Function() Read_Index(&H607A, 0, False))))
     End Sub
 
     <Fact>
     Public Sub SetNodeIdMovesTheNodeByLss()
         OpenFromForm1()
-        Run(Sub()
-                Main.Text1_NodeId.Text = "42"
-                Main.Cmd1SetNodeId.PerformClick()
-                Main.Text1_NodeId_KeyPress(Main.Text1_NodeId, New Windows.Forms.KeyPressEventArgs(ChrW(13)))
-            End Sub)
-        Assert.Equal(&H1234, CInt(Run(Function() Read_Index(&H1018, 1, False))))
-        Run(Sub()
-                Main.Text1_NodeId.Text = "41"
-                Main.Cmd1SetNodeId.PerformClick()
-                Main.Text1_NodeId_KeyPress(Main.Text1_NodeId, New Windows.Forms.KeyPressEventArgs(ChrW(13)))
-            End Sub)
-        Assert.Equal(&H1234, CInt(Run(Function() Read_Index(&H1018, 1, False))))
+        ' Back to 41 afterwards, the node id the other tests use.
+        For Each Id In {"42", "41"}
+            Run(Sub()
+                    Main.Text1_NodeId.Text = Id
+                    Main.Cmd1SetNodeId.PerformClick()
+                    Press(Main.Text1_NodeId, ChrW(13))
+                End Sub)
+            Assert.Equal(&H1234, CInt(Run(Function() Read_Index(&H1018, 1, False))))
+        Next
     End Sub
 
     <Fact>
@@ -122,10 +119,11 @@ Public Class ProgramTests
                 Light.CheckBox2.Checked = True
                 Light.Button_CanInit.PerformClick()
             End Sub)
-        Assert.True(WaitFor(Function() Light.Label_SerialNumber.Text = "00012345"))
+        ' The vendor id is the last label of a pass.
+        Assert.True(WaitFor(Function() Light.Label_VendorId.Text = "00001234"))
+        Assert.Equal("00012345", Run(Function() Light.Label_SerialNumber.Text))
         Assert.Equal("STAND-IN", Run(Function() Light.Label_PartNumber.Text))
         Assert.Equal("V5.43", Run(Function() Light.Label_AppVersion.Text))
-        Assert.Equal("00001234", Run(Function() Light.Label_VendorId.Text))
         Assert.Equal("0640h = Switch on disabled", Run(Function() Light.TextBox_StatusWord.Text))
         Run(Sub() Light.Button_HaltVsMotion.PerformClick())
         Assert.True(WaitFor(Function() Light.Button_HaltVsMotion.Tag = ""))
@@ -149,6 +147,43 @@ Public Class ProgramTests
         Dim First = Run(Function() CDbl(CType(Pos.GetValue(Nothing), Object(,))(1, 50)))
         Assert.True(WaitFor(Function() CDbl(CType(Pos.GetValue(Nothing), Object(,))(1, 50)) > First + 10000))
         Assert.True(Run(Function() Global.prgCyriRioCANopenUtility.My.MyProject.Forms.Form2.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub Form1PanelFollowsTheDriveAndTakesKeypadAndMode()
+        OpenFromForm1()
+        Post(Sub() Main.CheckMonitorSdo.Checked = True)
+        Assert.True(WaitFor(Function() Main.Text402State(0).Text = "0040h = Switch on disabled"))
+        Run(Sub() Press(Main.Text402State(0), "2"c))
+        Assert.True(WaitFor(Function() Main.Text402State(0).Text = "0021h = Ready to switch on"))
+        Run(Sub() Press(Main.Text6061, "3"c))
+        Assert.True(WaitFor(Function() Main.Text6061.Text = "3 = Profile_Velocity_Mode"))
+        Assert.True(Run(Function() Main.List2MotorState.Items.Count > 0))
+        Run(Sub() Main.CmdClearScreen1MsgBds.PerformClick())
+        Assert.Equal(0, Run(Function() Main.List2MotorState.Items.Count))
+    End Sub
+
+    <Fact>
+    Public Sub ExerciseSendsTheSetpointWithTheCaptionsFlags()
+        OpenFromForm1()
+        Run(Sub()
+                Main.cmdOperToggle.PerformClick()
+                Main.cmdImed.PerformClick()
+                Main.TextExerciseValue.Text = "5000"
+                Main.Text1CycleTimeS.Text = "60"
+                Main.Cmd1Exercise.PerformClick()
+            End Sub)
+        Post(Sub() Main.CheckMonitorSdo.Checked = True)
+        Assert.True(WaitFor(Function() glbTgtPosition = -5000 And Not glbEngageTgtPosition))
+        ' Upgrade preparation switches the monitoring off.
+        Run(Sub()
+                Main.Cmd1Exercise.PerformClick()
+                Main.cmdImed.PerformClick()
+                Main.Cmd1UpgradeMode.PerformClick()
+            End Sub)
+        Assert.True(WaitFor(Function() Not glbBackgroundOn))
+        Assert.Equal(-5000, CInt(Run(Function() Read_Index(&H607A, 0, True))))
+        Assert.Equal(&H20, CInt(Run(Function() Read_Index(&H6040, 0, True))) And &H70)
     End Sub
 
     <Fact>

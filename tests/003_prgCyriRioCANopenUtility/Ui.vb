@@ -61,6 +61,11 @@ Friend Module Ui
         Light.BeginInvoke(act)
     End Sub
 
+    ''' <summary>Types a key into a box, as the user's keyboard does.</summary>
+    Public Sub Press(box As Control, key As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {New KeyPressEventArgs(key)})
+    End Sub
+
     ''' <summary>Waits up to ms for a condition read on the UI thread.</summary>
     Public Function WaitFor(cond As Func(Of Boolean), Optional ms As Integer = 5000) As Boolean
         Dim sw = Stopwatch.StartNew
