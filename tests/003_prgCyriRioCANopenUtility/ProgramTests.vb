@@ -113,7 +113,7 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub LightPanelShowsTheNodeAndServesHaltAndOutputs()
+    Public Sub LightPanelShowsTheNodeAndServesSetpointHaltAndOutputs()
         Run(Sub()
                 Light.ComboBox1_BaudSelect.SelectedIndex = 0
                 Light.CheckBox2.Checked = True
@@ -124,12 +124,18 @@ Public Class ProgramTests
         Assert.Equal("00012345", Run(Function() Light.Label_SerialNumber.Text))
         Assert.Equal("STAND-IN", Run(Function() Light.Label_PartNumber.Text))
         Assert.Equal("V5.43", Run(Function() Light.Label_AppVersion.Text))
+        Assert.Equal("1.0", Run(Function() Light.Label_HardwareVersion.Text))
         Assert.Equal("0640h = Switch on disabled", Run(Function() Light.TextBox_StatusWord.Text))
-        Run(Sub() Light.Button_HaltVsMotion.PerformClick())
-        Assert.True(WaitFor(Function() Light.Button_HaltVsMotion.Tag = ""))
+        Run(Sub()
+                Light.TextBox_Set_Pos_Vel.Text = "7000"
+                Light.Button_Setpoint.PerformClick()
+                Light.Button_HaltVsMotion.PerformClick()
+            End Sub)
+        Assert.True(WaitFor(Function() Light.Button_HaltVsMotion.Tag = "" And Not glbEngageTgtPosition))
         Run(Sub() Main.CheckMonitorSdo.Checked = False)
         WaitFor(Function() Not glbBackgroundOn)
-        Assert.Equal(&H100, CInt(Run(Function() Read_Index(&H6040, 0, True))))
+        Assert.Equal(7000, CInt(Run(Function() Read_Index(&H607A, 0, True))))
+        Assert.Equal(&H100, CInt(Run(Function() Read_Index(&H6040, 0, True))) And &H100)
         Assert.Equal(&H20000, CInt(Run(Function() Read_Index(&H60FE, 1, False))))
     End Sub
 
