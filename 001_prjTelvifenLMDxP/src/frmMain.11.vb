@@ -243,6 +243,110 @@ Partial Public Class frmMain
         fraError.Visible = mnuFaultFrame.Checked
     End Sub
 
+    ''' <summary>
+    ''' Picks the S-record upgrade file and hands it to frmUpgrade, which takes the drive through
+    ''' its boot loader on this form's port.
+    ''' </summary>
+    Private Sub mnuUpgrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUpgrade.Click
+        ofdOpenUpgrade.Filter = "SEM Files(*.SEM)|*.SEM|mot Files(*.mot)|*.mot|All Files(*.*)|*.*"
+        If ofdOpenUpgrade.ShowDialog() = DialogResult.OK Then
+            strUpgd_File = ofdOpenUpgrade.FileName
+            frmUpgrade.ShowDialog(Me)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' There is no About form; the program's own product, version and copyright are shown.
+    ''' </summary>
+    Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click, tbcmdInfo.Click
+        With My.Application.Info
+            MsgBox(.ProductName & vbCrLf & "Version " & .Version.ToString & vbCrLf & .Copyright, MsgBoxStyle.Information, "About " & .Title)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Opens the manual at My.Settings.OnlineManual with the system's handler for it; where there
+    ''' is none (or no address is set) a message says so.
+    ''' </summary>
+    Private Sub mnuOnlineManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOnlineManual.Click, tbcmdHelp.Click
+        Try
+            Process.Start(My.Settings.OnlineManual)
+        Catch ex As Exception
+            MsgBox("The manual """ & My.Settings.OnlineManual & """ could not be opened:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Online Manual")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Writes each parameter as the screen shows it (the value Set would write) to an XML file, one
+    ''' element per mnemonic.
+    ''' </summary>
+    Private Sub mnuSaveSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveSettings.Click, tbcmdSave.Click
+        sfdSaveFile.Filter = "Parameter Files(*.xml)|*.xml"
+        If sfdSaveFile.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Try
+            Call New XElement("Parameters", From field In ParamFields() Select New XElement(field.Key, field.Value.Read())).Save(sfdSaveFile.FileName)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Save Settings")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Puts each value of a parameter file into its control; the controls' own handlers then turn
+    ''' the values that differ from the drive's Blue, and Set writes them. An empty element (a
+    ''' radio group with no choice) is skipped; a bad value stops the load with a message.
+    ''' </summary>
+    Private Sub mnuSettingsOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSettingsOpen.Click, tbcmdOpen.Click
+        ofdOpenApp.Filter = "Parameter Files(*.xml)|*.xml"
+        If ofdOpenApp.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Try
+            Dim fields = ParamFields()
+            For Each xParam As XElement In XElement.Load(ofdOpenApp.FileName).Elements
+                If xParam.Value <> "" Then fields(xParam.Name.LocalName).Put(xParam.Value)
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Open Settings")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' How each mnemonic of a parameter file is read from its control and put back, in the drive's
+    ''' own units: spinners and text boxes that hold the value, radio groups whose n-th button
+    ''' stands for n (as their handlers read them), and the fields shown through a table or bits.
+    ''' </summary>
+    Private Function ParamFields() As Dictionary(Of String, (Read As Func(Of String), Put As Action(Of String)))
+        Dim fields As New Dictionary(Of String, (Read As Func(Of String), Put As Action(Of String))) From {
+            {"MS", (Function() iMSELarray(nupdnMSEL.Value), Sub(v) nupdnMSEL.Value = MSELlookUPtbl(v))},
+            {"EL", (Function() iELarray(nupdnEL.Value), Sub(v) nupdnEL.Value = EncLookUPtble(v))},
+            {"BD", (Function() Strings.Left(strBDarray(nupdnBD.Value), 2), Sub(v) nupdnBD.Value = Array.FindIndex(strBDarray, Function(s) s <> "" And Strings.Left(s, 2) = v))},
+            {"MU", (Function() nupdnMU.Value & "," & If(chkMU.Checked, 1, 0), Sub(v)
+                                                                                 chkMU.Checked = v.EndsWith(",1")
+                                                                                 nupdnMU.Value = Val(v)
+                                                                             End Sub)},
+            {"AO", (Function() BuildAttnOut(), Sub(v) BuildAttnOut(CInt(v)))},
+            {"CI", (Function() If(chkCI1.Checked, 1, 0) + If(chkCI2.Checked, 2, 0), Sub(v)
+                                                                                       chkCI1.Checked = v And 1
+                                                                                       chkCI2.Checked = v And 2
+                                                                                   End Sub)},
+            {"IA", (Function() If(chkIA.Checked, 1, 0), Sub(v) chkIA.Checked = v And 1)}}
+        For Each spin In {("MM", nupdnApp), ("EM", nupdnEM), ("HT", nupdnHT), ("RC", nupdnRC), ("HC", nupdnHC), ("A", nupdnA), ("D", nupdnD),
+                          ("MT", nupdnMT), ("VI", nupdnVI), ("VM", nupdnVM), ("VF", nupdnVF), ("FE", nupdnFE), ("FM", nupdnFM), ("CM", nupdnCM),
+                          ("EA", nupdnEA), ("SD", nupdnSD), ("ID", nupdnID), ("DD", nupdnDD), ("SP", nupdnSP), ("WT", nupdnWT), ("AS", nupdnAS),
+                          ("CB", nupdnCB), ("LD", nupdnLD), ("LG", nupdnLG), ("LT", nupdnLT), ("MF", nupdnMF), ("TQ", nupdnTQ), ("SS", nupdnSS),
+                          ("AF", nupdnAF), ("AC", nupdnAC), ("AD", nupdnAD), ("AA", nupdnAA), ("FX", nupdnFX)}
+            fields.Add(spin.Item1, (Function() Format$(spin.Item2.Value), Sub(v) spin.Item2.Value = CDec(v)))
+        Next
+        For Each txt In {("DN", txtDN), ("C1", txtC1), ("C2", txtC2), ("SL", txtSL)}
+            fields.Add(txt.Item1, (Function() txt.Item2.Text, Sub(v) txt.Item2.Text = v))
+        Next
+        For Each group In {("CE", {radCntCdis, radCntCenb, radCntCaddy}), ("CK", {radCKoff, radCK1, radCK2}), ("DG", {radDGenb, radDGdis}),
+                           ("PY", {radPYdis, radPYenb}), ("QD", {radQDdis, radQDenb}), ("ES", {radES0, radES1, radES2, radES3}),
+                           ("DE", {radDEdis, radDEenb}), ("AM", {radAM0, radAM1, radAM2, radAM3})}
+            Dim rads() As RadioButton = group.Item2
+            fields.Add(group.Item1, (Function() If(rads.Any(Function(r) r.Checked), CStr(Array.FindIndex(rads, Function(r) r.Checked)), ""), Sub(v) rads(CInt(v)).Checked = True))
+        Next
+        Return fields
+    End Function
+
     Private Sub cmdSC1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSC1.Click
         Dim blnVerify As Boolean = True
         Dim myException As Exception

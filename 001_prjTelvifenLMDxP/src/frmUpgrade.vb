@@ -234,7 +234,7 @@ Public Class frmUpgrade
                 msDelay(150)
                 ReceiveData()
                 If strComm.Length > 1 Then
-                    If Mid(strComm, strComm.Length - 2, 2) = AckXon Then
+                    If Mid(strComm, strComm.Length - 2, 2) <> AckXon Then
                         bError = True
                         txtDebug.Text = "Failed to erase E26,33 - returning" & vbCrLf
                         txtDebug.Text = "Data:" & strComm & vbCrLf & txtDebug.Text
@@ -274,10 +274,12 @@ Public Class frmUpgrade
             lLinesDone = 0
             'send to alt terminal
             'serial port
-            strComm = frmMain.SerialPort1.ReadExisting()
+            ' Mono's ReadExisting waits out the read timeout and throws when nothing is buffered,
+            ' so each of these discarding reads runs only when bytes wait.
+            If frmMain.SerialPort1.BytesToRead > 0 Then strComm = frmMain.SerialPort1.ReadExisting()
             strComm = ""
             bTimedOut = False
-            Do While lLinesDone <= lTotalLines And Not bAbort And bTimedOut = False
+            Do While lLinesDone < lTotalLines And Not bAbort And bTimedOut = False
                 lLinesDone = lLinesDone + 1
                 strLine2 = strLine(lLinesDone)
                 ' For example, 50 of 200 lines gives 25.
@@ -337,13 +339,15 @@ Public Class frmUpgrade
                                     End If
                             End Select
                         Next
+                        ' Only the characters that came in after this pass's scan are scanned again.
+                        strComm = Mid(strComm, j)
                     Loop Until bTimedOut = True
                     If bTimedOut Then
                         bError = True
                         txtDebug.Text = "Timed out." & vbCrLf
                     End If
                 Else
-                    strLine2 = frmMain.SerialPort1.ReadExisting()
+                    If frmMain.SerialPort1.BytesToRead > 0 Then strLine2 = frmMain.SerialPort1.ReadExisting()
                     Exit Do
                 End If
             Loop
@@ -394,7 +398,7 @@ Public Class frmUpgrade
             'dump return
             ReceiveData()
             ' Discards whatever the drive sent while powering up.
-            strTempVer = frmMain.SerialPort1.ReadExisting()
+            If frmMain.SerialPort1.BytesToRead > 0 Then strTempVer = frmMain.SerialPort1.ReadExisting()
             msDelay(10)
 
             strComm = ""

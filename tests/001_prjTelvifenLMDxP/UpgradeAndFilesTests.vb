@@ -1,0 +1,181 @@
+Imports System.IO
+Imports System.IO.Ports
+Imports System.Reflection
+Imports System.Threading
+Imports Xunit
+
+''' <summary>
+''' Firmware upgrade through the stand-in drive's boot loader, parameter files, About and the
+''' manual. The program's port is /dev/ttyUSB20; the drive listens on /dev/ttyUSB21, or on
+''' /dev/ttyUSB23 behind a noisy cable that the test plays between 21 and 22.
+''' </summary>
+Public Class UpgradeAndFilesTests
+    Private Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+    ''' <summary>Header, the version record (1.003) and one data record.</summary>
+    Private Shared ReadOnly strRecords() As String = {"S00600004844521B", "S309FFFF7FC001000300B5", "S31500001000000102030405060708090A0B0C0D0E0F62"}
+
+    ''' <summary>What the dialog shows after the upgrade (see Upgrade), the power-cycle prompt last.</summary>
+    Private Const strDone As String = "Done|1.003|001.007|100001|Complete! Click 'Done' to return.|Power cycle needed.: Please cycle power to drive allowing supply to drain completely then click 'Ok'."
+
+    Public Sub New()
+        Ui.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Starts a stand-in drive on /dev/ttyUSB{n} (the caller ends it) and opens the program's port on
+    ''' /dev/ttyUSB20.
+    ''' </summary>
+    Private Shared Function ConnectDrive(n As Integer) As Process
+        PtyPair(20)
+        If n = 23 Then PtyPair(22)
+        ConnectDrive = Process.Start("mono", """" & Path.Combine(BinDir, "Drive.exe") & """ /dev/ttyUSB" & n)
+        Thread.Sleep(1500)
+        Run(Sub()
+                If Not Frm.cboPort.Items.Contains("/dev/ttyUSB20") Then Frm.cboPort.Items.Add("/dev/ttyUSB20")
+                Frm.cboPort.SelectedItem = "/dev/ttyUSB20"
+                Frm.SetCommSettings()
+            End Sub)
+    End Function
+
+    ''' <summary>
+    ''' Lets a step open a file dialog (without waiting, as the dialog is modal), then answers it as
+    ''' a user would: types the path and presses Open or Save. Returns the running step.
+    ''' </summary>
+    Private Shared Function WithFile(dlg As FileDialog, strPath As String, act As Action) As IAsyncResult
+        WithFile = Frm.BeginInvoke(act)
+        Dim t As DateTime = Now.AddSeconds(10)
+        While Not Run(Function() If(CType(GetType(FileDialog).GetField("form", NP).GetValue(dlg), Form)?.Visible, False)) And Now < t
+            Thread.Sleep(100)
+        End While
+        Run(Sub()
+                CType(GetType(FileDialog).GetField("fileNameComboBox", NP).GetValue(dlg), ComboBox).Text = strPath
+                CType(GetType(FileDialog).GetField("openSaveButton", NP).GetValue(dlg), Button).PerformClick()
+            End Sub)
+    End Function
+
+    ''' <summary>
+    ''' Picks the file through Help ▸ Upgrade, presses Upgrade and returns what the dialog shows:
+    ''' button, file version, drive version, serial number, the first line of its log, the messages.
+    ''' </summary>
+    Private Function Upgrade(strLines() As String) As String
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "upgrade" & Guid.NewGuid.ToString("N") & ".mot")
+        File.WriteAllLines(strFile, strLines)
+        WithFile(Frm.ofdOpenUpgrade, strFile, Sub() Frm.mnuUpgrade.PerformClick())
+        Dim upg As frmUpgrade = Nothing
+        Dim t As DateTime = Now.AddSeconds(10)
+        While upg Is Nothing And Now < t
+            Thread.Sleep(100)
+            upg = Run(Function() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault)
+        End While
+        Run(Sub() upg.btnUpgrade.PerformClick())
+        Upgrade = Run(Function() upg.btnUpgrade.Text & "|" & upg.txtNewVer.Text & "|" & upg.txtCurVer.Text & "|" & Left(upg.txtSN.Text, 6) & "|" & upg.txtDebug.Lines(0) & "|" & TakeMsgs())
+        File.Delete(strFile)
+    End Function
+
+    ''' <summary>
+    ''' A file without an S7/S8/S9 end line: every line is programmed, then Done hands the port back
+    ''' to the main form at the baud in the button's Tag.
+    ''' </summary>
+    <Fact>
+    Public Sub Upgrade_ThroughBootLoader_ReachesDoneWithVersions()
+        Dim drive As Process = ConnectDrive(21)
+        Try
+            Assert.Equal(strDone, Upgrade(strRecords))
+            Run(Sub() Application.OpenForms.OfType(Of frmUpgrade).First.btnUpgrade.PerformClick())
+            Assert.Equal("|True|/dev/ttyUSB20:9600", Run(Function() TakeMsgs() & "|" & Application.OpenForms.OfType(Of frmUpgrade).Count.Equals(0) & "|" & Frm.tsslblBaud.Text))
+        Finally
+            drive.Kill()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The cable spoils the data line once: the drive answers NAK, the line goes again and the
+    ''' upgrade runs on to the end line.
+    ''' </summary>
+    <Fact>
+    Public Sub Upgrade_NakedLineIsResent()
+        Dim drive As Process = ConnectDrive(23)
+        Dim cable() As SerialPort = {New SerialPort("/dev/ttyUSB21", 9600), New SerialPort("/dev/ttyUSB22", 9600)}
+        Array.ForEach(cable, Sub(p) p.Open())
+        Dim iSent As Integer = 0
+        Dim tProgram As New Thread(Sub()
+                                       Try
+                                           Dim bLine As New List(Of Byte)
+                                           Do
+                                               bLine.Add(CByte(cable(0).ReadByte()))
+                                               If bLine.Last = 13 Then
+                                                   If System.Text.Encoding.ASCII.GetString(bLine.ToArray).StartsWith(strRecords(2)) Then
+                                                       iSent += 1
+                                                       If iSent = 1 Then bLine(10) = AscW("F"c)
+                                                   End If
+                                                   cable(1).Write(bLine.ToArray, 0, bLine.Count)
+                                                   bLine.Clear()
+                                               End If
+                                           Loop
+                                       Catch ex As Exception
+                                       End Try
+                                   End Sub) With {.IsBackground = True}
+        Dim tDrive As New Thread(Sub()
+                                     Try
+                                         Do
+                                             cable(0).Write({CByte(cable(1).ReadByte())}, 0, 1)
+                                         Loop
+                                     Catch ex As Exception
+                                     End Try
+                                 End Sub) With {.IsBackground = True}
+        tProgram.Start()
+        tDrive.Start()
+        Try
+            Assert.Equal(strDone, Upgrade(strRecords.Concat({"S70500001000EA"}).ToArray))
+            Assert.Equal(2, iSent)
+        Finally
+            Run(Sub() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault?.btnCancel.PerformClick())
+            Array.ForEach(cable, Sub(p) p.Close())
+            drive.Kill()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Save writes the screen's values; after the fields are put back, Open brings the saved values
+    ''' back, marks the ones that differ from the drive's Blue, and saves to the same file again.
+    ''' </summary>
+    <Fact>
+    Public Sub SaveThenOpen_GivesSameValuesAndMarksChangedBlue()
+        Dim strFile() As String = {Path.GetTempFileName(), Path.GetTempFileName()}
+        Array.ForEach(strFile, Sub(f) File.Delete(f))
+        Dim radES() As RadioButton = Run(Function() {Frm.radES0, Frm.radES1, Frm.radES2, Frm.radES3})
+        Run(Sub()
+                Frm.nupdnRC.Value = iRC + 5
+                radES((iES + 1) Mod 4).Checked = True
+            End Sub)
+        Frm.EndInvoke(WithFile(Frm.sfdSaveFile, strFile(0), Sub() Frm.mnuSaveSettings.PerformClick()))
+        Run(Sub()
+                Frm.nupdnRC.Value = iRC
+                radES(iES).Checked = True
+            End Sub)
+        Assert.Equal("Black|Black", Run(Function() Frm.txtRC.ForeColor.Name & "|" & Frm.fraES.ForeColor.Name))
+        Frm.EndInvoke(WithFile(Frm.ofdOpenApp, strFile(0), Sub() Frm.tbcmdOpen.PerformClick()))
+        Assert.Equal((iRC + 5) & "|Blue|Blue|Black|True", Run(Function() Frm.txtRC.Text & "|" & Frm.txtRC.ForeColor.Name & "|" & Frm.fraES.ForeColor.Name & "|" & Frm.txtHT.ForeColor.Name & "|" & radES((iES + 1) Mod 4).Checked))
+        Frm.EndInvoke(WithFile(Frm.sfdSaveFile, strFile(1), Sub() Frm.tbcmdSave.PerformClick()))
+        Assert.Equal(CStr(iRC + 5), XElement.Load(strFile(0)).Element("RC").Value)
+        Assert.Equal(File.ReadAllText(strFile(0)), File.ReadAllText(strFile(1)))
+        Assert.Equal("", TakeMsgs())
+        Array.ForEach(strFile, Sub(f) File.Delete(f))
+    End Sub
+
+    <Fact>
+    Public Sub About_ShowsProductAndVersion()
+        Run(Sub() Frm.tbcmdInfo.PerformClick())
+        Assert.StartsWith("About prjTelvifenLMDxP: prjTelvifenLMDxP" & vbCrLf & "Version 1.0.0.0", TakeMsgs())
+    End Sub
+
+    ''' <summary>This machine has no handler for the manual's address, so a message says so.</summary>
+    <Fact>
+    Public Sub Manual_WithoutHandler_SaysSo()
+        Run(Sub()
+                Global.prjTelvifenLMDxP.My.MySettings.Default.OnlineManual = Path.Combine(Path.GetTempPath(), "manual.pdf")
+                Frm.tbcmdHelp.PerformClick()
+            End Sub)
+        Assert.StartsWith("Online Manual: The manual """ & Path.Combine(Path.GetTempPath(), "manual.pdf") & """ could not be opened:", TakeMsgs())
+    End Sub
+End Class
