@@ -252,6 +252,9 @@ Partial Public Class frmMain
         If ofdOpenUpgrade.ShowDialog() = DialogResult.OK Then
             strUpgd_File = ofdOpenUpgrade.FileName
             frmUpgrade.ShowDialog(Me)
+            ' The dialog closes itself and is disposed here: disposed inside its own ShowDialog, its
+            ' Disposed handler's wait keeps Mono's ShowDialog from returning.
+            frmUpgrade.Dispose()
         End If
     End Sub
 

@@ -137,7 +137,7 @@ Public Class frmUpgrade
         bDelayDone = False
         Application.DoEvents()
         Connect_Comm(False)
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cboTerminal_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTerminal.SelectedIndexChanged
@@ -184,7 +184,7 @@ Public Class frmUpgrade
                     Timer2.Dispose()
                     Timer3.Dispose()
                     Timer4.Dispose()
-                    Me.Dispose()
+                    Me.Close()
             End Select
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -192,7 +192,7 @@ Public Class frmUpgrade
             Timer2.Dispose()
             Timer3.Dispose()
             Timer4.Dispose()
-            Me.Dispose()
+            Me.Close()
         End Try
     End Sub
 
@@ -435,9 +435,10 @@ Public Class frmUpgrade
             ReceiveData()
             If strComm.Length >= 4 Then
                 If Mid(strComm, strComm.Length - 3, 2) = AckXon Then
-                    If strComm.Length > 5 Then
+                    If strComm.Length > 8 Then
                         txtSN.Text = ""
-                        txtSN.Text = Mid(strComm, 4 + 1, strComm.Length - 4 - 1)
+                        ' The number ends before the ACK, XON and two characters checked above.
+                        txtSN.Text = Mid(strComm, 4 + 1, strComm.Length - 4 - 4)
                     End If
                     btnUpgrade.Text = "Upgrade"
                     bTemp = True

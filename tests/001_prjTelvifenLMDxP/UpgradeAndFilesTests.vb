@@ -17,6 +17,9 @@ Public Class UpgradeAndFilesTests
     ''' <summary>What the dialog shows after the upgrade (see Upgrade), the power-cycle prompt last.</summary>
     Private Const strDone As String = "Done|1.003|001.007|100001|Complete! Click 'Done' to return.|Power cycle needed.: Please cycle power to drive allowing supply to drain completely then click 'Ok'."
 
+    ''' <summary>The running Help ▸ Upgrade step; it ends when the dialog has closed.</summary>
+    Private upgradeStep As IAsyncResult
+
     Public Sub New()
         Ui.Start()
     End Sub
@@ -60,7 +63,7 @@ Public Class UpgradeAndFilesTests
     Private Function Upgrade(strLines() As String) As String
         Dim strFile As String = Path.Combine(Path.GetTempPath(), "upgrade" & Guid.NewGuid.ToString("N") & ".mot")
         File.WriteAllLines(strFile, strLines)
-        WithFile(Frm.ofdOpenUpgrade, strFile, Sub() Frm.mnuUpgrade.PerformClick())
+        upgradeStep = WithFile(Frm.ofdOpenUpgrade, strFile, Sub() Frm.mnuUpgrade.PerformClick())
         Dim upg As frmUpgrade = Nothing
         Dim t As DateTime = Now.AddSeconds(10)
         While upg Is Nothing And Now < t
@@ -68,7 +71,7 @@ Public Class UpgradeAndFilesTests
             upg = Run(Function() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault)
         End While
         Run(Sub() upg.btnUpgrade.PerformClick())
-        Upgrade = Run(Function() upg.btnUpgrade.Text & "|" & upg.txtNewVer.Text & "|" & upg.txtCurVer.Text & "|" & Left(upg.txtSN.Text, 6) & "|" & upg.txtDebug.Lines(0) & "|" & TakeMsgs())
+        Upgrade = Run(Function() upg.btnUpgrade.Text & "|" & upg.txtNewVer.Text & "|" & upg.txtCurVer.Text & "|" & upg.txtSN.Text & "|" & upg.txtDebug.Lines(0) & "|" & TakeMsgs())
         File.Delete(strFile)
     End Function
 
@@ -82,7 +85,8 @@ Public Class UpgradeAndFilesTests
         Try
             Assert.Equal(strDone, Upgrade(strRecords))
             Run(Sub() Application.OpenForms.OfType(Of frmUpgrade).First.btnUpgrade.PerformClick())
-            Assert.Equal("|True|/dev/ttyUSB20:9600", Run(Function() TakeMsgs() & "|" & Application.OpenForms.OfType(Of frmUpgrade).Count.Equals(0) & "|" & Frm.tsslblBaud.Text))
+            Assert.True(upgradeStep.AsyncWaitHandle.WaitOne(5000))
+            Assert.Equal("|True|/dev/ttyUSB20:9600", Run(Function() TakeMsgs() & "|" & Frm.Enabled & "|" & Frm.tsslblBaud.Text))
         Finally
             drive.Kill()
         End Try
@@ -130,6 +134,7 @@ Public Class UpgradeAndFilesTests
             Assert.Equal(2, iSent)
         Finally
             Run(Sub() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault?.btnCancel.PerformClick())
+            upgradeStep?.AsyncWaitHandle.WaitOne(5000)
             Array.ForEach(cable, Sub(p) p.Close())
             drive.Kill()
         End Try
