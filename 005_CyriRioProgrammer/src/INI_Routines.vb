@@ -118,8 +118,8 @@ Module INI_Routines
             .SymItalic = GetIniBol(strSecName, "SymItalic", 0)                    '  ECITOR SYMBOL ITALIC
             .BrkFGnd = System.Drawing.Color.FromArgb(255, System.Drawing.Color.FromArgb(GetIniInt(strSecName, "BrkFGnd", vbWhite)))   '   EDITOR BREAKPOINT TEXT COLOR
             .BrkBGnd = System.Drawing.Color.FromArgb(255, System.Drawing.Color.FromArgb(GetIniInt(strSecName, "BrkBGnd", &H800000)))     '   EDITOR BREAKPOINT BACKGROUND COLOR
-            .BrkNFGnd = System.Drawing.Color.FromArgb(255, System.Drawing.Color.FromArgb(GetIniInt(strSecName, "BrkFGnd", &H800000)))   '   EDITOR NDREAKPOINT TEXT COLOR
-            .BrkNBGnd = System.Drawing.Color.FromArgb(255, System.Drawing.Color.FromArgb(GetIniInt(strSecName, "BrkBGnd", vbWhite)))     '   EDITOR NBREAKPOINT BACKGROUND COLOR
+            .BrkNFGnd = System.Drawing.Color.FromArgb(255, System.Drawing.Color.FromArgb(GetIniInt(strSecName, "BrkNFGnd", &H800000)))   '   EDITOR NDREAKPOINT TEXT COLOR
+            .BrkNBGnd = System.Drawing.Color.FromArgb(255, System.Drawing.Color.FromArgb(GetIniInt(strSecName, "BrkNBGnd", vbWhite)))     '   EDITOR NBREAKPOINT BACKGROUND COLOR
             .ExPtFGnd = System.Drawing.Color.FromArgb(255, System.Drawing.Color.FromArgb(GetIniInt(strSecName, "ExPtFGnd", vbCyan)))    '   EDITOR EXECUTIONPOINT TEXT COLOR
             .ExPtBGnd = System.Drawing.Color.FromArgb(255, System.Drawing.Color.FromArgb(GetIniInt(strSecName, "ExPtBGnd", &H80)))     '   EDITOR EXECUTIONPOINT BACKGROUND COLOR
         End With
@@ -353,8 +353,8 @@ Module INI_Routines
         ' reader's 0 To DocCt loop always takes section 0 as well.
         a = WriteIniString(strSecName, "DocCt", Format$(iGet_Ct(1), ""))                      '   NUMBER OF PROGRAM WINDOWS
         a = WriteIniString(strSecName, "CommCt", Format$(iGet_Ct(2), ""))                 '   NUMBER OF TERMINAL WINDOWS
-        a = WriteIniString(strSecName, "ShowBaudChange", Format$(bShowBaudChange, CStr(0)))         '   ENABLE/DISABLE SHOW BAUD RATE CHANGE DIALOG ON SU
-        a = WriteIniString(strSecName, "SUWarning", Format$(bSU_Warning, CStr(0)))                  '   ENABLE/DISABLE SHOW SOFTWARE UPDATE WARNING
+        a = WriteIniString(strSecName, "ShowBaudChange", CInt(bShowBaudChange).ToString)         '   ENABLE/DISABLE SHOW BAUD RATE CHANGE DIALOG ON SU
+        a = WriteIniString(strSecName, "SUWarning", CInt(bSU_Warning).ToString)                  '   ENABLE/DISABLE SHOW SOFTWARE UPDATE WARNING
 
         '   DOCUMENT WINDOW
 
@@ -363,8 +363,8 @@ Module INI_Routines
             a = WriteIniString(strSecName, "Font", .Font.Font)                   '   EDITOR FONT
             a = WriteIniString(strSecName, "Size", Format$(.Font.Size, ""))
             a = WriteIniString(strSecName, "Tab", Format$(.TabSize, ""))   '   EDITOR TAB SIZE
-            a = WriteIniString(strSecName, "TabEn", Format$(.TabEn, CStr(0)))   '   EDITOR TAB ENABLE
-            a = WriteIniString(strSecName, "AIndent", Format$(.AIndnt, CStr(0)))   '   EDITOR AUTOMATIC INDENT
+            a = WriteIniString(strSecName, "TabEn", CInt(.TabEn).ToString)   '   EDITOR TAB ENABLE
+            a = WriteIniString(strSecName, "AIndent", CInt(.AIndnt).ToString)   '   EDITOR AUTOMATIC INDENT
             ' ToArgb includes the alpha byte, so opaque white is saved as -1. The reader discards
             ' the alpha again.
             a = WriteIniString(strSecName, "ForeColor", CStr(.ForeColor.ToArgb))                         '   EDITOR TEXT COLOR
@@ -418,6 +418,8 @@ Module INI_Routines
             a = WriteIniString(strSecName, "SymItalic", CInt(.SymItalic).ToString)       ' EDITOR SYMBOL TEXT ITALIC
             a = WriteIniString(strSecName, "BrkFGnd", CStr(.BrkFGnd.ToArgb))                   ' EDITOR BREAKPOINT TEXT COLOR
             a = WriteIniString(strSecName, "BrkBGnd", CStr(.BrkBGnd.ToArgb))              ' EDITOR BREAKPOINT BACKGROUND COLOR
+            a = WriteIniString(strSecName, "BrkNFGnd", CStr(.BrkNFGnd.ToArgb))                 ' EDITOR NBREAKPOINT TEXT COLOR
+            a = WriteIniString(strSecName, "BrkNBGnd", CStr(.BrkNBGnd.ToArgb))            ' EDITOR NBREAKPOINT BACKGROUND COLOR
             a = WriteIniString(strSecName, "ExPtFGnd", CStr(.ExPtFGnd.ToArgb))                  '   EDITOR EXECUTIONPOINT TEXT COLOR
             a = WriteIniString(strSecName, "ExPtBGnd", CStr(.ExPtBGnd.ToArgb))             '   EDITOR EXECUTIONPOINT BACKGROUND COLOR
         End With
@@ -446,6 +448,8 @@ Module INI_Routines
 
         b = -1                                                          '   COMM WINDOW
         For c = 0 To UBound(ANSI_Win)
+            ' Numbered as the section headers above, which skip closed windows (State < 0).
+            If c > 0 And ANSI_Win(c).Window.State < 0 Then Continue For
             b = b + 1
             strSecName = "Comm_" & Format$(b)
             a = WriteIniString(strSecName, "State", ANSI_Win(c).Window.State.ToString)      '   ANSI COMM WINDOW STATE

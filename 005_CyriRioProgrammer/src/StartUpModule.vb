@@ -999,9 +999,9 @@ Module StartUpModule
                         Backup_File(strFileName)
                         CTLe(iDocPtr).rtbEditor.SaveFile(strFileName, RichTextBoxStreamType.PlainText)
                     Else
-                        'Display save file dialog.
+                        'Display save file dialog. It stores the chosen name in the active document.
                         If drGet_File(1, 5, strFileName) = DialogResult.Yes Then
-                            CTLe(iDocPtr).rtbEditor.SaveFile(strFileName, RichTextBoxStreamType.PlainText)
+                            CTLe(iDocPtr).rtbEditor.SaveFile(Doc_Win(iActiveDoc).Name, RichTextBoxStreamType.PlainText)
                         End If
                     End If
             End Select
@@ -1133,7 +1133,7 @@ Module StartUpModule
         ' MOTION_VAR is a structure, so these assignments copy values; changing a Current setting
         ' leaves the Global one unchanged.
         CurrentAccel = GlobalAccel
-        CurrentDecel = GlobalAccel
+        CurrentDecel = GlobalDecel
         CurrentHC = GlobalHC
         CurrentRC = GlobalRC
         CurrentMsel = GlobalMsel
@@ -1142,7 +1142,7 @@ Module StartUpModule
     End Sub
     ''' <summary>
     ''' Only ILOWCOST loads tables. For any other iPgm the result is False and IRWVars, IECs and
-    ''' ITYPs stay as they are. Each table file is optional and is skipped if absent.
+    ''' ITYPs stay as they are. A missing or empty table file makes the result True.
     ''' </summary>
     Friend Function bSet_EditorSettings(ByVal iPgm As Integer) As Boolean
         On Error GoTo L0
@@ -1156,18 +1156,24 @@ Module StartUpModule
                     If iRet = 0 Then
                         bSet_EditorSettings = True
                     End If
+                Else
+                    bSet_EditorSettings = True
                 End If
                 If My.Computer.FileSystem.FileExists(Path.Combine(strApp_Dir, "ILOWCOST_ECs.txt")) Then
                     iRet = iLoad_ECs(Path.Combine(strApp_Dir, "ILOWCOST_ECs.txt"), IECs)
                     If iRet = 0 Then
                         bSet_EditorSettings = True
                     End If
+                Else
+                    bSet_EditorSettings = True
                 End If
                 If My.Computer.FileSystem.FileExists(Path.Combine(strApp_Dir, "ILOWCOST_IOTYPs.txt")) Then
                     iRet = iLoad_TYPs(Path.Combine(strApp_Dir, "ILOWCOST_IOTYPs.txt"), ITYPs)
                     If iRet = 0 Then
                         bSet_EditorSettings = True
                     End If
+                Else
+                    bSet_EditorSettings = True
                 End If
         End Select
         On Error GoTo 0
@@ -1526,9 +1532,9 @@ L0:
                                             yrtf.SetSelectionItalic(CTLe(iActiveDoc).DOCView.KWdItalic)
                                         Case TBLTYPE.PGM_LBL
                                             VAR.UV_Name = .Field
-                                            ' The label's value is the zero-based editor line of
-                                            ' the caret.
-                                            VAR.UV_Value = yrtf.GetLineFromCharIndex(yrtf.SelectionStart)
+                                            ' The label's value is the 1-based editor line of
+                                            ' the caret, as UpdateProgUV and Highlight_Line count.
+                                            VAR.UV_Value = yrtf.GetLineFromCharIndex(yrtf.SelectionStart) + 1
                                             yrtf.SelectionColor = CTLe(iActiveDoc).DOCView.VarFGnd
                                             yrtf.SelectionBackColor = CTLe(iActiveDoc).DOCView.VarBGnd
                                             yrtf.SetSelectionBold(CTLe(iActiveDoc).DOCView.VarBold)
@@ -1539,8 +1545,8 @@ L0:
                                                     VAR.UV_Name = .Field
                                                     If bGlobalEdited Then
                                                         ' A new label not found in any table records the
-                                                        ' current zero-based line as its address.
-                                                        VAR.UV_Value = yrtf.GetLineFromCharIndex(yrtf.SelectionStart)
+                                                        ' current 1-based line as its address.
+                                                        VAR.UV_Value = yrtf.GetLineFromCharIndex(yrtf.SelectionStart) + 1
                                                     End If
                                                 End If
                                             End If
@@ -1590,7 +1596,8 @@ L0:
                 If bGlobalEdited Or bLocalEdited Then VAR.UV_Comment = strCom
                 strCom = ""
             End If
-            ' Only a label definition adds to ProgUV, after which the label list is refilled.
+            ' A label definition adds to ProgUV, after which the label list is refilled; a "va"
+            ' line with a new name adds it to the user variables.
             If bLocalEdited Or bGlobalEdited Then
                 If bGlobalEdited Then
                     AddPgmLbl(VAR.UV_Name, VAR.UV_Value, VAR.UV_Comment)
@@ -1606,6 +1613,8 @@ L0:
                             bShow_SU_Warning = True
                         End If
                     End If
+                ElseIf VAR.UV_Name <> "" Then
+                    AddUsrVar(VAR.UV_Name, VAR.UV_Value, VAR.UV_Comment)
                 End If
             End If
         End If
@@ -2003,7 +2012,7 @@ L0:
         If Not IsNothing(IRWV) Then
             With cboVar.Items
                 .Clear()
-                For i = 1 To UBound(IRWV, 1) - 1
+                For i = 1 To UBound(IRWV, 1)
                     ' Skips entries whose IVF is "i", whose RDWR is "r", or whose PI is "i".
                     If Not IRWV(i).IVF = "i" And Not IRWV(i).RDWR = "r" And Not IRWV(i).PI = "i" Then
                         .Add(IRWV(i).CODE)
@@ -2024,7 +2033,7 @@ L0:
         If Not IsNothing(IRWV) Then
             With cboVar.Items
                 .Clear()
-                For i = 1 To UBound(IRWV, 1) - 1
+                For i = 1 To UBound(IRWV, 1)
                     ' Skips entries whose IVF is "i", whose RDWR is "w", or whose PI is "i".
                     ' FillWVars uses "r" in place of "w".
                     If Not IRWV(i).IVF = "i" And Not IRWV(i).RDWR = "w" And Not IRWV(i).PI = "i" Then
@@ -2045,7 +2054,7 @@ L0:
         If Not IsNothing(IRWV) Then
             With tscboVar.Items
                 .Clear()
-                For i = 1 To UBound(IRWV, 1) - 1
+                For i = 1 To UBound(IRWV, 1)
                     If Not IRWV(i).IVF = "i" And Not IRWV(i).RDWR = "w" And Not IRWV(i).PI = "i" Then
                         .Add(IRWV(i).CODE)
                     End If

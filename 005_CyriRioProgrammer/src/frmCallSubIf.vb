@@ -48,12 +48,12 @@ Public Class frmCallSubIf
         End If
     End Sub
 
-    Private Sub cboDestinationLbl_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDestinationLbl_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDestinationLbl.LostFocus
         With cboDestinationLbl
             .Text = .Text.ToUpper
         End With
     End Sub
-    Private Sub cboDestinationLbl_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDestinationLbl_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDestinationLbl.TextChanged
         Dim strLabel As String
         Dim LblReturn As FNDLBL
 

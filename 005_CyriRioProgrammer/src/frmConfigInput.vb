@@ -69,7 +69,7 @@ Public Class frmConfigInput
 
     Private Sub cboType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboType.SelectedIndexChanged
         Dim iType As Integer = cboType.SelectedIndex
-        If cboInput.SelectedIndex < 4 Then
+        If iLine < 5 Then
             Select Case iType
                 ' List positions 0-8 equal the type code; later positions skip codes, e.g. RESET
                 ' at 9 gives type 11 and position 11 gives 14.
@@ -124,12 +124,8 @@ Public Class frmConfigInput
     End Sub
 
     Private Sub cboInput_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboInput.SelectedIndexChanged
-        Dim iOffset As Integer = 0
-        'Determine real Input 
-        If Doc_Win(iActiveDoc).LMD_Device = 0 Or _
-           Doc_Win(iActiveDoc).LMD_Device = 3 Then iOffset = 1
-        iLine = cboInput.SelectedIndex + 1 + iOffset  'Create a ID for the IO_Port records
-        If cboInput.SelectedIndex = 4 Then iLine = 6  'Assure that Enc Index is always last
+        ' The line comes from the item's name, as devices 0 and 3 list no I1; Enc Index is line 6.
+        iLine = If(cboInput.Text = "Enc Idx", 6, CInt(Mid(cboInput.Text, 2)))
         iValid = iValid Or 4    'the Input is valid
         cboInput.ForeColor = Color.Black
 
@@ -137,16 +133,16 @@ Public Class frmConfigInput
         ' and selection.
         FillType(iLine) 'fill cboType depending upon line selection
 
-        Select Case cboInput.SelectedIndex   'the line to modify; get the present info for this line
-            Case 0  'I1
+        Select Case iLine   'the line to modify; get the present info for this line
+            Case 1  'I1
                 LocalIO = GlobalI1
-            Case 1  'I2
+            Case 2  'I2
                 LocalIO = GlobalI2
-            Case 2  'I3
+            Case 3  'I3
                 LocalIO = GlobalI3
-            Case 3  'I4
+            Case 4  'I4
                 LocalIO = GlobalI4
-            Case 4  'Encoder Index
+            Case 6  'Encoder Index
                 LocalIO = GlobalEI
         End Select
 

@@ -75,12 +75,12 @@ Public Class frmConfigOutput
             Case 5 To 7
                 LocalIO.IO_Type = iType + 18
             Case 8
-                Select Case cboOutput.SelectedIndex
-                    Case 0
-                        LocalIO.IO_Type = iType + 18
+                Select Case iLine
                     Case 1
-                        LocalIO.IO_Type = iType + 19
+                        LocalIO.IO_Type = iType + 18
                     Case 2
+                        LocalIO.IO_Type = iType + 19
+                    Case 3
                         LocalIO.IO_Type = iType + 20
                 End Select
             Case 9
@@ -120,17 +120,18 @@ Public Class frmConfigOutput
     End Sub
 
     Private Sub cboOutput_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOutput.SelectedIndexChanged
-        iLine = cboOutput.SelectedIndex + 1
+        ' The line comes from the item's name, as devices 0 and 3 list only O3.
+        iLine = CInt(Mid(cboOutput.Text, 2))
         cboOutput.ForeColor = Color.Black
         ' The type list must be rebuilt before its index is restored, since its entries depend on
         ' the line.
         FillType(iLine)
-        Select Case cboOutput.SelectedIndex
-            Case 0
-                LocalIO = GlobalO1
+        Select Case iLine
             Case 1
-                LocalIO = GlobalO2
+                LocalIO = GlobalO1
             Case 2
+                LocalIO = GlobalO2
+            Case 3
                 LocalIO = GlobalO3
         End Select
 

@@ -500,6 +500,7 @@ Partial Public Class frmCyriRioProgrammer
             If bNewTab Then 'Add New document
 
                 iDoc_Ct += 1
+                iDoc_Num = iDoc_Ct
                 ReDim Preserve bGlobal(iDoc_Ct)
                 ReDim Preserve bPgmming(iDoc_Ct)
                 AddNewDocTab(iDoc_Ct, strNewFileName, True)
@@ -526,8 +527,8 @@ Partial Public Class frmCyriRioProgrammer
             FillWatchWindow()
             SelectButtons()
 
-            bGlobal(iDoc_Ct) = True
-            bPgmming(iDoc_Ct) = False
+            bGlobal(iActiveDoc) = True
+            bPgmming(iActiveDoc) = False
             btnStartPgmming.Text = "Start Programming"
 
 

@@ -85,7 +85,8 @@ Partial Public Class frmCyriRioProgrammer
             ' TabType is 1-based but TabPages is 0-based, so tab 3 is TabPages index 2.
             tbEditor_Terminal.TabPages.RemoveAt(iTab - 1)
         End If
-        Configure_Main_Menu(iSelectedTab)
+        iSelectedTab = tbEditor_Terminal.SelectedIndex + 1
+        Configure_Main_Menu(TabType(iSelectedTab).Type)
     End Sub
 
     Private Sub Load_Settings()                                                 ' Open Setup File (Load default values if no file found)
@@ -190,12 +191,8 @@ Partial Public Class frmCyriRioProgrammer
                 .PasteClipboard()
             End With
         Else                                                                                    ' in Terminal
-            With CTLt(iActiveCom).vellenoComm
-                If .SelLength > 0 Then
-                    Clipboard.Clear()
-                    Clipboard.SetText(strParseCopy(.SelText), TextDataFormat.Text)
-                End If
-            End With
+            ' The clipboard's text goes to the device.
+            If Clipboard.ContainsText Then CTLt(iActiveCom).Send_To_Comm(Clipboard.GetText, True)
         End If
     End Sub
 
@@ -451,6 +448,52 @@ Partial Public Class frmCyriRioProgrammer
         Me.Enabled = True
     End Sub
 
+    ''' <summary>
+    ''' Upload and Download run frmUpDnLoad between the device and the active program when a program
+    ''' tab is selected, otherwise with a file chosen here.
+    ''' </summary>
+    Private Sub mnuUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuUpload.Click, mnuDownload.Click
+        bUpLd = (sender Is mnuUpload)
+        strFrom = ""
+        strTo = ""
+        If TabType(iSelectedTab).Type = TabID.eDocument Then
+            If bUpLd Then strTo = Doc_Win(iActiveDoc).Name Else strFrom = Doc_Win(iActiveDoc).Name
+        ElseIf drGet_File(If(bUpLd, SAVE_FILE, OPEN_FILE), UPDNFILE, strSrcDestFile) <> Windows.Forms.DialogResult.Yes Then
+            Exit Sub
+        End If
+        frmUpDnLoad.ShowDialog(Me)
+        Me.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Capture writes what the terminals receive to a file chosen here, until Stop Capture; Pause
+    ''' Capture holds and resumes it.
+    ''' </summary>
+    Private Sub mnuCapture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCapture.Click
+        If drGet_File(SAVE_FILE, CAPTUREFILE, strCAPT_FileName) = Windows.Forms.DialogResult.Yes Then
+            If iCapt_FileNum > 0 Then FileClose(iCapt_FileNum)
+            iCapt_FileNum = FreeFile()
+            FileOpen(iCapt_FileNum, strCAPT_FileName, OpenMode.Output)
+            bCapture_OK = True
+            mnuPauseCapture.Checked = False
+            mnuPauseCapture.Visible = True
+            mnuStopCapture.Visible = True
+        End If
+    End Sub
+
+    Private Sub mnuPauseCapture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPauseCapture.Click
+        bCapture_OK = Not bCapture_OK
+        mnuPauseCapture.Checked = Not bCapture_OK
+    End Sub
+
+    Private Sub mnuStopCapture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStopCapture.Click
+        bCapture_OK = False
+        FileClose(iCapt_FileNum)
+        iCapt_FileNum = 0
+        mnuPauseCapture.Visible = False
+        mnuStopCapture.Visible = False
+    End Sub
+
     Private Sub mnuFile_DropDownItemClicked(ByVal sender As Object, _
                                 ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) _
                                 Handles mnuFile.DropDownItemClicked
@@ -531,5 +574,335 @@ Partial Public Class frmCyriRioProgrammer
         Next
         tssPrevFiles.Visible = (mnuFile.DropDownItems.Count > iFirst)
     End Sub
+
+    ''' <summary>
+    ''' The Edit menu items that the editor's own menu holds too act on the active program through
+    ''' the editor's routine, which tells them apart by Name.
+    ''' </summary>
+    Private Sub mnuEditItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles undo.Click, redo.Click, delete.Click, selall.Click, find.Click, findnext.Click, replace.Click
+        CTLe(iActiveDoc).mnuEdit_ItemClicked(sender, New ToolStripItemClickedEventArgs(CType(sender, ToolStripItem)))
+    End Sub
+
+    Private Sub tsmEditor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmEditor.Click
+        CTLe(iActiveDoc).Get_Set_Editor_Settings()
+    End Sub
+
+    Private Sub tsmTerminal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmTerminal.Click
+        CTLt(iActiveCom).Get_Set_Terminal_Settings(sender)
+    End Sub
+
+    Private Sub saveprefs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles saveprefs.Click
+        WriteSetupInfo()
+    End Sub
+
+    Private Sub saveprefsas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles saveprefsas.Click
+        CTLe(iActiveDoc).savesettingsas_Click(sender, e)
+    End Sub
+
+    Private Sub mnuLoadPrefs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuLoadPrefs.Click
+        If drGet_File(2, 3, strINI_FileName) = DialogResult.Yes Then
+            strINI_FileName = strPref_FileName
+            GetSetupInfo()
+        End If
+    End Sub
+
+    Private Sub closetab_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles closetab.Click
+        Close_Tab(tbEditor_Terminal.SelectedIndex + 1)
+        tbEditor_Terminal_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Add Watch (watch list menu and toolbar) asks for the name with frmAddWatch.
+    ''' </summary>
+    Private Sub addwatch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles addwatch.Click, tsbtnAddWatch.Click
+        If frmAddWatch.ShowDialog(Me) = DialogResult.OK Then CTLe(iActiveDoc).AddToWatchList(strNewWatch.Trim)
+        Me.Enabled = True
+    End Sub
+
+    Private Sub delwatch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles delwatch.Click
+        If lvWatchList.SelectedIndices.Count > 0 Then
+            With Doc_Win(iActiveDoc)
+                For i As Integer = lvWatchList.SelectedIndices(0) + 1 To .WatchCt - 1
+                    .WatchList(i) = .WatchList(i + 1)
+                Next
+                .WatchCt -= 1
+                ReDim Preserve .WatchList(.WatchCt)
+            End With
+            FillWatchWindow()
+        End If
+    End Sub
+
+    Private Sub pccopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pccopy.Click
+        txtPrintConsole.Copy()
+    End Sub
+
+    Private Sub pcselall_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pcselall.Click
+        txtPrintConsole.SelectAll()
+    End Sub
+
+    Private Sub pcclear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pcclear.Click
+        txtPrintConsole.Clear()
+    End Sub
+
+    Private Sub tsbtnBP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnBP.Click
+        CTLe(iActiveDoc).ToggleBrkPt()
+    End Sub
+
+    ''' <summary>
+    ''' A watch renamed in the list watches the variable of the new name, if there is one.
+    ''' </summary>
+    Private Sub lvWatchList_AfterLabelEdit(ByVal sender As Object, ByVal e As LabelEditEventArgs) Handles lvWatchList.AfterLabelEdit
+        If IsNothing(e.Label) Then Exit Sub
+        wWatchEdit = Doc_Win(iActiveDoc).WatchList(e.Item + 1)
+        wWatchEdit.Name = e.Label.Trim
+        wWatchEdit.Value = CTLe(iActiveDoc).strReadSet_Var(True, wWatchEdit.Name, "", False)
+        e.CancelEdit = True
+        If wWatchEdit.Value <> "Error" Then
+            Doc_Win(iActiveDoc).WatchList(e.Item + 1) = wWatchEdit
+            FillWatchWindow()
+        End If
+    End Sub
+
+#Region "Simulator"
+    ''' <summary>
+    ''' SIM shows the program results and lets the active program run or step; turning it off
+    ''' stops the program. While it is on, MotionTmr samples the position and velocity.
+    ''' </summary>
+    Private Sub tsbtnSimulator_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnSimulator.Click
+        tsbtnStop_Click(sender, e)
+        MotTmrCtr = 0
+        fCurTime = 0
+        Chart1.Series(0).Points.Clear()
+        MotionTmr.Enabled = tsbtnSimulator.Checked
+        Init_Result_Window(tsbtnSimulator.Checked)
+    End Sub
+
+    ''' <summary>
+    ''' A stopped program starts at the selected program label (or the first line), which is
+    ''' highlighted as the next line to carry out, with an empty return stack.
+    ''' </summary>
+    Private Sub StartProgram()
+        With CTLe(iActiveDoc)
+            If .bPgmStopped Then
+                .bPgmStopped = False
+                iPushPopStack(False, True)
+                bMSecDone = True
+                SelectProgram()
+            End If
+        End With
+        tsbtnStop.Enabled = True
+    End Sub
+
+    Private Sub tsbtnRun_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnRun.Click
+        StartProgram()
+        With CTLe(iActiveDoc)
+            .bPgmRunning = True
+            .bPgmPaused = False
+        End With
+        tsbtnRun.Enabled = False
+        tsbtnStepInto.Enabled = False
+        tsbtnPause.Enabled = True
+        RunPgmTmr.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Pause (or a breakpoint) holds the program on its highlighted line; Run or Step goes on
+    ''' from there.
+    ''' </summary>
+    Private Sub tsbtnPause_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnPause.Click
+        RunPgmTmr.Stop()
+        With CTLe(iActiveDoc)
+            .bPgmRunning = False
+            .bPgmStepping = True
+            .bPgmPaused = True
+        End With
+        tsbtnRun.Enabled = True
+        tsbtnStepInto.Enabled = True
+        tsbtnPause.Enabled = False
+    End Sub
+
+    Private Sub tsbtnStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnStop.Click
+        RunPgmTmr.Stop()
+        MSecTmr.Stop()
+        bInputPending = False
+        With CTLe(iActiveDoc)
+            If .iHighlightedLine > 0 Then .Highlight_Line(.iHighlightedLine, False)
+            .bPgmRunning = False
+            .bPgmStepping = False
+            .bPgmPaused = False
+            .bPgmStopped = True
+            .iPgmCurLine = 0
+        End With
+        tsbtnRun.Enabled = tsbtnSimulator.Checked
+        tsbtnStepInto.Enabled = tsbtnSimulator.Checked
+        tsbtnPause.Enabled = False
+        tsbtnStop.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' The first step highlights the starting line; each further step carries it out.
+    ''' </summary>
+    Private Sub tsbtnStepInto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnStepInto.Click
+        If CTLe(iActiveDoc).bPgmStopped Then
+            StartProgram()
+        Else
+            RunLine()
+        End If
+        CTLe(iActiveDoc).bPgmStepping = Not CTLe(iActiveDoc).bPgmStopped
+    End Sub
+
+    ''' <summary>
+    ''' Carries out one line at each tick, and pauses when the next line holds an active
+    ''' breakpoint.
+    ''' </summary>
+    Private Sub RunPgmTmr_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RunPgmTmr.Tick
+        RunLine()
+        With CTLe(iActiveDoc)
+            If .bPgmStopped Or IsNothing(.BP) Then Exit Sub
+            If .iPgmCurLine <= UBound(.BP) + 1 AndAlso .BP(.iPgmCurLine - 1).State = BPSTATE.BP_ACTIVE Then tsbtnPause_Click(sender, e)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Carries out the highlighted line as far as the evaluator (rsltGetValue) and the return
+    ''' stack go: BR and CL go to a program label when their condition after the comma holds (CL
+    ''' pushes the line), RT returns, E ends, IV waits for a number typed into the print console,
+    ''' H n waits n msec, and "[VA] name = expression" sets a variable. Any other line (motion,
+    ''' I/O set-up, print, trips) is passed over. The next line is then highlighted. Nothing runs
+    ''' while an input or a hold is pending.
+    ''' </summary>
+    Private Sub RunLine()
+        Dim strLine As String
+        Dim strName As String
+        Dim iPtr As Integer = 1
+        Dim iComma As Integer
+        Dim FT As FIELD
+        Dim GV As GETVAL
+        If bInputPending Or Not bMSecDone Then Exit Sub
+        With CTLe(iActiveDoc)
+            strLine = strGetHighlightedline(.iPgmCurLine)
+            Do
+                FT = ftFindNextField(strLine, iPtr)
+                iPtr += FT.Len
+            Loop While FT.Type = FieldType.WSPC Or (FT.Field.ToLower = "va" And FT.Type = FieldType.VAR)
+            strName = FT.Field
+            Select Case strName.ToLower
+                Case "br", "cl"
+                    iComma = InStr(iPtr, strLine, ",")
+                    If iComma = 0 OrElse rsltGetValue(strLine, iComma + 1).Value <> 0 Then
+                        If iComma > 0 Then strLine = Mid(strLine, 1, iComma - 1)
+                        GV = rsltGetValue(strLine, iPtr)
+                        If GV.Value > 0 Then
+                            If strName.ToLower = "cl" Then iPushPopStack(True)
+                            .iPgmCurLine = CInt(GV.Value) - 1
+                        End If
+                    End If
+                Case "rt"
+                    .iPgmCurLine = iPushPopStack(False)
+                Case "e"
+                    tsbtnStop_Click(Nothing, Nothing)
+                    Exit Sub
+                Case "iv"
+                    strInputVar = ftFindNextField(strLine, iPtr + 1).Field
+                    strInputResponse = ""
+                    .strReadSet_Var(False, "if", "1", True)
+                    bInputPending = True
+                    txtPrintConsole.Focus()
+                Case "h"
+                    GV = rsltGetValue(strLine, iPtr)
+                    If GV.Value > 0 Then
+                        bMSecDone = False
+                        MSecTmr.Interval = CInt(GV.Value)
+                        MSecTmr.Start()
+                    End If
+                Case Else
+                    If FT.Type = FieldType.VAR And .mcRead_MCodeVar(strName).IVF <> "i" Then
+                        GV = rsltGetValue(strLine, iPtr)
+                        If GV.RightSide Then .strReadSet_Var(False, strName, GV.Value.ToString, True)
+                    End If
+            End Select
+        End With
+        HighlightNextLine()
+        If CTLe(iActiveDoc).iPgmCurLine = 0 Then tsbtnStop_Click(Nothing, Nothing)
+        Refresh_Sim_Values()
+    End Sub
+
+    ''' <summary>
+    ''' Shows what the program set: the watch values, the position, the velocity and the outputs.
+    ''' </summary>
+    Private Sub Refresh_Sim_Values()
+        With Doc_Win(iActiveDoc)
+            For i As Integer = 1 To .WatchCt
+                .WatchList(i).Value = CTLe(iActiveDoc).strReadSet_Var(True, .WatchList(i).Name, "", False)
+            Next
+        End With
+        FillWatchWindow()
+        txtPosition.Text = CTLe(iActiveDoc).strReadSet_Var(True, "P", "", False)
+        txtVelocity.Text = CTLe(iActiveDoc).strReadSet_Var(True, "V", "", False)
+        For Each ckb As CheckBox In New CheckBox() {ckbO1, ckbO2, ckbO3}
+            ckb.Checked = (CTLe(iActiveDoc).strReadSet_Var(True, ckb.Text, "", False) <> "0")
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Ends a hold (H n).
+    ''' </summary>
+    Private Sub MSecTmr_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MSecTmr.Tick
+        MSecTmr.Stop()
+        bMSecDone = True
+    End Sub
+
+    ''' <summary>
+    ''' Keeps one sample of time, position and velocity a tick, as many as the axes hold, and plots
+    ''' the pair that the graph type names.
+    ''' </summary>
+    Private Sub MotionTmr_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MotionTmr.Tick
+        If MotTmrCtr > UBound(fTAxis) Then Exit Sub
+        fCurTime += MotionTmr.Interval / 1000.0!
+        fTAxis(MotTmrCtr) = fCurTime
+        lPAxis(MotTmrCtr) = CLng(lCurPos)
+        lVAxis(MotTmrCtr) = CLng(lCurVel)
+        Select Case cboGraphType.SelectedIndex
+            Case 1
+                Chart1.Series(0).Points.AddXY(lPAxis(MotTmrCtr), lVAxis(MotTmrCtr))
+            Case 2
+                Chart1.Series(0).Points.AddXY(fTAxis(MotTmrCtr), lVAxis(MotTmrCtr))
+            Case 3
+                Chart1.Series(0).Points.AddXY(fTAxis(MotTmrCtr), lPAxis(MotTmrCtr))
+        End Select
+        MotTmrCtr += 1
+    End Sub
+
+    ''' <summary>
+    ''' The velocity box sets V and the moving flag mv, as its paste item does.
+    ''' </summary>
+    Private Sub txtVelocity_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVelocity.TextChanged
+        If bLoaded Then
+            With txtVelocity
+                If IsNumeric(.Text) Then
+                    .ForeColor = Color.Black
+                    lCurVel = Val(.Text)
+                    CTLe(iActiveDoc).strReadSet_Var(False, "V", .Text, True)
+                    CTLe(iActiveDoc).strReadSet_Var(False, "mv", If(lCurVel = 0, "0", "1"), True)
+                Else
+                    .ForeColor = Color.Red
+                End If
+            End With
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The I/O panel's inputs set the simulated input of their caption's name (1 on, 0 off), and
+    ''' the analog box its input.
+    ''' </summary>
+    Private Sub ckbInput_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbI1.CheckedChanged, ckbI2.CheckedChanged, ckbI3.CheckedChanged, ckbI4.CheckedChanged, _
+            ckbIO1.CheckedChanged, ckbIO2.CheckedChanged, ckbIO3.CheckedChanged, ckbIO4.CheckedChanged, ckbIO9.CheckedChanged, ckbIO10.CheckedChanged, ckbIO11.CheckedChanged, ckbIO12.CheckedChanged
+        If bLoaded Then CTLe(iActiveDoc).strReadSet_Var(False, CType(sender, CheckBox).Text, If(CType(sender, CheckBox).Checked, "1", "0"), False)
+    End Sub
+
+    Private Sub nudAnalogIn_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudAnalogIn.ValueChanged, nudIO5.ValueChanged
+        If bLoaded Then CTLe(iActiveDoc).strReadSet_Var(False, If(sender Is nudAnalogIn, "I5", "IO5"), CType(sender, NumericUpDown).Value.ToString, False)
+    End Sub
+#End Region
 
 End Class

@@ -947,6 +947,7 @@ Partial Class frmCyriRioProgrammer
         '
         'tbEditor_Terminal
         '
+        Me.tbEditor_Terminal.ContextMenuStrip = Me.mnuTab
         Me.tbEditor_Terminal.Location = New System.Drawing.Point(3, 28)
         Me.tbEditor_Terminal.Name = "tbEditor_Terminal"
         Me.tbEditor_Terminal.SelectedIndex = 0

@@ -83,6 +83,8 @@ Public Class frmFind
                 iReturn = .Find(cboFind.Text, iIndex, Pattern)
 
                 If iReturn >= 0 Then
+                    ' Mono's Find does not select the match, as the next Replace needs.
+                    .Select(iReturn, cboFind.Text.Length)
                     ' The next search begins right after this match, e.g. a match at 40 of a
                     ' 4-character term resumes at 44.
                     iIndex = iReturn + cboFind.Text.Length
@@ -109,6 +111,8 @@ Public Class frmFind
         iReturn = CTLe(iActiveDoc).rtbEditor.Find(cboFind.Text, iIndex, Pattern)
 
         If iReturn >= 0 Then
+            ' Mono's Find does not select the match.
+            CTLe(iActiveDoc).rtbEditor.Select(iReturn, cboFind.Text.Length)
             iIndex = iReturn + cboFind.Text.Length
             CTLe(iActiveDoc).rtbEditor.Focus()
         Else
@@ -153,23 +157,20 @@ Public Class frmFind
         Dim iReturn, iCount As Integer
 
         With CTLe(iActiveDoc).rtbEditor
-            If .SelectionLength > 0 Then
-                .SelectedText = cboReplace.Text
-            End If
-
-            iCount = iCount + 1
-            iReturn = .Find(cboFind.Text, iIndex, Pattern)
-
-            If iReturn >= 0 Then
-                iIndex = iReturn + cboFind.Text.Length
-            Else
-                MDMsgBox("Replaced " & Format(iCount, "") & "occurances of " & Chr(34) & cboReplace.Text & Chr(34) & ".", MsgBoxStyle.Information, "Replace All")
-                strMessage = "Replaced " & Format(iCount, "") & "occurances of " & Chr(34) & cboReplace.Text & Chr(34) & "."
-                iMsgBoxStyle = MsgBoxStyle.Information
-                strTitle = "Replace All"
-                frmMDMsgBox.ShowDialog(Me)
-                CTLe(iActiveDoc).rtbEditor.Focus()
-            End If
+            ' Each match found is selected, replaced on the next pass, and the search goes on
+            ' after the replacement.
+            Do
+                If .SelectionLength > 0 Then
+                    iIndex = .SelectionStart + cboReplace.Text.Length
+                    .SelectedText = cboReplace.Text
+                    iCount = iCount + 1
+                End If
+                iReturn = .Find(cboFind.Text, iIndex, Pattern)
+                ' Mono's Find does not select the match.
+                If iReturn >= 0 Then .Select(iReturn, cboFind.Text.Length)
+            Loop While iReturn >= 0
+            MDMsgBox("Replaced " & Format(iCount, "") & " occurances of " & Chr(34) & cboReplace.Text & Chr(34) & ".", MsgBoxStyle.Information, "Replace All")
+            CTLe(iActiveDoc).rtbEditor.Focus()
         End With
     End Sub
 

@@ -52,9 +52,9 @@ Public Class frmGlobalUserVars
                 ReDim Preserve iChanges(iLabelCT)
                 iChanges(iLabelCT) = iLabelCT
             Else
-                ' Matches with TblLoc below 4 may be overwritten. Anything higher is treated as a
-                ' reserved word.
-                If tblfnd.TblLoc < 4 Then
+                ' A user or program label may be overwritten; a match in the reserved words
+                ' (RSRVD_WD) may not.
+                If tblfnd.Table < TBLTYPE.RSRVD_WD Then
                     '-----HAS A TASK LABEL
                     msg = MDMsgBox("Label already exists. Overwrite?", vbCritical + vbYesNo + vbQuestion, "Global Label")
                     If msg = vbYes Then
@@ -103,7 +103,7 @@ Public Class frmGlobalUserVars
                     itm.SubItems.Add(LclUV(i).UV_Value.ToString)
                     itm.SubItems.Add(LclUV(i).UV_Comment)
                     .Items.Add(itm)
-                    iChanges(iLabelCT) = 0
+                    iChanges(i) = 0
                 Next
             End With
         End If

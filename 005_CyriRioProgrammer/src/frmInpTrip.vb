@@ -140,9 +140,9 @@ Public Class frmInpTrip
                 MakeLoad_Cmd("Lb " & PgmUV.UV_Name, PgmUV.UV_Comment, True, False)
             End If
 
-            ' The input number comes from the list position, not the item text: index 0 gives "Ti
-            ' = 1, " and the destination.
-            sCmd = "Ti = " & (cboInput.SelectedIndex + 1).ToString & ", " & cboDestinationLbl.Text
+            ' The input number comes from the item's name ("I2" gives "Ti = 2, "), as devices 0
+            ' and 3 list no I1.
+            sCmd = "Ti = " & Mid(cboInput.Text, 2) & ", " & cboDestinationLbl.Text
             MakeLoad_Cmd(sCmd, txtComment.Text, True, False)
 
             ' The form is disposed after writing, so it is not reused.

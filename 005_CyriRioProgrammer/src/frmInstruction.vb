@@ -12,8 +12,8 @@ Public Class frmInstruction
     Friend WithEvents txtLabel As New TextBox With {.Width = 60}
     Friend WithEvents txtPgmComment As New TextBox With {.Width = 150, .ForeColor = Color.FromArgb(0, 192, 0)}
     Friend WithEvents txtComment As New TextBox With {.Width = 200, .ForeColor = Color.FromArgb(0, 192, 0)}
-    Friend WithEvents btnSet As New Button With {.Text = "Set"}
-    Friend WithEvents btnCancel As New Button With {.Text = "Cancel"}
+    Friend WithEvents btnSet As New Button With {.Text = "Set", .Name = "btnSet"}
+    Friend WithEvents btnCancel As New Button With {.Text = "Cancel", .Name = "btnCancel"}
     Private ReadOnly tlpFields As New TableLayoutPanel With {.ColumnCount = 2, .AutoSize = True, .Location = New Point(6, 6)}
 
     Public Sub New()

@@ -197,8 +197,10 @@ Public Class frmPrint
     End Sub
 
     Private Sub tscboUserVar_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles tscboUserVar.SelectedIndexChanged
-        AddToPrint(tscboUserVar.Text)
-        mnuChoices.Hide()
+        If bLoaded Then
+            AddToPrint(tscboUserVar.Text)
+            mnuChoices.Hide()
+        End If
     End Sub
 
     Private Sub tscboVariable_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles tscboVariable.SelectedIndexChanged

@@ -65,7 +65,7 @@ Partial Class frmSlewAt
         '
         Me.cboMicrostepPerRev.Enabled = False
         Me.cboMicrostepPerRev.FormattingEnabled = True
-        Me.cboMicrostepPerRev.Items.AddRange(New Object() {"200 (Full Step)", "400 (2)", "800 (4)", "1000 (5)", "1600 (8)", "2000 (10)", "3200 (16)", "5000 (25)", "6400 (32)", "10000 (50)", "12800 (64)", "20000 (100)", "21600 (108)", "25000 (125)", "25400(127)", "25600 (128)", "36000 (180)", "40000 (200)", "50000 (250)", "51200 (256)"})
+        Me.cboMicrostepPerRev.Items.AddRange(New Object() {"200 (1)", "400 (2)", "800 (4)", "1000 (5)", "1600 (8)", "2000 (10)", "3200 (16)", "5000 (25)", "6400 (32)", "10000 (50)", "12800 (64)", "20000 (100)", "21600 (108)", "25000 (125)", "25400(127)", "25600 (128)", "36000 (180)", "40000 (200)", "50000 (250)", "51200 (256)"})
         Me.cboMicrostepPerRev.Location = New System.Drawing.Point(15, 285)
         Me.cboMicrostepPerRev.Name = "cboMicrostepPerRev"
         Me.cboMicrostepPerRev.Size = New System.Drawing.Size(80, 21)

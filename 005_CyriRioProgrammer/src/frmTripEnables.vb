@@ -154,10 +154,10 @@ Public Class frmTripEnables
             If bInput <> .Checked Then
                 .ForeColor = Color.Blue
                 iChanged = iChanged Or 2
-                iTripEn = iTripEn Or 1
+                iTripEn = If(.Checked, iTripEn Or 1, iTripEn And Not 1)
             Else
-                ' 510 is binary 1 1111 1110, so only bit 0 is cleared among the seven trip bits.
-                iTripEn = iTripEn And 510
+                ' The trip bit follows the box, whether or not it changed.
+                iTripEn = If(.Checked, iTripEn Or 1, iTripEn And Not 1)
                 .ForeColor = Color.Black
                 iChanged = iChanged And 253
             End If
@@ -182,9 +182,9 @@ Public Class frmTripEnables
                 If bPos <> .Checked Then
                     .ForeColor = Color.Blue
                     iChanged = iChanged Or 4
-                    iTripEn = iTripEn Or 2
+                    iTripEn = If(.Checked, iTripEn Or 2, iTripEn And Not 2)
                 Else
-                    iTripEn = iTripEn And 509
+                    iTripEn = If(.Checked, iTripEn Or 2, iTripEn And Not 2)
                     .ForeColor = Color.Black
                     iChanged = iChanged And 251
                 End If
@@ -198,9 +198,9 @@ Public Class frmTripEnables
             If bCapt <> .Checked Then
                 .ForeColor = Color.Blue
                 iChanged = iChanged Or 8
-                iTripEn = iTripEn Or 4
+                iTripEn = If(.Checked, iTripEn Or 4, iTripEn And Not 4)
             Else
-                iTripEn = iTripEn And 507
+                iTripEn = If(.Checked, iTripEn Or 4, iTripEn And Not 4)
                 .ForeColor = Color.Black
                 iChanged = iChanged And 247
             End If
@@ -213,9 +213,9 @@ Public Class frmTripEnables
             If bTime <> .Checked Then
                 .ForeColor = Color.Blue
                 iChanged = iChanged Or 16
-                iTripEn = iTripEn Or 8
+                iTripEn = If(.Checked, iTripEn Or 8, iTripEn And Not 8)
             Else
-                iTripEn = iTripEn And 503
+                iTripEn = If(.Checked, iTripEn Or 8, iTripEn And Not 8)
                 .ForeColor = Color.Black
                 iChanged = iChanged And 239
             End If
@@ -236,9 +236,9 @@ Public Class frmTripEnables
                 If bRel <> .Checked Then
                     .ForeColor = Color.Blue
                     iChanged = iChanged Or 32
-                    iTripEn = iTripEn Or 16
+                    iTripEn = If(.Checked, iTripEn Or 16, iTripEn And Not 16)
                 Else
-                    iTripEn = iTripEn And 495
+                    iTripEn = If(.Checked, iTripEn Or 16, iTripEn And Not 16)
                     .ForeColor = Color.Black
                     iChanged = iChanged And 223
                 End If
@@ -252,9 +252,9 @@ Public Class frmTripEnables
             If bHMT <> .Checked Then
                 .ForeColor = Color.Blue
                 iChanged = iChanged Or 64
-                iTripEn = iTripEn Or 32
+                iTripEn = If(.Checked, iTripEn Or 32, iTripEn And Not 32)
             Else
-                iTripEn = iTripEn And 479
+                iTripEn = If(.Checked, iTripEn Or 32, iTripEn And Not 32)
                 .ForeColor = Color.Black
                 iChanged = iChanged And 191
             End If
@@ -270,9 +270,9 @@ Public Class frmTripEnables
             If bMnPwr <> .Checked Then
                 .ForeColor = Color.Blue
                 iChanged = iChanged Or 128
-                iTripEn = iTripEn Or 64
+                iTripEn = If(.Checked, iTripEn Or 64, iTripEn And Not 64)
             Else
-                iTripEn = iTripEn And 447
+                iTripEn = If(.Checked, iTripEn Or 64, iTripEn And Not 64)
                 .ForeColor = Color.Black
                 iChanged = iChanged And 127
             End If

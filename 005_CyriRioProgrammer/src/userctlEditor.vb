@@ -22,7 +22,7 @@ Public Class userctlEditor
     Friend Hold() As String                                     'Incoming characters
     Friend iStack() As Integer                                  'Return Stack
     Friend iStackPtr As Integer                                 'IStack Pointer
-    Friend iStackMax As Integer                                 'Stack Limit
+    Friend iStackMax As Integer = 16                            'Stack Limit
     Friend iHighlightedLine As Integer = 0                      'Currently Highlighted Line
     Friend bPgmRunning As Boolean = False
     Friend bPgmStepping As Boolean = False
@@ -327,7 +327,7 @@ Public Class userctlEditor
     ''' <summary>
     ''' Items are told apart by their Name.
     ''' </summary>
-    Private Sub mnuEdit_ItemClicked(ByVal sender As Object, _
+    Friend Sub mnuEdit_ItemClicked(ByVal sender As Object, _
                                     ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) _
                                     Handles mnuEditor.ItemClicked
         Dim strItem As String = e.ClickedItem.Name
@@ -831,14 +831,19 @@ Public Class userctlEditor
     ''' Adds the selected name to this document's watch list, which is 1-based, once per name.
     ''' </summary>
     Private Sub addwatch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles addwatch.Click
+        'Selection Event Code
+        AddToWatchList(rtbEditor.SelectedText.Trim)
+    End Sub
+
+    ''' <summary>
+    ''' Adds strName to this document's watch list (also for the main window's Add Watch).
+    ''' </summary>
+    Friend Sub AddToWatchList(ByVal strName As String)
         Dim bFound As Boolean = False
         Dim ndx As Integer
         Dim strValue As String
-        Dim strName As String
-        'Selection Event Code
         With Doc_Win(iActiveDoc)
-            If rtbEditor.SelectedText.Length > 0 Then
-                strName = rtbEditor.SelectedText.Trim
+            If strName.Length > 0 Then
                 strValue = strReadSet_Var(True, strName, "", True, "", "")
                 If InStr(strValue, "Error:") = 1 Then
                 Else
@@ -906,7 +911,7 @@ Public Class userctlEditor
         WriteSetupInfo()
     End Sub
 
-    Private Sub savesettingsas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles savesettingsas.Click
+    Friend Sub savesettingsas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles savesettingsas.Click
         ' Nothing is written unless drGet_File returns Yes.
         If drGet_File(1, 3, strINI_FileName) = Windows.Forms.DialogResult.Yes Then
             strINI_FileName = strPref_FileName

@@ -1,0 +1,141 @@
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The editor's jobs run from the main window as a user runs them: the instruction dialogs insert
+''' their exact text at the caret, programs open and save, find/replace, and the rules they rest on
+''' (labels, user variables, reserved words).
+''' </summary>
+Public Class JobTests
+    Public Sub New()
+        Start()
+        TakeMsgs()
+    End Sub
+
+    Private Function Lines(ed As userctlEditor) As String()
+        Return Run(Function() ed.rtbEditor.Lines.Select(Function(l) l.Split("'"c)(0).Trim).Where(Function(l) l <> "").ToArray)
+    End Function
+
+    <Fact>
+    Public Sub SetPositionInsertsItsInstructionWithTheComment()
+        Dim ed As userctlEditor = NewProgram()
+        Dialog(Sub() Frm.btnSetPosition.PerformClick(),
+               Sub(f)
+                   Dim d As frmSetPosition = CType(f, frmSetPosition)
+                   d.txtPosition.Text = "1000"
+                   d.txtComment.Text = "home"
+                   Click(d, "btnSet")
+               End Sub)
+        Assert.Matches("^P = 1000 +' home$", Run(Function() ed.rtbEditor.Lines(0)))
+        Assert.True(Run(Function() Frm.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub ProgrammingFrameHoldsLabelsCountedFromLineOne()
+        Dim ed As userctlEditor = NewProgram()
+        Dialog(Sub() Frm.btnStartPgmming.PerformClick(),
+               Sub(f)
+                   CType(f, frmStartPgmming).txtAddress.Text = "200"
+                   Click(f, "btnSet")
+               End Sub)
+        Assert.Equal("End Programming", Run(Function() Frm.btnStartPgmming.Text))
+        Dialog(Sub() Frm.btnPosTrip.PerformClick(),
+               Sub(f)
+                   Dim d As frmPosTrip = CType(f, frmPosTrip)
+                   d.txtLabel.Text = "aa"
+                   d.txtValue.Text = "500"
+                   d.cboDestinationLbl.Text = "bb"
+                   Click(d, "btnSet")
+               End Sub)
+        Dialog(Sub() Frm.btnHold.PerformClick(), Sub(f) Click(f, "btnSet"))
+        Run(Sub() Frm.btnStartPgmming.PerformClick())
+        Assert.Equal({"PG 200", "Lb Aa", "TP = 500, Bb", "H", "PG"}, Lines(ed))
+        Assert.Equal("Start Programming", Run(Function() Frm.btnStartPgmming.Text))
+        Assert.Equal("Aa", Run(Function() ed.ProgUV(1).UV_Name))
+        Assert.Equal("2", Run(Function() ed.ProgUV(1).UV_Value))
+        Assert.Contains("Aa", Run(Function() Frm.tscboSelectProgram.Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray))
+    End Sub
+
+    <Fact>
+    Public Sub InputAndOutputLinesKeepTheirNumbersWithoutI1()
+        Dim ed As userctlEditor = NewProgram()
+        Run(Sub() Doc_Win(iActiveDoc).LMD_Device = 0)
+        Dialog(Sub() Frm.btnConfigOputputs.PerformClick(), Sub(f) Click(f, "btnSet"))
+        Dialog(Sub() Frm.btnInputTrip.PerformClick(),
+               Sub(f)
+                   CType(f, frmInpTrip).cboDestinationLbl.Text = "CC"
+                   Click(f, "btnSet")
+               End Sub)
+        Dim l() As String = Lines(ed)
+        Assert.StartsWith("OS = 3,", l(0))
+        Assert.Equal("Ti = 2, Cc", l(1))
+    End Sub
+
+    <Fact>
+    Public Sub TripEnablesFollowTheBoxes()
+        Dim ed As userctlEditor = NewProgram()
+        Run(Sub() ed.strReadSet_Var(False, "te", "3", False))
+        Dialog(Sub() Frm.btnTripEnables.PerformClick(),
+               Sub(f)
+                   Dim d As frmTripEnables = CType(f, frmTripEnables)
+                   d.chkInput.Checked = False
+                   d.chkTime.Checked = True
+                   Click(d, "btnSet")
+               End Sub)
+        Assert.Equal({"Te = 10"}, Lines(ed))
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceAllReplacesEveryMatchAndSaysSoOnce()
+        Dim ed As userctlEditor = NewProgram()
+        Run(Sub()
+                MakeLoad_Cmd("ma 10", "", True, False)
+                MakeLoad_Cmd("ma 20", "", True, False)
+                ed.rtbEditor.Select(0, 0)
+                Frm.replace.PerformClick()
+                Dim find As frmFind = Application.OpenForms.OfType(Of frmFind).First
+                find.cboFind.Text = "Ma"
+                find.cboReplace.Text = "Mr"
+                find.btnReplaceAll.PerformClick()
+                find.btnCancel.PerformClick()
+            End Sub)
+        Threading.Thread.Sleep(300)
+        Assert.Equal({"Mr 10", "Mr 20"}, Lines(ed))
+        Assert.Equal("Replace All: Replaced 2 occurances of ""Mr"".", TakeMsgs())
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesTheProgramAndKeepsABackup()
+        Dim ed As userctlEditor = NewProgram()
+        Dim file As String = Path.Combine(Work, "axis.ixt")
+        IO.File.WriteAllText(file, "Lb AA" & vbLf & "ma 100" & vbLf)
+        Run(Sub()
+                GetType(frmCyriRioProgrammer).GetMethod("PutDocInCurDocTab", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Frm, {file})
+                ed.rtbEditor.Select(ed.rtbEditor.TextLength, 0)
+                MakeLoad_Cmd("e", "", True, False)
+                Frm.mnuSave.PerformClick()
+            End Sub)
+        Assert.Equal({"Lb Aa", "Ma 100", "E"}, IO.File.ReadAllLines(file).Select(Function(l) l.Trim).Where(Function(l) l <> "").ToArray)
+        Assert.Equal("Lb AA" & vbLf & "ma 100" & vbLf, IO.File.ReadAllText(Path.ChangeExtension(file, "bak")))
+        Assert.Equal({"Lb Aa", "Ma 100", "E"}, Lines(ed))
+    End Sub
+
+    <Fact>
+    Public Sub DeclaredVariablesReachThePickersAndTheLookup()
+        Dim ed As userctlEditor = NewProgram()
+        Run(Sub() MakeLoad_Cmd("VA XY = 5", "speed", True, False))
+        Assert.Equal(TBLTYPE.GBL_LBL, Run(Function() wFindLabel("XY", True, DummyUV, 1).Table))
+        Assert.Equal(TBLTYPE.RSRVD_WD, Run(Function() wFindLabel("vm", True, DummyUV, 1).Table))
+        Dim picked As String() = Run(Function()
+                                         Dim cbo As New ComboBox
+                                         FillUserVars(cbo)
+                                         Dim names = cbo.Items.Cast(Of Object).Select(Function(o) o.ToString).ToList
+                                         FillVars(cbo, 1)
+                                         names.AddRange(cbo.Items.Cast(Of Object).Select(Function(o) o.ToString))
+                                         Return names.ToArray
+                                     End Function)
+        Assert.Contains("Xy", picked)
+        Assert.Contains("vr", picked)
+    End Sub
+End Class
