@@ -53,7 +53,8 @@ Public Module Ui
             ElseIf f.Modal AndAlso onDialog IsNot Nothing Then
                 Dim act As Action(Of Form) = onDialog
                 onDialog = Nothing
-                act(f)
+                ' Posted, so that a message box the step opens is answered by the next tick.
+                f.BeginInvoke(New Action(Sub() act(f)))
             End If
         Next
     End Sub

@@ -1,0 +1,60 @@
+Imports Xunit
+
+''' <summary>
+''' The instruction dialogs whose own checks the jobs rest on: the microstep list, the destination
+''' check of Call If, and the print text a dialog starts with.
+''' </summary>
+Public Class DialogTests
+    Public Sub New()
+        Start()
+        TakeMsgs()
+    End Sub
+
+    Private Function Lines(ed As userctlEditor) As String()
+        Return Run(Function() ed.rtbEditor.Lines.Select(Function(l) l.Split("'"c)(0).Trim).Where(Function(l) l <> "").ToArray)
+    End Function
+
+    <Fact>
+    Public Sub SlewAtFullStepSetsOneMicrostep()
+        Dim ed As userctlEditor = NewProgram()
+        Dialog(Sub() Frm.btnSlew.PerformClick(),
+               Sub(f)
+                   Dim d As frmSlewAt = CType(f, frmSlewAt)
+                   d.ckbUseCurrentSettings.Checked = False
+                   d.ckbSetChangesOnly.Checked = False
+                   d.cboMicrostepPerRev.SelectedIndex = 0
+                   d.txtSlewVel.Text = "5000"
+                   Click(d, "btnSet")
+               End Sub)
+        Dim l() As String = Lines(ed)
+        Assert.Contains("Ms = 1", l)
+        Assert.Equal("Sl 5000", l.Last)
+    End Sub
+
+    <Fact>
+    Public Sub CallIfRefusesAReservedWordAsDestination()
+        Dim ed As userctlEditor = NewProgram()
+        Dialog(Sub() Frm.btnCallIf.PerformClick(),
+               Sub(f)
+                   Dim d As frmCallSubIf = CType(f, frmCallSubIf)
+                   d.cboDestinationLbl.Text = "vm"
+                   Click(d, "btnSet")
+                   Click(d, "btnCancel")
+               End Sub)
+        Assert.Empty(Lines(ed))
+        Assert.Contains("One or more Values are Invalid!", TakeMsgs())
+    End Sub
+
+    <Fact>
+    Public Sub PrintStartsWithAnEmptyText()
+        NewProgram()
+        Run(Sub() MakeLoad_Cmd("VA Qq = 1", "", True, False))
+        Dim text As String = Nothing
+        Dialog(Sub() Frm.btnPrint.PerformClick(),
+               Sub(f)
+                   text = CType(f, frmPrint).txtPrint.Text
+                   Click(f, "btnCancel")
+               End Sub)
+        Assert.Equal("", text)
+    End Sub
+End Class
