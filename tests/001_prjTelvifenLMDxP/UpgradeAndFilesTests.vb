@@ -150,6 +150,7 @@ Public Class UpgradeAndFilesTests
         Array.ForEach(strFile, Sub(f) File.Delete(f))
         Dim radES() As RadioButton = Run(Function() {Frm.radES0, Frm.radES1, Frm.radES2, Frm.radES3})
         Run(Sub()
+                Frm.nupdnHT.Value = intHT
                 Frm.nupdnRC.Value = iRC + 5
                 radES((iES + 1) Mod 4).Checked = True
             End Sub)
