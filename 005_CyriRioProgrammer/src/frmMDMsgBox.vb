@@ -40,10 +40,11 @@ Public Class frmMDMsgBox
         flpButtons.Controls.Clear()
         ' Right to left, so the last button is added first.
         For i As Integer = Results.Length - 1 To 0 Step -1
-            flpButtons.Controls.Add(New Button With {.Text = Results(i).ToString, .DialogResult = Results(i)})
+            flpButtons.Controls.Add(New Button With {.Text = Results(i).ToString, .DialogResult = Results(i), .TabIndex = i})
         Next
         AcceptButton = CType(flpButtons.Controls(Results.Length - 1), IButtonControl)
         CancelButton = CType(flpButtons.Controls(0), IButtonControl)
+        ActiveControl = flpButtons.Controls(Results.Length - 1)
         ClientSize = New Size(Math.Max(lblMessage.Right, Results.Length * 81) + 15, lblMessage.Bottom + 15 + flpButtons.Height)
         Return MyBase.ShowDialog(owner)
     End Function
