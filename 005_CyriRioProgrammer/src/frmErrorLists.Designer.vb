@@ -54,7 +54,7 @@ Partial Class frmErrorLists
         '
         Me.btnDone.Location = New System.Drawing.Point(189, 336)
         Me.btnDone.Name = "btnDone"
-        Me.btnDone.Size = New System.Drawing.Size(65, 21)
+        Me.btnDone.Size = New System.Drawing.Size(65, 23)
         Me.btnDone.TabIndex = 28
         Me.btnDone.Text = "Done"
         Me.btnDone.UseVisualStyleBackColor = True

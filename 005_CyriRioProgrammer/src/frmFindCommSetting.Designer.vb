@@ -82,7 +82,7 @@ Partial Class frmFindCommSetting
         '
         Me.btnFind.Location = New System.Drawing.Point(244, 170)
         Me.btnFind.Name = "btnFind"
-        Me.btnFind.Size = New System.Drawing.Size(59, 21)
+        Me.btnFind.Size = New System.Drawing.Size(59, 23)
         Me.btnFind.TabIndex = 3
         Me.btnFind.Text = "Find"
         Me.btnFind.UseVisualStyleBackColor = True
@@ -91,7 +91,7 @@ Partial Class frmFindCommSetting
         '
         Me.btnAccept.Location = New System.Drawing.Point(244, 240)
         Me.btnAccept.Name = "btnAccept"
-        Me.btnAccept.Size = New System.Drawing.Size(59, 21)
+        Me.btnAccept.Size = New System.Drawing.Size(59, 23)
         Me.btnAccept.TabIndex = 4
         Me.btnAccept.Text = "Accept"
         Me.btnAccept.UseVisualStyleBackColor = True
@@ -100,7 +100,7 @@ Partial Class frmFindCommSetting
         '
         Me.btnDone.Location = New System.Drawing.Point(244, 272)
         Me.btnDone.Name = "btnDone"
-        Me.btnDone.Size = New System.Drawing.Size(59, 21)
+        Me.btnDone.Size = New System.Drawing.Size(59, 23)
         Me.btnDone.TabIndex = 5
         Me.btnDone.Text = "Done"
         Me.btnDone.UseVisualStyleBackColor = True

@@ -10,6 +10,7 @@ Public Class frmFindCommSetting
     Private iCommCt As Integer
     Private iPercent As Integer = 0
     Private bTimedOut As Boolean
+    Private bReconnect As Boolean
 
     Private Sub frmFindCommSetting_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Timer1.Enabled = False
@@ -30,6 +31,7 @@ Public Class frmFindCommSetting
         Me.Refresh()
         ' The terminal's connection is dropped first so this form can open the same port or
         ' address itself.
+        bReconnect = ANSI_Win(iActiveCom).Connected
         If ANSI_Win(iActiveCom).Connected Then
             CTLt(iActiveCom).Connect_Comm(False)
             CTLt(iActiveCom).Refresh()
@@ -240,10 +242,10 @@ Public Class frmFindCommSetting
             If ANSI_Win(iActiveCom).TCPIPEnabled Then
                 Select Case ANSI_Win(iActiveCom).Device
                     Case 1, 2, 3
-                        strTail(1) = Chr(13) & "pr em,"" "",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr(13)
-                        strTail(2) = Chr(13) & Chr(42) & "pr em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr(10)
-                        strTail(3) = Chr(13) & "pr em,"" "",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(239) & Chr(13)
-                        strTail(4) = Chr(13) & Chr(42) & "pr em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(197) & Chr(10)
+                        strTail(1) = Chr(13) & "pr bd,"" "",em,"" "",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr(13)
+                        strTail(2) = Chr(13) & Chr(42) & "pr bd," & Chr(34) & " " & Chr(34) & ",em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & Chr(10)
+                        strTail(3) = Chr(13) & "pr bd,"" "",em,"" "",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(239) & Chr(13)
+                        strTail(4) = Chr(13) & Chr(42) & "pr bd," & Chr(34) & " " & Chr(34) & ",em," & Chr(34) & " " & Chr(34) & ",by," & Chr(34) & " " & Chr(34) & ",vr" & ChrW(197) & Chr(10)
                 End Select
             Else
                 Select Case ANSI_Win(iActiveCom).Device
@@ -527,6 +529,13 @@ NEXT_BDRT:
     End Function
 
     Private Sub btnDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDone.Click
+        ' The terminal that Load disconnected is connected again, once this form has let go of the
+        ' port or address.
+        If bReconnect Then
+            scFindComm.PortOpen = False
+            Winsock1.Close()
+            CTLt(iActiveCom).Connect_Comm(True)
+        End If
         Me.Dispose()
     End Sub
 
@@ -611,7 +620,7 @@ NEXT_BDRT:
                 ReDim Ary(scFindComm.InBufferCount)
                 Ary = scFindComm.Input
                 strComm = strComm & System.Text.Encoding.UTF8.GetString(Ary)
-                iComm_Ct = strComm.Length
+                iCommCt = strComm.Length
             Case 2
             Case 3
             Case 1

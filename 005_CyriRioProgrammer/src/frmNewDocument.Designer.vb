@@ -82,7 +82,7 @@ Partial Class frmNewDocument
         '
         Me.btnBrowse.Location = New System.Drawing.Point(13, 135)
         Me.btnBrowse.Name = "btnBrowse"
-        Me.btnBrowse.Size = New System.Drawing.Size(65, 21)
+        Me.btnBrowse.Size = New System.Drawing.Size(65, 23)
         Me.btnBrowse.TabIndex = 5
         Me.btnBrowse.Text = "Browse..."
         Me.btnBrowse.UseVisualStyleBackColor = True
@@ -92,7 +92,7 @@ Partial Class frmNewDocument
         Me.btnOK.Enabled = False
         Me.btnOK.Location = New System.Drawing.Point(114, 135)
         Me.btnOK.Name = "btnOK"
-        Me.btnOK.Size = New System.Drawing.Size(65, 21)
+        Me.btnOK.Size = New System.Drawing.Size(65, 23)
         Me.btnOK.TabIndex = 6
         Me.btnOK.Text = "OK"
         Me.btnOK.UseVisualStyleBackColor = True
@@ -101,7 +101,7 @@ Partial Class frmNewDocument
         '
         Me.btnCancel.Location = New System.Drawing.Point(214, 135)
         Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Size = New System.Drawing.Size(65, 21)
+        Me.btnCancel.Size = New System.Drawing.Size(65, 23)
         Me.btnCancel.TabIndex = 7
         Me.btnCancel.Text = "Cancel"
         Me.btnCancel.UseVisualStyleBackColor = True

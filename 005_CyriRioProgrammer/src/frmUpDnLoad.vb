@@ -214,7 +214,8 @@ Public Class frmUpDnLoad
     Friend Sub RdComm()
         Do While bContinue And Not bAbort
             Try
-                tsslRx.Text = "•"
+                ' Controls belong to the UI thread.
+                Me.BeginInvoke(Sub() tsslRx.Text = "•")
 
                 iLineCt = iLineCt + 1
                 ReDim Preserve strList(iLineCt)
@@ -545,9 +546,8 @@ Public Class frmUpDnLoad
                             nwStream = tClient.GetStream
 
                             tsslTx.Text = "•"
-                            ' The TCP request sends "l" with no address. The serial request below
-                            ' appends the start address box text.
-                            strString = "l" & vbCr
+                            ' Like the serial request below, it lists from the start address.
+                            strString = "l " & txtStrtAddr.Text & vbCr
                             ReDim nByteData(strString.Length)
                             nByteData = Encoding.GetEncoding(0).GetBytes(strString)
                             nwStream.Write(nByteData, 0, nByteData.Length)
@@ -653,12 +653,12 @@ Public Class frmUpDnLoad
                                             If i = 2 Then
                                                 strTemp = "PG " & iBegPrgLn.ToString
                                                 If iFileNum > 0 Then
-                                                    Print(iFileNum, strTemp)
+                                                    PrintLine(iFileNum, strTemp)
                                                 Else
                                                     If ckbProcess.Checked = False Then
                                                         Call MakeLoad_Cmd(strTemp, "", True, False)
                                                     Else
-                                                        CTLe(iActiveDoc).rtbEditor.SelectedText = strTemp
+                                                        CTLe(iActiveDoc).rtbEditor.SelectedText = strTemp & vbLf
                                                     End If
 
                                                 End If
@@ -765,6 +765,8 @@ Public Class frmUpDnLoad
                         iVLoc = FindStr(strLines, strV_Exists)
                         iPLoc = FindStr(strLines, strP_Exists)
                         iELoc = FindStr(strLines, strE_Exists)
+                        ' Without an '[END] line the sections run to the last line.
+                        If iELoc < 0 Then iELoc = strLines.Count
 
                         If chkVariables.Checked = True Then
                             ' A False flag marks a section for sending. A marker that was found

@@ -14,7 +14,9 @@ Public Class frmUpgrade
 
     Private Sub frmUpgrade_Disposed(sender As Object, e As System.EventArgs) Handles Me.Disposed
         Timer4.Stop()
-        Delay_MSec(500)
+        ' Timer1 is disposed by now, and under Mono a disposed timer never ticks, so Delay_MSec
+        ' would wait for ever.
+        Thread.Sleep(500)
         Timer2.Stop()
         Timer3.Stop()
         tsslRx.Text = "" : tsslTx.Text = ""
@@ -140,6 +142,8 @@ Public Class frmUpgrade
         bDelayDone = False
         Application.DoEvents()
         Connect_Comm(False)
+        ' Leaving after a failed try reports the failure to the caller.
+        If btnUpgrade.Text = "Retry" Then DialogResult = Windows.Forms.DialogResult.No
         Me.Dispose()
     End Sub
 
@@ -384,7 +388,10 @@ Public Class frmUpgrade
                                                 bError = True
                                                 Exit While
                                             End If
+                                            ' The line goes again and its reply is read afresh.
+                                            strComm = ""
                                             Send_To_Comm(strTemp & vbCr)
+                                            Exit For
                                     End Select
                                 Next
                             End If
@@ -436,7 +443,7 @@ Public Class frmUpgrade
             Application.DoEvents()
         End While
         If strComm.Length >= 1 Then
-            If InStr("$", strComm) > 0 Then
+            If InStr(strComm, "$") > 0 Then
                 strComm = ""
                 Send_To_Comm(":ZensaTec" & vbCr)
                 bTimedOut = False
@@ -477,7 +484,8 @@ Public Class frmUpgrade
                                 txtSN.Text = ""
                                 If Mid(strComm, strComm.Length - 3, 2) = AckXon Then
                                     If strComm.Length > 5 Then
-                                        txtSN.Text = Mid(strComm, InStr(strComm, ":s") + 4, strComm.Length - 5)
+                                        ' The number ends before the closing ACK, XON, CR and LF.
+                                        txtSN.Text = Mid(strComm, InStr(strComm, ":s") + 4, strComm.Length - InStr(strComm, ":s") - 7)
                                     End If
                                     btnUpgrade.Text = "Upgrade"
                                     bUpgrade_Connect = True
@@ -498,6 +506,8 @@ Public Class frmUpgrade
 
     Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
         tsslRx.Text = ""
+        ' Mono never raises DataReceived, so the port is polled here, on the UI thread.
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT AndAlso spUpgrade.IsOpen AndAlso spUpgrade.BytesToRead > 0 Then spUpgrade_DataReceived(spUpgrade, Nothing)
     End Sub
 
     Private Sub Timer3_Tick(sender As System.Object, e As System.EventArgs) Handles Timer3.Tick
