@@ -576,11 +576,13 @@ Public Class userctlEditor
 
     ''' <summary>
     ''' Each piece of clipboard text that ends in a line break goes through MakeLoad_Cmd. A piece
-    ''' ending in CR keeps the CR, and one ending in LF drops the LF. Text after the last break is
-    ''' inserted at the caret as it is. Rich text is pasted only when no plain text is offered.
+    ''' ending in CR keeps the CR; one ending in LF ends its line, unless the LF only completes a
+    ''' CR LF (text copied under Mono holds LF alone). Text after the last break is inserted at the
+    ''' caret as it is. Rich text is pasted only when no plain text is offered.
     ''' </summary>
     Friend Sub PasteClipboard()
         Dim iRCr, iCr As Integer, strText As String
+        Dim bAfterCr As Boolean = False
 
         If Not (Clipboard.GetText.Length = 0) Then
             If Clipboard.ContainsText(TextDataFormat.Text) Then
@@ -591,9 +593,11 @@ Public Class userctlEditor
                     If (iRCr < iCr) And iRCr Then
                         MakeLoad_Cmd(Mid(strText, 1, iRCr), "", False, False)
                         strText = Mid(strText, iRCr + 1)
+                        bAfterCr = True
                     ElseIf iCr Then
-                        MakeLoad_Cmd(Mid(strText, 1, iCr - 1), "", False, False)
+                        MakeLoad_Cmd(Mid(strText, 1, iCr - 1), "", Not (bAfterCr And iCr = 1), False)
                         strText = Mid(strText, iCr + 1)
+                        bAfterCr = False
                     End If
                     iRCr = InStr(strText, vbCr)
                     iCr = InStr(strText, vbLf)

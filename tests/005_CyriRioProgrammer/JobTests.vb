@@ -138,4 +138,17 @@ Public Class JobTests
         Assert.Contains("Xy", picked)
         Assert.Contains("vr", picked)
     End Sub
+    <Fact>
+    Public Sub CopyAndPasteRepeatTheLinesColoured()
+        Dim ed As userctlEditor = NewProgram()
+        Run(Sub()
+                MakeLoad_Cmd("ma 100", "", True, False)
+                MakeLoad_Cmd("mr 5", "", True, False)
+                ed.rtbEditor.Select(0, ed.rtbEditor.TextLength)
+                Frm.copy.PerformClick()
+                ed.rtbEditor.Select(ed.rtbEditor.TextLength, 0)
+                Frm.paste.PerformClick()
+            End Sub)
+        Assert.Equal({"Ma 100", "Mr 5", "Ma 100", "Mr 5"}, Lines(ed))
+    End Sub
 End Class
