@@ -46,4 +46,17 @@ Public Class EditorTests
         Assert.Equal({"Mr 50", ""}, Run(Function() ed.rtbEditor.Lines))
         Assert.Equal(ed.DOCView.KWdFGnd.ToArgb, Run(Function() ColourAt(ed, 0, 2).ToArgb))
     End Sub
+    <Fact>
+    Public Sub LinesInsideAProgramAreIndented()
+        Dim ed As userctlEditor = NewProgram()
+        For Each l As String In {"pg 100", "ma 5", "pg"}
+            Run(Sub()
+                    ed.rtbEditor.SelectedText = l
+                    GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ed.rtbEditor, {New KeyEventArgs(Keys.Enter)})
+                End Sub)
+        Next
+        Dim tab As Integer = ed.DOCView.TabSize
+        Assert.True(ed.DOCView.AIndnt)
+        Assert.Equal({"PG 100", Space(tab) & "Ma 5", "PG", ""}, Run(Function() ed.rtbEditor.Lines.Select(Function(x) x.TrimEnd).ToArray))
+    End Sub
 End Class
