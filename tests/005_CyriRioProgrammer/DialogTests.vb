@@ -57,4 +57,38 @@ Public Class DialogTests
                End Sub)
         Assert.Equal("", text)
     End Sub
+    <Fact>
+    Public Sub UserVariablesRefuseReservedWordsAndDeclareNewOnes()
+        Dim ed As userctlEditor = NewProgram()
+        Dialog(Sub() Frm.btnUserVariables.PerformClick(),
+               Sub(f)
+                   Dim d As frmGlobalUserVars = CType(f, frmGlobalUserVars)
+                   d.txtName.Text = "PG"
+                   Click(d, "btnNew")
+                   d.txtName.Text = "QZ"
+                   d.txtValue.Text = "3"
+                   Click(d, "btnNew")
+                   Click(d, "btnSet")
+               End Sub)
+        Assert.Contains("RESERVED WORD", TakeMsgs())
+        Assert.Equal({"VA Qz = 3"}, Lines(ed))
+        Assert.Equal(TBLTYPE.GBL_LBL, Run(Function() wFindLabel("QZ", True, DummyUV, 1).Table))
+    End Sub
+    <Fact>
+    Public Sub UnlockRefusesEveryCode()
+        Dim result As DialogResult = DialogResult.None
+        Dim status As String = Nothing
+        Dialog(Sub() result = New frmUnlock().ShowDialog(Frm),
+               Sub(f)
+                   Dim d As frmUnlock = CType(f, frmUnlock)
+                   For Each code As String In {"2956102", "0000", ""}
+                       d.txtCode.Text = code
+                       d.btnUnlock.PerformClick()
+                   Next
+                   status = d.lblStatus.Text
+                   d.btnCancel.PerformClick()
+               End Sub)
+        Assert.Equal(DialogResult.Cancel, result)
+        Assert.Equal("Invalid Unlock Code!", status)
+    End Sub
 End Class
