@@ -27,73 +27,6 @@ Partial Class frmMain
         Me.ofdOpenUpgrade = New System.Windows.Forms.OpenFileDialog()
         Me.ofdOpenApp = New System.Windows.Forms.OpenFileDialog()
         Me.sfdSaveFile = New System.Windows.Forms.SaveFileDialog()
-        Me.fraMain = New System.Windows.Forms.GroupBox()
-        Me.cboPort = New System.Windows.Forms.ComboBox()
-        Me.cmdFindCom = New System.Windows.Forms.Button()
-        Me.zzzlblDebug = New System.Windows.Forms.Button()
-        Me.cmdRecall = New System.Windows.Forms.Button()
-        Me.cmdSet = New System.Windows.Forms.Button()
-        Me.cmdAppDefs = New System.Windows.Forms.Button()
-        Me.chkPScan = New System.Windows.Forms.CheckBox()
-        Me.lblSVdisabled = New System.Windows.Forms.Label()
-        Me.lblDebug = New System.Windows.Forms.Label()
-        Me.lblDLstatus = New System.Windows.Forms.Label()
-        Me.ssbProgBar = New System.Windows.Forms.ProgressBar()
-        Me.fraAppSelect = New System.Windows.Forms.GroupBox()
-        Me.lblApplication = New System.Windows.Forms.Label()
-        Me.nupdnApp = New System.Windows.Forms.NumericUpDown()
-        Me.txtApp = New System.Windows.Forms.TextBox()
-        Me.radBasicMode = New System.Windows.Forms.RadioButton()
-        Me.radAdvancedMode = New System.Windows.Forms.RadioButton()
-        Me.cmdLoadAp = New System.Windows.Forms.Button()
-        Me.fraError = New System.Windows.Forms.GroupBox()
-        Me.Label47 = New System.Windows.Forms.Label()
-        Me.txtER = New System.Windows.Forms.TextBox()
-        Me.cmdERreset = New System.Windows.Forms.Button()
-        Me.Label17 = New System.Windows.Forms.Label()
-        Me.txtIT = New System.Windows.Forms.TextBox()
-        Me.Label48 = New System.Windows.Forms.Label()
-        Me.txtIT2 = New System.Windows.Forms.TextBox()
-        Me.lblSupply = New System.Windows.Forms.Label()
-        Me.txtVT = New System.Windows.Forms.TextBox()
-        Me.fraBasic = New System.Windows.Forms.GroupBox()
-        Me.lblHTb = New System.Windows.Forms.Label()
-        Me.nupdnHTb = New System.Windows.Forms.NumericUpDown()
-        Me.txtHTb = New System.Windows.Forms.TextBox()
-        Me.lblHCb = New System.Windows.Forms.Label()
-        Me.nupdnHCb = New System.Windows.Forms.NumericUpDown()
-        Me.txtHCb = New System.Windows.Forms.TextBox()
-        Me.lblRCb = New System.Windows.Forms.Label()
-        Me.nupdnRCb = New System.Windows.Forms.NumericUpDown()
-        Me.txtRCb = New System.Windows.Forms.TextBox()
-        Me.lblMSELb = New System.Windows.Forms.Label()
-        Me.nupdnMSELb = New System.Windows.Forms.NumericUpDown()
-        Me.txtMSELb = New System.Windows.Forms.TextBox()
-        Me.lblEAb = New System.Windows.Forms.Label()
-        Me.nupdnEAb = New System.Windows.Forms.NumericUpDown()
-        Me.txtEAb = New System.Windows.Forms.TextBox()
-        Me.lblFMb = New System.Windows.Forms.Label()
-        Me.nupdnFMb = New System.Windows.Forms.NumericUpDown()
-        Me.txtFMb = New System.Windows.Forms.TextBox()
-        Me.lblCMb = New System.Windows.Forms.Label()
-        Me.nupdnCMb = New System.Windows.Forms.NumericUpDown()
-        Me.txtCMb = New System.Windows.Forms.TextBox()
-        Me.lblFEb = New System.Windows.Forms.Label()
-        Me.nupdnFEb = New System.Windows.Forms.NumericUpDown()
-        Me.txtFEb = New System.Windows.Forms.TextBox()
-        Me.fraCIb = New System.Windows.Forms.GroupBox()
-        Me.chkCI1b = New System.Windows.Forms.CheckBox()
-        Me.chkCI2b = New System.Windows.Forms.CheckBox()
-        Me.cmdFDb = New System.Windows.Forms.Button()
-        Me.fraDevIDb = New System.Windows.Forms.GroupBox()
-        Me.lblPNb = New System.Windows.Forms.Label()
-        Me.txtPartnoB = New System.Windows.Forms.TextBox()
-        Me.lblSNb = New System.Windows.Forms.Label()
-        Me.txtSerNoB = New System.Windows.Forms.TextBox()
-        Me.lblFWVerB = New System.Windows.Forms.Label()
-        Me.txtFWVerB = New System.Windows.Forms.TextBox()
-        Me.lblHWVerB = New System.Windows.Forms.Label()
-        Me.txtHWVerB = New System.Windows.Forms.TextBox()
         Me.tabMain = New System.Windows.Forms.TabControl()
         Me.tbgAccuStep = New System.Windows.Forms.TabPage()
         Me.TabAccuStep = New System.Windows.Forms.TabControl()
@@ -308,6 +241,9 @@ Partial Class frmMain
         Me.txtDE = New System.Windows.Forms.TextBox()
         Me.tpgMotion2 = New System.Windows.Forms.TabPage()
         Me.fraAccDecl = New System.Windows.Forms.GroupBox()
+        Me.lblSL = New System.Windows.Forms.Label()
+        Me.txtSL = New System.Windows.Forms.TextBox()
+        Me.cmdSL = New System.Windows.Forms.Button()
         Me.Label15 = New System.Windows.Forms.Label()
         Me.nupdnA = New System.Windows.Forms.NumericUpDown()
         Me.txtA = New System.Windows.Forms.TextBox()
@@ -329,9 +265,6 @@ Partial Class frmMain
         Me.txtMV = New System.Windows.Forms.TextBox()
         Me.fraVEL = New System.Windows.Forms.GroupBox()
         Me.Label7 = New System.Windows.Forms.Label()
-        Me.lblSL = New System.Windows.Forms.Label()
-        Me.txtSL = New System.Windows.Forms.TextBox()
-        Me.cmdSL = New System.Windows.Forms.Button()
         Me.tpgMotion3 = New System.Windows.Forms.TabPage()
         Me.fraAnaCts = New System.Windows.Forms.GroupBox()
         Me.Label35 = New System.Windows.Forms.Label()
@@ -411,6 +344,73 @@ Partial Class frmMain
         Me.Label75 = New System.Windows.Forms.Label()
         Me.txtUnlock = New System.Windows.Forms.TextBox()
         Me.cmdUnLock = New System.Windows.Forms.Button()
+        Me.fraBasic = New System.Windows.Forms.GroupBox()
+        Me.lblHTb = New System.Windows.Forms.Label()
+        Me.nupdnHTb = New System.Windows.Forms.NumericUpDown()
+        Me.txtHTb = New System.Windows.Forms.TextBox()
+        Me.lblHCb = New System.Windows.Forms.Label()
+        Me.nupdnHCb = New System.Windows.Forms.NumericUpDown()
+        Me.txtHCb = New System.Windows.Forms.TextBox()
+        Me.lblRCb = New System.Windows.Forms.Label()
+        Me.nupdnRCb = New System.Windows.Forms.NumericUpDown()
+        Me.txtRCb = New System.Windows.Forms.TextBox()
+        Me.lblMSELb = New System.Windows.Forms.Label()
+        Me.nupdnMSELb = New System.Windows.Forms.NumericUpDown()
+        Me.txtMSELb = New System.Windows.Forms.TextBox()
+        Me.lblEAb = New System.Windows.Forms.Label()
+        Me.nupdnEAb = New System.Windows.Forms.NumericUpDown()
+        Me.txtEAb = New System.Windows.Forms.TextBox()
+        Me.lblFMb = New System.Windows.Forms.Label()
+        Me.nupdnFMb = New System.Windows.Forms.NumericUpDown()
+        Me.txtFMb = New System.Windows.Forms.TextBox()
+        Me.lblCMb = New System.Windows.Forms.Label()
+        Me.nupdnCMb = New System.Windows.Forms.NumericUpDown()
+        Me.txtCMb = New System.Windows.Forms.TextBox()
+        Me.lblFEb = New System.Windows.Forms.Label()
+        Me.nupdnFEb = New System.Windows.Forms.NumericUpDown()
+        Me.txtFEb = New System.Windows.Forms.TextBox()
+        Me.fraCIb = New System.Windows.Forms.GroupBox()
+        Me.chkCI1b = New System.Windows.Forms.CheckBox()
+        Me.chkCI2b = New System.Windows.Forms.CheckBox()
+        Me.cmdFDb = New System.Windows.Forms.Button()
+        Me.fraDevIDb = New System.Windows.Forms.GroupBox()
+        Me.lblPNb = New System.Windows.Forms.Label()
+        Me.txtPartnoB = New System.Windows.Forms.TextBox()
+        Me.lblSNb = New System.Windows.Forms.Label()
+        Me.txtSerNoB = New System.Windows.Forms.TextBox()
+        Me.lblFWVerB = New System.Windows.Forms.Label()
+        Me.txtFWVerB = New System.Windows.Forms.TextBox()
+        Me.lblHWVerB = New System.Windows.Forms.Label()
+        Me.txtHWVerB = New System.Windows.Forms.TextBox()
+        Me.fraError = New System.Windows.Forms.GroupBox()
+        Me.Label47 = New System.Windows.Forms.Label()
+        Me.txtER = New System.Windows.Forms.TextBox()
+        Me.cmdERreset = New System.Windows.Forms.Button()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.txtIT = New System.Windows.Forms.TextBox()
+        Me.Label48 = New System.Windows.Forms.Label()
+        Me.txtIT2 = New System.Windows.Forms.TextBox()
+        Me.lblSupply = New System.Windows.Forms.Label()
+        Me.txtVT = New System.Windows.Forms.TextBox()
+        Me.fraMain = New System.Windows.Forms.GroupBox()
+        Me.cboPort = New System.Windows.Forms.ComboBox()
+        Me.cmdFindCom = New System.Windows.Forms.Button()
+        Me.zzzlblDebug = New System.Windows.Forms.Button()
+        Me.cmdRecall = New System.Windows.Forms.Button()
+        Me.cmdSet = New System.Windows.Forms.Button()
+        Me.cmdAppDefs = New System.Windows.Forms.Button()
+        Me.chkPScan = New System.Windows.Forms.CheckBox()
+        Me.lblSVdisabled = New System.Windows.Forms.Label()
+        Me.lblDebug = New System.Windows.Forms.Label()
+        Me.lblDLstatus = New System.Windows.Forms.Label()
+        Me.ssbProgBar = New System.Windows.Forms.ProgressBar()
+        Me.fraAppSelect = New System.Windows.Forms.GroupBox()
+        Me.lblApplication = New System.Windows.Forms.Label()
+        Me.nupdnApp = New System.Windows.Forms.NumericUpDown()
+        Me.txtApp = New System.Windows.Forms.TextBox()
+        Me.radBasicMode = New System.Windows.Forms.RadioButton()
+        Me.radAdvancedMode = New System.Windows.Forms.RadioButton()
+        Me.cmdLoadAp = New System.Windows.Forms.Button()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.tsslblBaud = New System.Windows.Forms.ToolStripStatusLabel()
@@ -453,21 +453,6 @@ Partial Class frmMain
         Me.mnuOnlineManual = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUpgrade = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem()
-        Me.fraMain.SuspendLayout()
-        Me.fraAppSelect.SuspendLayout()
-        CType(Me.nupdnApp, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.fraError.SuspendLayout()
-        Me.fraBasic.SuspendLayout()
-        CType(Me.nupdnHTb, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.nupdnHCb, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.nupdnRCb, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.nupdnMSELb, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.nupdnEAb, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.nupdnFMb, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.nupdnCMb, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.nupdnFEb, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.fraCIb.SuspendLayout()
-        Me.fraDevIDb.SuspendLayout()
         Me.tabMain.SuspendLayout()
         Me.tbgAccuStep.SuspendLayout()
         Me.TabAccuStep.SuspendLayout()
@@ -561,6 +546,21 @@ Partial Class frmMain
         Me.fraSNft.SuspendLayout()
         Me.fraPNft.SuspendLayout()
         Me.fraOptionSet.SuspendLayout()
+        Me.fraBasic.SuspendLayout()
+        CType(Me.nupdnHTb, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nupdnHCb, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nupdnRCb, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nupdnMSELb, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nupdnEAb, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nupdnFMb, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nupdnCMb, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.nupdnFEb, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.fraCIb.SuspendLayout()
+        Me.fraDevIDb.SuspendLayout()
+        Me.fraError.SuspendLayout()
+        Me.fraMain.SuspendLayout()
+        Me.fraAppSelect.SuspendLayout()
+        CType(Me.nupdnApp, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.StatusStrip1.SuspendLayout()
         Me.ToolStrip1.SuspendLayout()
         Me.MenuStrip1.SuspendLayout()
@@ -578,635 +578,6 @@ Partial Class frmMain
         '
         Me.tUsageTimer.Interval = 3000
         '
-        'fraMain
-        '
-        Me.fraMain.Controls.Add(Me.cboPort)
-        Me.fraMain.Controls.Add(Me.cmdFindCom)
-        Me.fraMain.Controls.Add(Me.zzzlblDebug)
-        Me.fraMain.Controls.Add(Me.cmdRecall)
-        Me.fraMain.Controls.Add(Me.cmdSet)
-        Me.fraMain.Controls.Add(Me.cmdAppDefs)
-        Me.fraMain.Controls.Add(Me.chkPScan)
-        Me.fraMain.Controls.Add(Me.lblSVdisabled)
-        Me.fraMain.Controls.Add(Me.lblDebug)
-        Me.fraMain.Controls.Add(Me.lblDLstatus)
-        Me.fraMain.Controls.Add(Me.ssbProgBar)
-        Me.fraMain.Controls.Add(Me.fraAppSelect)
-        Me.fraMain.Location = New System.Drawing.Point(12, 52)
-        Me.fraMain.Name = "fraMain"
-        Me.fraMain.Size = New System.Drawing.Size(770, 84)
-        Me.fraMain.TabIndex = 0
-        Me.fraMain.TabStop = False
-        Me.fraMain.Text = "CyriRio"
-        '
-        'cboPort
-        '
-        Me.cboPort.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboPort.FormattingEnabled = True
-        Me.cboPort.Location = New System.Drawing.Point(8, 16)
-        Me.cboPort.Name = "cboPort"
-        Me.cboPort.Size = New System.Drawing.Size(110, 21)
-        Me.cboPort.TabIndex = 0
-        '
-        'cmdFindCom
-        '
-        Me.cmdFindCom.Location = New System.Drawing.Point(8, 38)
-        Me.cmdFindCom.Name = "cmdFindCom"
-        Me.cmdFindCom.Size = New System.Drawing.Size(110, 22)
-        Me.cmdFindCom.TabIndex = 1
-        Me.cmdFindCom.Text = "Find Com"
-        Me.cmdFindCom.UseVisualStyleBackColor = True
-        '
-        'zzzlblDebug
-        '
-        Me.zzzlblDebug.Location = New System.Drawing.Point(8, 60)
-        Me.zzzlblDebug.Name = "zzzlblDebug"
-        Me.zzzlblDebug.Size = New System.Drawing.Size(60, 22)
-        Me.zzzlblDebug.TabIndex = 2
-        Me.zzzlblDebug.Text = "Debug"
-        Me.zzzlblDebug.UseVisualStyleBackColor = True
-        '
-        'cmdRecall
-        '
-        Me.cmdRecall.Location = New System.Drawing.Point(124, 14)
-        Me.cmdRecall.Name = "cmdRecall"
-        Me.cmdRecall.Size = New System.Drawing.Size(100, 22)
-        Me.cmdRecall.TabIndex = 3
-        Me.cmdRecall.Text = "Read"
-        Me.cmdRecall.UseVisualStyleBackColor = True
-        '
-        'cmdSet
-        '
-        Me.cmdSet.Location = New System.Drawing.Point(124, 38)
-        Me.cmdSet.Name = "cmdSet"
-        Me.cmdSet.Size = New System.Drawing.Size(100, 22)
-        Me.cmdSet.TabIndex = 4
-        Me.cmdSet.Text = "Set"
-        Me.cmdSet.UseVisualStyleBackColor = True
-        '
-        'cmdAppDefs
-        '
-        Me.cmdAppDefs.Location = New System.Drawing.Point(124, 60)
-        Me.cmdAppDefs.Name = "cmdAppDefs"
-        Me.cmdAppDefs.Size = New System.Drawing.Size(100, 22)
-        Me.cmdAppDefs.TabIndex = 5
-        Me.cmdAppDefs.Text = "App. Defaults"
-        Me.cmdAppDefs.UseVisualStyleBackColor = True
-        '
-        'chkPScan
-        '
-        Me.chkPScan.Location = New System.Drawing.Point(232, 15)
-        Me.chkPScan.Name = "chkPScan"
-        Me.chkPScan.Size = New System.Drawing.Size(124, 20)
-        Me.chkPScan.TabIndex = 6
-        Me.chkPScan.Text = "Parameter Scan"
-        Me.chkPScan.UseVisualStyleBackColor = True
-        '
-        'lblSVdisabled
-        '
-        Me.lblSVdisabled.AutoSize = True
-        Me.lblSVdisabled.ForeColor = System.Drawing.Color.Red
-        Me.lblSVdisabled.Location = New System.Drawing.Point(232, 42)
-        Me.lblSVdisabled.Name = "lblSVdisabled"
-        Me.lblSVdisabled.TabIndex = 7
-        Me.lblSVdisabled.Text = "Save (SV) disabled"
-        Me.lblSVdisabled.Visible = False
-        '
-        'lblDebug
-        '
-        Me.lblDebug.Location = New System.Drawing.Point(232, 64)
-        Me.lblDebug.Name = "lblDebug"
-        Me.lblDebug.Size = New System.Drawing.Size(264, 16)
-        Me.lblDebug.TabIndex = 8
-        '
-        'lblDLstatus
-        '
-        Me.lblDLstatus.Location = New System.Drawing.Point(362, 18)
-        Me.lblDLstatus.Name = "lblDLstatus"
-        Me.lblDLstatus.Size = New System.Drawing.Size(134, 16)
-        Me.lblDLstatus.TabIndex = 9
-        Me.lblDLstatus.Text = "Status: Ready"
-        '
-        'ssbProgBar
-        '
-        Me.ssbProgBar.Location = New System.Drawing.Point(362, 40)
-        Me.ssbProgBar.Name = "ssbProgBar"
-        Me.ssbProgBar.Size = New System.Drawing.Size(134, 16)
-        Me.ssbProgBar.TabIndex = 10
-        Me.ssbProgBar.Visible = False
-        '
-        'fraAppSelect
-        '
-        Me.fraAppSelect.Controls.Add(Me.lblApplication)
-        Me.fraAppSelect.Controls.Add(Me.nupdnApp)
-        Me.fraAppSelect.Controls.Add(Me.txtApp)
-        Me.fraAppSelect.Controls.Add(Me.radBasicMode)
-        Me.fraAppSelect.Controls.Add(Me.radAdvancedMode)
-        Me.fraAppSelect.Controls.Add(Me.cmdLoadAp)
-        Me.fraAppSelect.Location = New System.Drawing.Point(502, 8)
-        Me.fraAppSelect.Name = "fraAppSelect"
-        Me.fraAppSelect.Size = New System.Drawing.Size(262, 72)
-        Me.fraAppSelect.TabIndex = 11
-        Me.fraAppSelect.TabStop = False
-        Me.fraAppSelect.Text = "Application"
-        '
-        'lblApplication
-        '
-        Me.lblApplication.AutoSize = True
-        Me.lblApplication.Location = New System.Drawing.Point(6, 21)
-        Me.lblApplication.Name = "lblApplication"
-        Me.lblApplication.TabIndex = 0
-        Me.lblApplication.Text = "Application"
-        '
-        'nupdnApp
-        '
-        Me.nupdnApp.Location = New System.Drawing.Point(76, 18)
-        Me.nupdnApp.Maximum = New Decimal(New Integer() {4, 0, 0, 0})
-        Me.nupdnApp.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.nupdnApp.Name = "nupdnApp"
-        Me.nupdnApp.Size = New System.Drawing.Size(40, 20)
-        Me.nupdnApp.TabIndex = 1
-        Me.nupdnApp.Value = New Decimal(New Integer() {1, 0, 0, 0})
-        '
-        'txtApp
-        '
-        Me.txtApp.Location = New System.Drawing.Point(122, 18)
-        Me.txtApp.Name = "txtApp"
-        Me.txtApp.ReadOnly = True
-        Me.txtApp.Size = New System.Drawing.Size(134, 20)
-        Me.txtApp.TabIndex = 2
-        '
-        'radBasicMode
-        '
-        Me.radBasicMode.Checked = True
-        Me.radBasicMode.Location = New System.Drawing.Point(6, 44)
-        Me.radBasicMode.Name = "radBasicMode"
-        Me.radBasicMode.Size = New System.Drawing.Size(61, 20)
-        Me.radBasicMode.TabIndex = 3
-        Me.radBasicMode.TabStop = True
-        Me.radBasicMode.Text = "Basic"
-        Me.radBasicMode.UseVisualStyleBackColor = True
-        '
-        'radAdvancedMode
-        '
-        Me.radAdvancedMode.Location = New System.Drawing.Point(76, 44)
-        Me.radAdvancedMode.Name = "radAdvancedMode"
-        Me.radAdvancedMode.Size = New System.Drawing.Size(82, 20)
-        Me.radAdvancedMode.TabIndex = 4
-        Me.radAdvancedMode.Text = "Advanced"
-        Me.radAdvancedMode.UseVisualStyleBackColor = True
-        '
-        'cmdLoadAp
-        '
-        Me.cmdLoadAp.Location = New System.Drawing.Point(180, 42)
-        Me.cmdLoadAp.Name = "cmdLoadAp"
-        Me.cmdLoadAp.Size = New System.Drawing.Size(76, 24)
-        Me.cmdLoadAp.TabIndex = 5
-        Me.cmdLoadAp.Text = "Load App"
-        Me.cmdLoadAp.UseVisualStyleBackColor = True
-        '
-        'fraError
-        '
-        Me.fraError.Controls.Add(Me.Label47)
-        Me.fraError.Controls.Add(Me.txtER)
-        Me.fraError.Controls.Add(Me.cmdERreset)
-        Me.fraError.Controls.Add(Me.Label17)
-        Me.fraError.Controls.Add(Me.txtIT)
-        Me.fraError.Controls.Add(Me.Label48)
-        Me.fraError.Controls.Add(Me.txtIT2)
-        Me.fraError.Controls.Add(Me.lblSupply)
-        Me.fraError.Controls.Add(Me.txtVT)
-        Me.fraError.Location = New System.Drawing.Point(790, 52)
-        Me.fraError.Name = "fraError"
-        Me.fraError.Size = New System.Drawing.Size(216, 84)
-        Me.fraError.TabIndex = 1
-        Me.fraError.TabStop = False
-        Me.fraError.Text = "Fault"
-        Me.fraError.Visible = False
-        '
-        'Label47
-        '
-        Me.Label47.AutoSize = True
-        Me.Label47.Location = New System.Drawing.Point(6, 19)
-        Me.Label47.Name = "Label47"
-        Me.Label47.TabIndex = 0
-        Me.Label47.Text = "ER"
-        '
-        'txtER
-        '
-        Me.txtER.Location = New System.Drawing.Point(34, 16)
-        Me.txtER.Name = "txtER"
-        Me.txtER.ReadOnly = True
-        Me.txtER.Size = New System.Drawing.Size(50, 20)
-        Me.txtER.TabIndex = 1
-        '
-        'cmdERreset
-        '
-        Me.cmdERreset.Location = New System.Drawing.Point(90, 15)
-        Me.cmdERreset.Name = "cmdERreset"
-        Me.cmdERreset.Size = New System.Drawing.Size(60, 22)
-        Me.cmdERreset.TabIndex = 2
-        Me.cmdERreset.Text = "Reset"
-        Me.cmdERreset.UseVisualStyleBackColor = True
-        '
-        'Label17
-        '
-        Me.Label17.AutoSize = True
-        Me.Label17.Location = New System.Drawing.Point(6, 41)
-        Me.Label17.Name = "Label17"
-        Me.Label17.TabIndex = 3
-        Me.Label17.Text = "IT"
-        '
-        'txtIT
-        '
-        Me.txtIT.Location = New System.Drawing.Point(34, 38)
-        Me.txtIT.Name = "txtIT"
-        Me.txtIT.ReadOnly = True
-        Me.txtIT.Size = New System.Drawing.Size(50, 20)
-        Me.txtIT.TabIndex = 4
-        '
-        'Label48
-        '
-        Me.Label48.AutoSize = True
-        Me.Label48.Location = New System.Drawing.Point(90, 41)
-        Me.Label48.Name = "Label48"
-        Me.Label48.TabIndex = 5
-        Me.Label48.Text = "IT2"
-        '
-        'txtIT2
-        '
-        Me.txtIT2.Location = New System.Drawing.Point(120, 38)
-        Me.txtIT2.Name = "txtIT2"
-        Me.txtIT2.ReadOnly = True
-        Me.txtIT2.Size = New System.Drawing.Size(50, 20)
-        Me.txtIT2.TabIndex = 6
-        '
-        'lblSupply
-        '
-        Me.lblSupply.AutoSize = True
-        Me.lblSupply.Location = New System.Drawing.Point(6, 63)
-        Me.lblSupply.Name = "lblSupply"
-        Me.lblSupply.TabIndex = 7
-        Me.lblSupply.Text = "VT"
-        '
-        'txtVT
-        '
-        Me.txtVT.Location = New System.Drawing.Point(34, 60)
-        Me.txtVT.Name = "txtVT"
-        Me.txtVT.ReadOnly = True
-        Me.txtVT.Size = New System.Drawing.Size(80, 20)
-        Me.txtVT.TabIndex = 8
-        '
-        'fraBasic
-        '
-        Me.fraBasic.Controls.Add(Me.lblHTb)
-        Me.fraBasic.Controls.Add(Me.nupdnHTb)
-        Me.fraBasic.Controls.Add(Me.txtHTb)
-        Me.fraBasic.Controls.Add(Me.lblHCb)
-        Me.fraBasic.Controls.Add(Me.nupdnHCb)
-        Me.fraBasic.Controls.Add(Me.txtHCb)
-        Me.fraBasic.Controls.Add(Me.lblRCb)
-        Me.fraBasic.Controls.Add(Me.nupdnRCb)
-        Me.fraBasic.Controls.Add(Me.txtRCb)
-        Me.fraBasic.Controls.Add(Me.lblMSELb)
-        Me.fraBasic.Controls.Add(Me.nupdnMSELb)
-        Me.fraBasic.Controls.Add(Me.txtMSELb)
-        Me.fraBasic.Controls.Add(Me.lblEAb)
-        Me.fraBasic.Controls.Add(Me.nupdnEAb)
-        Me.fraBasic.Controls.Add(Me.txtEAb)
-        Me.fraBasic.Controls.Add(Me.lblFMb)
-        Me.fraBasic.Controls.Add(Me.nupdnFMb)
-        Me.fraBasic.Controls.Add(Me.txtFMb)
-        Me.fraBasic.Controls.Add(Me.lblCMb)
-        Me.fraBasic.Controls.Add(Me.nupdnCMb)
-        Me.fraBasic.Controls.Add(Me.txtCMb)
-        Me.fraBasic.Controls.Add(Me.lblFEb)
-        Me.fraBasic.Controls.Add(Me.nupdnFEb)
-        Me.fraBasic.Controls.Add(Me.txtFEb)
-        Me.fraBasic.Controls.Add(Me.fraCIb)
-        Me.fraBasic.Controls.Add(Me.cmdFDb)
-        Me.fraBasic.Location = New System.Drawing.Point(12, 139)
-        Me.fraBasic.Name = "fraBasic"
-        Me.fraBasic.Size = New System.Drawing.Size(466, 329)
-        Me.fraBasic.TabIndex = 2
-        Me.fraBasic.TabStop = False
-        Me.fraBasic.Text = "Basic Settings"
-        '
-        'lblHTb
-        '
-        Me.lblHTb.AutoSize = True
-        Me.lblHTb.Location = New System.Drawing.Point(10, 25)
-        Me.lblHTb.Name = "lblHTb"
-        Me.lblHTb.TabIndex = 0
-        Me.lblHTb.Text = "HT  Hold current delay (mS)"
-        '
-        'nupdnHTb
-        '
-        Me.nupdnHTb.Location = New System.Drawing.Point(194, 22)
-        Me.nupdnHTb.Maximum = New Decimal(New Integer() {65535, 0, 0, 0})
-        Me.nupdnHTb.Name = "nupdnHTb"
-        Me.nupdnHTb.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnHTb.TabIndex = 1
-        '
-        'txtHTb
-        '
-        Me.txtHTb.Location = New System.Drawing.Point(290, 22)
-        Me.txtHTb.Name = "txtHTb"
-        Me.txtHTb.ReadOnly = True
-        Me.txtHTb.Size = New System.Drawing.Size(165, 20)
-        Me.txtHTb.TabIndex = 2
-        '
-        'lblHCb
-        '
-        Me.lblHCb.AutoSize = True
-        Me.lblHCb.Location = New System.Drawing.Point(10, 53)
-        Me.lblHCb.Name = "lblHCb"
-        Me.lblHCb.TabIndex = 3
-        Me.lblHCb.Text = "HC  Hold current %"
-        '
-        'nupdnHCb
-        '
-        Me.nupdnHCb.Location = New System.Drawing.Point(194, 50)
-        Me.nupdnHCb.Maximum = New Decimal(New Integer() {100, 0, 0, 0})
-        Me.nupdnHCb.Name = "nupdnHCb"
-        Me.nupdnHCb.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnHCb.TabIndex = 4
-        '
-        'txtHCb
-        '
-        Me.txtHCb.Location = New System.Drawing.Point(290, 50)
-        Me.txtHCb.Name = "txtHCb"
-        Me.txtHCb.ReadOnly = True
-        Me.txtHCb.Size = New System.Drawing.Size(165, 20)
-        Me.txtHCb.TabIndex = 5
-        '
-        'lblRCb
-        '
-        Me.lblRCb.AutoSize = True
-        Me.lblRCb.Location = New System.Drawing.Point(10, 81)
-        Me.lblRCb.Name = "lblRCb"
-        Me.lblRCb.TabIndex = 6
-        Me.lblRCb.Text = "RC  Run current %"
-        '
-        'nupdnRCb
-        '
-        Me.nupdnRCb.Location = New System.Drawing.Point(194, 78)
-        Me.nupdnRCb.Maximum = New Decimal(New Integer() {100, 0, 0, 0})
-        Me.nupdnRCb.Name = "nupdnRCb"
-        Me.nupdnRCb.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnRCb.TabIndex = 7
-        '
-        'txtRCb
-        '
-        Me.txtRCb.Location = New System.Drawing.Point(290, 78)
-        Me.txtRCb.Name = "txtRCb"
-        Me.txtRCb.ReadOnly = True
-        Me.txtRCb.Size = New System.Drawing.Size(165, 20)
-        Me.txtRCb.TabIndex = 8
-        '
-        'lblMSELb
-        '
-        Me.lblMSELb.AutoSize = True
-        Me.lblMSELb.Location = New System.Drawing.Point(10, 109)
-        Me.lblMSELb.Name = "lblMSELb"
-        Me.lblMSELb.TabIndex = 9
-        Me.lblMSELb.Text = "MS  Microstep resolution"
-        '
-        'nupdnMSELb
-        '
-        Me.nupdnMSELb.Location = New System.Drawing.Point(194, 106)
-        Me.nupdnMSELb.Maximum = New Decimal(New Integer() {20, 0, 0, 0})
-        Me.nupdnMSELb.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.nupdnMSELb.Name = "nupdnMSELb"
-        Me.nupdnMSELb.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnMSELb.TabIndex = 10
-        Me.nupdnMSELb.Value = New Decimal(New Integer() {1, 0, 0, 0})
-        '
-        'txtMSELb
-        '
-        Me.txtMSELb.Location = New System.Drawing.Point(290, 106)
-        Me.txtMSELb.Name = "txtMSELb"
-        Me.txtMSELb.ReadOnly = True
-        Me.txtMSELb.Size = New System.Drawing.Size(165, 20)
-        Me.txtMSELb.TabIndex = 11
-        '
-        'lblEAb
-        '
-        Me.lblEAb.AutoSize = True
-        Me.lblEAb.Location = New System.Drawing.Point(10, 137)
-        Me.lblEAb.Name = "lblEAb"
-        Me.lblEAb.TabIndex = 12
-        Me.lblEAb.Text = "EA  Enable active"
-        '
-        'nupdnEAb
-        '
-        Me.nupdnEAb.Location = New System.Drawing.Point(194, 134)
-        Me.nupdnEAb.Maximum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.nupdnEAb.Name = "nupdnEAb"
-        Me.nupdnEAb.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnEAb.TabIndex = 13
-        '
-        'txtEAb
-        '
-        Me.txtEAb.Location = New System.Drawing.Point(290, 134)
-        Me.txtEAb.Name = "txtEAb"
-        Me.txtEAb.ReadOnly = True
-        Me.txtEAb.Size = New System.Drawing.Size(165, 20)
-        Me.txtEAb.TabIndex = 14
-        '
-        'lblFMb
-        '
-        Me.lblFMb.AutoSize = True
-        Me.lblFMb.Location = New System.Drawing.Point(10, 165)
-        Me.lblFMb.Name = "lblFMb"
-        Me.lblFMb.TabIndex = 15
-        Me.lblFMb.Text = "FM  Step/Dir filter"
-        '
-        'nupdnFMb
-        '
-        Me.nupdnFMb.Location = New System.Drawing.Point(194, 162)
-        Me.nupdnFMb.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
-        Me.nupdnFMb.Name = "nupdnFMb"
-        Me.nupdnFMb.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnFMb.TabIndex = 16
-        '
-        'txtFMb
-        '
-        Me.txtFMb.Location = New System.Drawing.Point(290, 162)
-        Me.txtFMb.Name = "txtFMb"
-        Me.txtFMb.ReadOnly = True
-        Me.txtFMb.Size = New System.Drawing.Size(165, 20)
-        Me.txtFMb.TabIndex = 17
-        '
-        'lblCMb
-        '
-        Me.lblCMb.AutoSize = True
-        Me.lblCMb.Location = New System.Drawing.Point(10, 193)
-        Me.lblCMb.Name = "lblCMb"
-        Me.lblCMb.TabIndex = 18
-        Me.lblCMb.Text = "CM"
-        '
-        'nupdnCMb
-        '
-        Me.nupdnCMb.Location = New System.Drawing.Point(194, 190)
-        Me.nupdnCMb.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
-        Me.nupdnCMb.Name = "nupdnCMb"
-        Me.nupdnCMb.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnCMb.TabIndex = 19
-        '
-        'txtCMb
-        '
-        Me.txtCMb.Location = New System.Drawing.Point(290, 190)
-        Me.txtCMb.Name = "txtCMb"
-        Me.txtCMb.ReadOnly = True
-        Me.txtCMb.Size = New System.Drawing.Size(165, 20)
-        Me.txtCMb.TabIndex = 20
-        '
-        'lblFEb
-        '
-        Me.lblFEb.AutoSize = True
-        Me.lblFEb.Location = New System.Drawing.Point(10, 221)
-        Me.lblFEb.Name = "lblFEb"
-        Me.lblFEb.TabIndex = 21
-        Me.lblFEb.Text = "FE  Enable filter (mS)"
-        '
-        'nupdnFEb
-        '
-        Me.nupdnFEb.Location = New System.Drawing.Point(194, 218)
-        Me.nupdnFEb.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
-        Me.nupdnFEb.Name = "nupdnFEb"
-        Me.nupdnFEb.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnFEb.TabIndex = 22
-        '
-        'txtFEb
-        '
-        Me.txtFEb.Location = New System.Drawing.Point(290, 218)
-        Me.txtFEb.Name = "txtFEb"
-        Me.txtFEb.ReadOnly = True
-        Me.txtFEb.Size = New System.Drawing.Size(165, 20)
-        Me.txtFEb.TabIndex = 23
-        '
-        'fraCIb
-        '
-        Me.fraCIb.Controls.Add(Me.chkCI1b)
-        Me.fraCIb.Controls.Add(Me.chkCI2b)
-        Me.fraCIb.Location = New System.Drawing.Point(10, 250)
-        Me.fraCIb.Name = "fraCIb"
-        Me.fraCIb.Size = New System.Drawing.Size(200, 66)
-        Me.fraCIb.TabIndex = 24
-        Me.fraCIb.TabStop = False
-        Me.fraCIb.Text = "CI"
-        '
-        'chkCI1b
-        '
-        Me.chkCI1b.Location = New System.Drawing.Point(10, 20)
-        Me.chkCI1b.Name = "chkCI1b"
-        Me.chkCI1b.Size = New System.Drawing.Size(54, 20)
-        Me.chkCI1b.TabIndex = 0
-        Me.chkCI1b.Tag = "1"
-        Me.chkCI1b.Text = "CI 1"
-        Me.chkCI1b.UseVisualStyleBackColor = True
-        '
-        'chkCI2b
-        '
-        Me.chkCI2b.Location = New System.Drawing.Point(10, 42)
-        Me.chkCI2b.Name = "chkCI2b"
-        Me.chkCI2b.Size = New System.Drawing.Size(54, 20)
-        Me.chkCI2b.TabIndex = 1
-        Me.chkCI2b.Tag = "2"
-        Me.chkCI2b.Text = "CI 2"
-        Me.chkCI2b.UseVisualStyleBackColor = True
-        '
-        'cmdFDb
-        '
-        Me.cmdFDb.Location = New System.Drawing.Point(230, 270)
-        Me.cmdFDb.Name = "cmdFDb"
-        Me.cmdFDb.Size = New System.Drawing.Size(226, 30)
-        Me.cmdFDb.TabIndex = 25
-        Me.cmdFDb.Text = "Restore Application Defaults"
-        Me.cmdFDb.UseVisualStyleBackColor = True
-        '
-        'fraDevIDb
-        '
-        Me.fraDevIDb.Controls.Add(Me.lblPNb)
-        Me.fraDevIDb.Controls.Add(Me.txtPartnoB)
-        Me.fraDevIDb.Controls.Add(Me.lblSNb)
-        Me.fraDevIDb.Controls.Add(Me.txtSerNoB)
-        Me.fraDevIDb.Controls.Add(Me.lblFWVerB)
-        Me.fraDevIDb.Controls.Add(Me.txtFWVerB)
-        Me.fraDevIDb.Controls.Add(Me.lblHWVerB)
-        Me.fraDevIDb.Controls.Add(Me.txtHWVerB)
-        Me.fraDevIDb.Location = New System.Drawing.Point(511, 139)
-        Me.fraDevIDb.Name = "fraDevIDb"
-        Me.fraDevIDb.Size = New System.Drawing.Size(466, 163)
-        Me.fraDevIDb.TabIndex = 3
-        Me.fraDevIDb.TabStop = False
-        Me.fraDevIDb.Text = "Device ID"
-        '
-        'lblPNb
-        '
-        Me.lblPNb.AutoSize = True
-        Me.lblPNb.Location = New System.Drawing.Point(10, 27)
-        Me.lblPNb.Name = "lblPNb"
-        Me.lblPNb.TabIndex = 0
-        Me.lblPNb.Text = "Part number"
-        '
-        'txtPartnoB
-        '
-        Me.txtPartnoB.Location = New System.Drawing.Point(154, 24)
-        Me.txtPartnoB.Name = "txtPartnoB"
-        Me.txtPartnoB.ReadOnly = True
-        Me.txtPartnoB.Size = New System.Drawing.Size(300, 20)
-        Me.txtPartnoB.TabIndex = 1
-        '
-        'lblSNb
-        '
-        Me.lblSNb.AutoSize = True
-        Me.lblSNb.Location = New System.Drawing.Point(10, 57)
-        Me.lblSNb.Name = "lblSNb"
-        Me.lblSNb.TabIndex = 2
-        Me.lblSNb.Text = "Serial number"
-        '
-        'txtSerNoB
-        '
-        Me.txtSerNoB.Location = New System.Drawing.Point(154, 54)
-        Me.txtSerNoB.Name = "txtSerNoB"
-        Me.txtSerNoB.ReadOnly = True
-        Me.txtSerNoB.Size = New System.Drawing.Size(300, 20)
-        Me.txtSerNoB.TabIndex = 3
-        '
-        'lblFWVerB
-        '
-        Me.lblFWVerB.AutoSize = True
-        Me.lblFWVerB.Location = New System.Drawing.Point(10, 87)
-        Me.lblFWVerB.Name = "lblFWVerB"
-        Me.lblFWVerB.TabIndex = 4
-        Me.lblFWVerB.Text = "Firmware version"
-        '
-        'txtFWVerB
-        '
-        Me.txtFWVerB.Location = New System.Drawing.Point(154, 84)
-        Me.txtFWVerB.Name = "txtFWVerB"
-        Me.txtFWVerB.ReadOnly = True
-        Me.txtFWVerB.Size = New System.Drawing.Size(300, 20)
-        Me.txtFWVerB.TabIndex = 5
-        '
-        'lblHWVerB
-        '
-        Me.lblHWVerB.AutoSize = True
-        Me.lblHWVerB.Location = New System.Drawing.Point(10, 117)
-        Me.lblHWVerB.Name = "lblHWVerB"
-        Me.lblHWVerB.TabIndex = 6
-        Me.lblHWVerB.Text = "Hardware version"
-        '
-        'txtHWVerB
-        '
-        Me.txtHWVerB.Location = New System.Drawing.Point(154, 114)
-        Me.txtHWVerB.Name = "txtHWVerB"
-        Me.txtHWVerB.ReadOnly = True
-        Me.txtHWVerB.Size = New System.Drawing.Size(300, 20)
-        Me.txtHWVerB.TabIndex = 7
-        '
         'tabMain
         '
         Me.tabMain.Controls.Add(Me.tbgAccuStep)
@@ -1219,7 +590,7 @@ Partial Class frmMain
         Me.tabMain.Name = "tabMain"
         Me.tabMain.SelectedIndex = 0
         Me.tabMain.Size = New System.Drawing.Size(994, 354)
-        Me.tabMain.TabIndex = 4
+        Me.tabMain.TabIndex = 0
         '
         'tbgAccuStep
         '
@@ -3245,6 +2616,9 @@ Partial Class frmMain
         '
         'fraAccDecl
         '
+        Me.fraAccDecl.Controls.Add(Me.lblSL)
+        Me.fraAccDecl.Controls.Add(Me.txtSL)
+        Me.fraAccDecl.Controls.Add(Me.cmdSL)
         Me.fraAccDecl.Controls.Add(Me.Label15)
         Me.fraAccDecl.Controls.Add(Me.nupdnA)
         Me.fraAccDecl.Controls.Add(Me.txtA)
@@ -3259,17 +2633,41 @@ Partial Class frmMain
         Me.fraAccDecl.Controls.Add(Me.txtVM)
         Me.fraAccDecl.Location = New System.Drawing.Point(6, 6)
         Me.fraAccDecl.Name = "fraAccDecl"
-        Me.fraAccDecl.Size = New System.Drawing.Size(380, 136)
+        Me.fraAccDecl.Size = New System.Drawing.Size(380, 162)
         Me.fraAccDecl.TabIndex = 0
         Me.fraAccDecl.TabStop = False
         Me.fraAccDecl.Text = "Acceleration and Velocity"
+        '
+        'lblSL
+        '
+        Me.lblSL.AutoSize = True
+        Me.lblSL.Location = New System.Drawing.Point(8, 127)
+        Me.lblSL.Name = "lblSL"
+        Me.lblSL.TabIndex = 0
+        Me.lblSL.Text = "SL  Slew (steps/sec.)"
+        '
+        'txtSL
+        '
+        Me.txtSL.Location = New System.Drawing.Point(162, 124)
+        Me.txtSL.Name = "txtSL"
+        Me.txtSL.Size = New System.Drawing.Size(90, 20)
+        Me.txtSL.TabIndex = 1
+        '
+        'cmdSL
+        '
+        Me.cmdSL.Location = New System.Drawing.Point(258, 123)
+        Me.cmdSL.Name = "cmdSL"
+        Me.cmdSL.Size = New System.Drawing.Size(60, 23)
+        Me.cmdSL.TabIndex = 2
+        Me.cmdSL.Text = "Go"
+        Me.cmdSL.UseVisualStyleBackColor = True
         '
         'Label15
         '
         Me.Label15.AutoSize = True
         Me.Label15.Location = New System.Drawing.Point(8, 23)
         Me.Label15.Name = "Label15"
-        Me.Label15.TabIndex = 0
+        Me.Label15.TabIndex = 3
         Me.Label15.Text = "A  Acceleration"
         '
         'nupdnA
@@ -3279,7 +2677,7 @@ Partial Class frmMain
         Me.nupdnA.Minimum = New Decimal(New Integer() {66, 0, 0, 0})
         Me.nupdnA.Name = "nupdnA"
         Me.nupdnA.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnA.TabIndex = 1
+        Me.nupdnA.TabIndex = 4
         Me.nupdnA.Value = New Decimal(New Integer() {66, 0, 0, 0})
         '
         'txtA
@@ -3287,14 +2685,14 @@ Partial Class frmMain
         Me.txtA.Location = New System.Drawing.Point(258, 20)
         Me.txtA.Name = "txtA"
         Me.txtA.Size = New System.Drawing.Size(110, 20)
-        Me.txtA.TabIndex = 2
+        Me.txtA.TabIndex = 5
         '
         'Label18
         '
         Me.Label18.AutoSize = True
         Me.Label18.Location = New System.Drawing.Point(8, 49)
         Me.Label18.Name = "Label18"
-        Me.Label18.TabIndex = 3
+        Me.Label18.TabIndex = 6
         Me.Label18.Text = "D  Deceleration"
         '
         'nupdnD
@@ -3304,7 +2702,7 @@ Partial Class frmMain
         Me.nupdnD.Minimum = New Decimal(New Integer() {66, 0, 0, 0})
         Me.nupdnD.Name = "nupdnD"
         Me.nupdnD.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnD.TabIndex = 4
+        Me.nupdnD.TabIndex = 7
         Me.nupdnD.Value = New Decimal(New Integer() {66, 0, 0, 0})
         '
         'txtD
@@ -3312,14 +2710,14 @@ Partial Class frmMain
         Me.txtD.Location = New System.Drawing.Point(258, 46)
         Me.txtD.Name = "txtD"
         Me.txtD.Size = New System.Drawing.Size(110, 20)
-        Me.txtD.TabIndex = 5
+        Me.txtD.TabIndex = 8
         '
         'Label40
         '
         Me.Label40.AutoSize = True
         Me.Label40.Location = New System.Drawing.Point(8, 75)
         Me.Label40.Name = "Label40"
-        Me.Label40.TabIndex = 6
+        Me.Label40.TabIndex = 9
         Me.Label40.Text = "VI  Initial velocity"
         '
         'nupdnVI
@@ -3329,7 +2727,7 @@ Partial Class frmMain
         Me.nupdnVI.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.nupdnVI.Name = "nupdnVI"
         Me.nupdnVI.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnVI.TabIndex = 7
+        Me.nupdnVI.TabIndex = 10
         Me.nupdnVI.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'txtVI
@@ -3337,14 +2735,14 @@ Partial Class frmMain
         Me.txtVI.Location = New System.Drawing.Point(258, 72)
         Me.txtVI.Name = "txtVI"
         Me.txtVI.Size = New System.Drawing.Size(110, 20)
-        Me.txtVI.TabIndex = 8
+        Me.txtVI.TabIndex = 11
         '
         'Label39
         '
         Me.Label39.AutoSize = True
         Me.Label39.Location = New System.Drawing.Point(8, 101)
         Me.Label39.Name = "Label39"
-        Me.Label39.TabIndex = 9
+        Me.Label39.TabIndex = 12
         Me.Label39.Text = "VM  Maximum velocity"
         '
         'nupdnVM
@@ -3354,7 +2752,7 @@ Partial Class frmMain
         Me.nupdnVM.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.nupdnVM.Name = "nupdnVM"
         Me.nupdnVM.Size = New System.Drawing.Size(90, 20)
-        Me.nupdnVM.TabIndex = 10
+        Me.nupdnVM.TabIndex = 13
         Me.nupdnVM.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'txtVM
@@ -3362,7 +2760,7 @@ Partial Class frmMain
         Me.txtVM.Location = New System.Drawing.Point(258, 98)
         Me.txtVM.Name = "txtVM"
         Me.txtVM.Size = New System.Drawing.Size(110, 20)
-        Me.txtVM.TabIndex = 11
+        Me.txtVM.TabIndex = 14
         '
         'fraMotionFlags
         '
@@ -3430,47 +2828,20 @@ Partial Class frmMain
         'fraVEL
         '
         Me.fraVEL.Controls.Add(Me.Label7)
-        Me.fraVEL.Controls.Add(Me.lblSL)
-        Me.fraVEL.Controls.Add(Me.txtSL)
-        Me.fraVEL.Controls.Add(Me.cmdSL)
-        Me.fraVEL.Location = New System.Drawing.Point(6, 148)
+        Me.fraVEL.Location = New System.Drawing.Point(6, 174)
         Me.fraVEL.Name = "fraVEL"
-        Me.fraVEL.Size = New System.Drawing.Size(380, 60)
+        Me.fraVEL.Size = New System.Drawing.Size(380, 50)
         Me.fraVEL.TabIndex = 2
         Me.fraVEL.TabStop = False
-        Me.fraVEL.Text = "Slew"
+        Me.fraVEL.Text = "Velocity"
         '
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(8, 25)
+        Me.Label7.Location = New System.Drawing.Point(8, 22)
         Me.Label7.Name = "Label7"
         Me.Label7.TabIndex = 0
         Me.Label7.Text = "SL"
-        '
-        'lblSL
-        '
-        Me.lblSL.AutoSize = True
-        Me.lblSL.Location = New System.Drawing.Point(40, 25)
-        Me.lblSL.Name = "lblSL"
-        Me.lblSL.TabIndex = 1
-        Me.lblSL.Text = "Steps/Sec."
-        '
-        'txtSL
-        '
-        Me.txtSL.Location = New System.Drawing.Point(164, 22)
-        Me.txtSL.Name = "txtSL"
-        Me.txtSL.Size = New System.Drawing.Size(110, 20)
-        Me.txtSL.TabIndex = 2
-        '
-        'cmdSL
-        '
-        Me.cmdSL.Location = New System.Drawing.Point(280, 20)
-        Me.cmdSL.Name = "cmdSL"
-        Me.cmdSL.Size = New System.Drawing.Size(60, 24)
-        Me.cmdSL.TabIndex = 3
-        Me.cmdSL.Text = "Go"
-        Me.cmdSL.UseVisualStyleBackColor = True
         '
         'tpgMotion3
         '
@@ -4199,6 +3570,635 @@ Partial Class frmMain
         Me.cmdUnLock.Text = "Unlock"
         Me.cmdUnLock.UseVisualStyleBackColor = True
         '
+        'fraBasic
+        '
+        Me.fraBasic.Controls.Add(Me.lblHTb)
+        Me.fraBasic.Controls.Add(Me.nupdnHTb)
+        Me.fraBasic.Controls.Add(Me.txtHTb)
+        Me.fraBasic.Controls.Add(Me.lblHCb)
+        Me.fraBasic.Controls.Add(Me.nupdnHCb)
+        Me.fraBasic.Controls.Add(Me.txtHCb)
+        Me.fraBasic.Controls.Add(Me.lblRCb)
+        Me.fraBasic.Controls.Add(Me.nupdnRCb)
+        Me.fraBasic.Controls.Add(Me.txtRCb)
+        Me.fraBasic.Controls.Add(Me.lblMSELb)
+        Me.fraBasic.Controls.Add(Me.nupdnMSELb)
+        Me.fraBasic.Controls.Add(Me.txtMSELb)
+        Me.fraBasic.Controls.Add(Me.lblEAb)
+        Me.fraBasic.Controls.Add(Me.nupdnEAb)
+        Me.fraBasic.Controls.Add(Me.txtEAb)
+        Me.fraBasic.Controls.Add(Me.lblFMb)
+        Me.fraBasic.Controls.Add(Me.nupdnFMb)
+        Me.fraBasic.Controls.Add(Me.txtFMb)
+        Me.fraBasic.Controls.Add(Me.lblCMb)
+        Me.fraBasic.Controls.Add(Me.nupdnCMb)
+        Me.fraBasic.Controls.Add(Me.txtCMb)
+        Me.fraBasic.Controls.Add(Me.lblFEb)
+        Me.fraBasic.Controls.Add(Me.nupdnFEb)
+        Me.fraBasic.Controls.Add(Me.txtFEb)
+        Me.fraBasic.Controls.Add(Me.fraCIb)
+        Me.fraBasic.Controls.Add(Me.cmdFDb)
+        Me.fraBasic.Location = New System.Drawing.Point(12, 139)
+        Me.fraBasic.Name = "fraBasic"
+        Me.fraBasic.Size = New System.Drawing.Size(466, 329)
+        Me.fraBasic.TabIndex = 1
+        Me.fraBasic.TabStop = False
+        Me.fraBasic.Text = "Basic Settings"
+        '
+        'lblHTb
+        '
+        Me.lblHTb.AutoSize = True
+        Me.lblHTb.Location = New System.Drawing.Point(10, 25)
+        Me.lblHTb.Name = "lblHTb"
+        Me.lblHTb.TabIndex = 0
+        Me.lblHTb.Text = "HT  Hold current delay (mS)"
+        '
+        'nupdnHTb
+        '
+        Me.nupdnHTb.Location = New System.Drawing.Point(194, 22)
+        Me.nupdnHTb.Maximum = New Decimal(New Integer() {65535, 0, 0, 0})
+        Me.nupdnHTb.Name = "nupdnHTb"
+        Me.nupdnHTb.Size = New System.Drawing.Size(90, 20)
+        Me.nupdnHTb.TabIndex = 1
+        '
+        'txtHTb
+        '
+        Me.txtHTb.Location = New System.Drawing.Point(290, 22)
+        Me.txtHTb.Name = "txtHTb"
+        Me.txtHTb.ReadOnly = True
+        Me.txtHTb.Size = New System.Drawing.Size(165, 20)
+        Me.txtHTb.TabIndex = 2
+        '
+        'lblHCb
+        '
+        Me.lblHCb.AutoSize = True
+        Me.lblHCb.Location = New System.Drawing.Point(10, 53)
+        Me.lblHCb.Name = "lblHCb"
+        Me.lblHCb.TabIndex = 3
+        Me.lblHCb.Text = "HC  Hold current %"
+        '
+        'nupdnHCb
+        '
+        Me.nupdnHCb.Location = New System.Drawing.Point(194, 50)
+        Me.nupdnHCb.Maximum = New Decimal(New Integer() {100, 0, 0, 0})
+        Me.nupdnHCb.Name = "nupdnHCb"
+        Me.nupdnHCb.Size = New System.Drawing.Size(90, 20)
+        Me.nupdnHCb.TabIndex = 4
+        '
+        'txtHCb
+        '
+        Me.txtHCb.Location = New System.Drawing.Point(290, 50)
+        Me.txtHCb.Name = "txtHCb"
+        Me.txtHCb.ReadOnly = True
+        Me.txtHCb.Size = New System.Drawing.Size(165, 20)
+        Me.txtHCb.TabIndex = 5
+        '
+        'lblRCb
+        '
+        Me.lblRCb.AutoSize = True
+        Me.lblRCb.Location = New System.Drawing.Point(10, 81)
+        Me.lblRCb.Name = "lblRCb"
+        Me.lblRCb.TabIndex = 6
+        Me.lblRCb.Text = "RC  Run current %"
+        '
+        'nupdnRCb
+        '
+        Me.nupdnRCb.Location = New System.Drawing.Point(194, 78)
+        Me.nupdnRCb.Maximum = New Decimal(New Integer() {100, 0, 0, 0})
+        Me.nupdnRCb.Name = "nupdnRCb"
+        Me.nupdnRCb.Size = New System.Drawing.Size(90, 20)
+        Me.nupdnRCb.TabIndex = 7
+        '
+        'txtRCb
+        '
+        Me.txtRCb.Location = New System.Drawing.Point(290, 78)
+        Me.txtRCb.Name = "txtRCb"
+        Me.txtRCb.ReadOnly = True
+        Me.txtRCb.Size = New System.Drawing.Size(165, 20)
+        Me.txtRCb.TabIndex = 8
+        '
+        'lblMSELb
+        '
+        Me.lblMSELb.AutoSize = True
+        Me.lblMSELb.Location = New System.Drawing.Point(10, 109)
+        Me.lblMSELb.Name = "lblMSELb"
+        Me.lblMSELb.TabIndex = 9
+        Me.lblMSELb.Text = "MS  Microstep resolution"
+        '
+        'nupdnMSELb
+        '
+        Me.nupdnMSELb.Location = New System.Drawing.Point(194, 106)
+        Me.nupdnMSELb.Maximum = New Decimal(New Integer() {20, 0, 0, 0})
+        Me.nupdnMSELb.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nupdnMSELb.Name = "nupdnMSELb"
+        Me.nupdnMSELb.Size = New System.Drawing.Size(90, 20)
+        Me.nupdnMSELb.TabIndex = 10
+        Me.nupdnMSELb.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        '
+        'txtMSELb
+        '
+        Me.txtMSELb.Location = New System.Drawing.Point(290, 106)
+        Me.txtMSELb.Name = "txtMSELb"
+        Me.txtMSELb.ReadOnly = True
+        Me.txtMSELb.Size = New System.Drawing.Size(165, 20)
+        Me.txtMSELb.TabIndex = 11
+        '
+        'lblEAb
+        '
+        Me.lblEAb.AutoSize = True
+        Me.lblEAb.Location = New System.Drawing.Point(10, 137)
+        Me.lblEAb.Name = "lblEAb"
+        Me.lblEAb.TabIndex = 12
+        Me.lblEAb.Text = "EA  Enable active"
+        '
+        'nupdnEAb
+        '
+        Me.nupdnEAb.Location = New System.Drawing.Point(194, 134)
+        Me.nupdnEAb.Maximum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nupdnEAb.Name = "nupdnEAb"
+        Me.nupdnEAb.Size = New System.Drawing.Size(90, 20)
+        Me.nupdnEAb.TabIndex = 13
+        '
+        'txtEAb
+        '
+        Me.txtEAb.Location = New System.Drawing.Point(290, 134)
+        Me.txtEAb.Name = "txtEAb"
+        Me.txtEAb.ReadOnly = True
+        Me.txtEAb.Size = New System.Drawing.Size(165, 20)
+        Me.txtEAb.TabIndex = 14
+        '
+        'lblFMb
+        '
+        Me.lblFMb.AutoSize = True
+        Me.lblFMb.Location = New System.Drawing.Point(10, 165)
+        Me.lblFMb.Name = "lblFMb"
+        Me.lblFMb.TabIndex = 15
+        Me.lblFMb.Text = "FM  Step/Dir filter"
+        '
+        'nupdnFMb
+        '
+        Me.nupdnFMb.Location = New System.Drawing.Point(194, 162)
+        Me.nupdnFMb.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
+        Me.nupdnFMb.Name = "nupdnFMb"
+        Me.nupdnFMb.Size = New System.Drawing.Size(90, 20)
+        Me.nupdnFMb.TabIndex = 16
+        '
+        'txtFMb
+        '
+        Me.txtFMb.Location = New System.Drawing.Point(290, 162)
+        Me.txtFMb.Name = "txtFMb"
+        Me.txtFMb.ReadOnly = True
+        Me.txtFMb.Size = New System.Drawing.Size(165, 20)
+        Me.txtFMb.TabIndex = 17
+        '
+        'lblCMb
+        '
+        Me.lblCMb.AutoSize = True
+        Me.lblCMb.Location = New System.Drawing.Point(10, 193)
+        Me.lblCMb.Name = "lblCMb"
+        Me.lblCMb.TabIndex = 18
+        Me.lblCMb.Text = "CM"
+        '
+        'nupdnCMb
+        '
+        Me.nupdnCMb.Location = New System.Drawing.Point(194, 190)
+        Me.nupdnCMb.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
+        Me.nupdnCMb.Name = "nupdnCMb"
+        Me.nupdnCMb.Size = New System.Drawing.Size(90, 20)
+        Me.nupdnCMb.TabIndex = 19
+        '
+        'txtCMb
+        '
+        Me.txtCMb.Location = New System.Drawing.Point(290, 190)
+        Me.txtCMb.Name = "txtCMb"
+        Me.txtCMb.ReadOnly = True
+        Me.txtCMb.Size = New System.Drawing.Size(165, 20)
+        Me.txtCMb.TabIndex = 20
+        '
+        'lblFEb
+        '
+        Me.lblFEb.AutoSize = True
+        Me.lblFEb.Location = New System.Drawing.Point(10, 221)
+        Me.lblFEb.Name = "lblFEb"
+        Me.lblFEb.TabIndex = 21
+        Me.lblFEb.Text = "FE  Enable filter (mS)"
+        '
+        'nupdnFEb
+        '
+        Me.nupdnFEb.Location = New System.Drawing.Point(194, 218)
+        Me.nupdnFEb.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
+        Me.nupdnFEb.Name = "nupdnFEb"
+        Me.nupdnFEb.Size = New System.Drawing.Size(90, 20)
+        Me.nupdnFEb.TabIndex = 22
+        '
+        'txtFEb
+        '
+        Me.txtFEb.Location = New System.Drawing.Point(290, 218)
+        Me.txtFEb.Name = "txtFEb"
+        Me.txtFEb.ReadOnly = True
+        Me.txtFEb.Size = New System.Drawing.Size(165, 20)
+        Me.txtFEb.TabIndex = 23
+        '
+        'fraCIb
+        '
+        Me.fraCIb.Controls.Add(Me.chkCI1b)
+        Me.fraCIb.Controls.Add(Me.chkCI2b)
+        Me.fraCIb.Location = New System.Drawing.Point(10, 250)
+        Me.fraCIb.Name = "fraCIb"
+        Me.fraCIb.Size = New System.Drawing.Size(200, 66)
+        Me.fraCIb.TabIndex = 24
+        Me.fraCIb.TabStop = False
+        Me.fraCIb.Text = "CI"
+        '
+        'chkCI1b
+        '
+        Me.chkCI1b.Location = New System.Drawing.Point(10, 20)
+        Me.chkCI1b.Name = "chkCI1b"
+        Me.chkCI1b.Size = New System.Drawing.Size(54, 20)
+        Me.chkCI1b.TabIndex = 0
+        Me.chkCI1b.Tag = "1"
+        Me.chkCI1b.Text = "CI 1"
+        Me.chkCI1b.UseVisualStyleBackColor = True
+        '
+        'chkCI2b
+        '
+        Me.chkCI2b.Location = New System.Drawing.Point(10, 42)
+        Me.chkCI2b.Name = "chkCI2b"
+        Me.chkCI2b.Size = New System.Drawing.Size(54, 20)
+        Me.chkCI2b.TabIndex = 1
+        Me.chkCI2b.Tag = "2"
+        Me.chkCI2b.Text = "CI 2"
+        Me.chkCI2b.UseVisualStyleBackColor = True
+        '
+        'cmdFDb
+        '
+        Me.cmdFDb.Location = New System.Drawing.Point(230, 270)
+        Me.cmdFDb.Name = "cmdFDb"
+        Me.cmdFDb.Size = New System.Drawing.Size(226, 30)
+        Me.cmdFDb.TabIndex = 25
+        Me.cmdFDb.Text = "Restore Application Defaults"
+        Me.cmdFDb.UseVisualStyleBackColor = True
+        '
+        'fraDevIDb
+        '
+        Me.fraDevIDb.Controls.Add(Me.lblPNb)
+        Me.fraDevIDb.Controls.Add(Me.txtPartnoB)
+        Me.fraDevIDb.Controls.Add(Me.lblSNb)
+        Me.fraDevIDb.Controls.Add(Me.txtSerNoB)
+        Me.fraDevIDb.Controls.Add(Me.lblFWVerB)
+        Me.fraDevIDb.Controls.Add(Me.txtFWVerB)
+        Me.fraDevIDb.Controls.Add(Me.lblHWVerB)
+        Me.fraDevIDb.Controls.Add(Me.txtHWVerB)
+        Me.fraDevIDb.Location = New System.Drawing.Point(511, 139)
+        Me.fraDevIDb.Name = "fraDevIDb"
+        Me.fraDevIDb.Size = New System.Drawing.Size(466, 163)
+        Me.fraDevIDb.TabIndex = 2
+        Me.fraDevIDb.TabStop = False
+        Me.fraDevIDb.Text = "Device ID"
+        '
+        'lblPNb
+        '
+        Me.lblPNb.AutoSize = True
+        Me.lblPNb.Location = New System.Drawing.Point(10, 27)
+        Me.lblPNb.Name = "lblPNb"
+        Me.lblPNb.TabIndex = 0
+        Me.lblPNb.Text = "Part number"
+        '
+        'txtPartnoB
+        '
+        Me.txtPartnoB.Location = New System.Drawing.Point(154, 24)
+        Me.txtPartnoB.Name = "txtPartnoB"
+        Me.txtPartnoB.ReadOnly = True
+        Me.txtPartnoB.Size = New System.Drawing.Size(300, 20)
+        Me.txtPartnoB.TabIndex = 1
+        '
+        'lblSNb
+        '
+        Me.lblSNb.AutoSize = True
+        Me.lblSNb.Location = New System.Drawing.Point(10, 57)
+        Me.lblSNb.Name = "lblSNb"
+        Me.lblSNb.TabIndex = 2
+        Me.lblSNb.Text = "Serial number"
+        '
+        'txtSerNoB
+        '
+        Me.txtSerNoB.Location = New System.Drawing.Point(154, 54)
+        Me.txtSerNoB.Name = "txtSerNoB"
+        Me.txtSerNoB.ReadOnly = True
+        Me.txtSerNoB.Size = New System.Drawing.Size(300, 20)
+        Me.txtSerNoB.TabIndex = 3
+        '
+        'lblFWVerB
+        '
+        Me.lblFWVerB.AutoSize = True
+        Me.lblFWVerB.Location = New System.Drawing.Point(10, 87)
+        Me.lblFWVerB.Name = "lblFWVerB"
+        Me.lblFWVerB.TabIndex = 4
+        Me.lblFWVerB.Text = "Firmware version"
+        '
+        'txtFWVerB
+        '
+        Me.txtFWVerB.Location = New System.Drawing.Point(154, 84)
+        Me.txtFWVerB.Name = "txtFWVerB"
+        Me.txtFWVerB.ReadOnly = True
+        Me.txtFWVerB.Size = New System.Drawing.Size(300, 20)
+        Me.txtFWVerB.TabIndex = 5
+        '
+        'lblHWVerB
+        '
+        Me.lblHWVerB.AutoSize = True
+        Me.lblHWVerB.Location = New System.Drawing.Point(10, 117)
+        Me.lblHWVerB.Name = "lblHWVerB"
+        Me.lblHWVerB.TabIndex = 6
+        Me.lblHWVerB.Text = "Hardware version"
+        '
+        'txtHWVerB
+        '
+        Me.txtHWVerB.Location = New System.Drawing.Point(154, 114)
+        Me.txtHWVerB.Name = "txtHWVerB"
+        Me.txtHWVerB.ReadOnly = True
+        Me.txtHWVerB.Size = New System.Drawing.Size(300, 20)
+        Me.txtHWVerB.TabIndex = 7
+        '
+        'fraError
+        '
+        Me.fraError.Controls.Add(Me.Label47)
+        Me.fraError.Controls.Add(Me.txtER)
+        Me.fraError.Controls.Add(Me.cmdERreset)
+        Me.fraError.Controls.Add(Me.Label17)
+        Me.fraError.Controls.Add(Me.txtIT)
+        Me.fraError.Controls.Add(Me.Label48)
+        Me.fraError.Controls.Add(Me.txtIT2)
+        Me.fraError.Controls.Add(Me.lblSupply)
+        Me.fraError.Controls.Add(Me.txtVT)
+        Me.fraError.Location = New System.Drawing.Point(790, 52)
+        Me.fraError.Name = "fraError"
+        Me.fraError.Size = New System.Drawing.Size(216, 84)
+        Me.fraError.TabIndex = 3
+        Me.fraError.TabStop = False
+        Me.fraError.Text = "Fault"
+        Me.fraError.Visible = False
+        '
+        'Label47
+        '
+        Me.Label47.AutoSize = True
+        Me.Label47.Location = New System.Drawing.Point(6, 19)
+        Me.Label47.Name = "Label47"
+        Me.Label47.TabIndex = 0
+        Me.Label47.Text = "ER"
+        '
+        'txtER
+        '
+        Me.txtER.Location = New System.Drawing.Point(34, 16)
+        Me.txtER.Name = "txtER"
+        Me.txtER.ReadOnly = True
+        Me.txtER.Size = New System.Drawing.Size(50, 20)
+        Me.txtER.TabIndex = 1
+        '
+        'cmdERreset
+        '
+        Me.cmdERreset.Location = New System.Drawing.Point(90, 15)
+        Me.cmdERreset.Name = "cmdERreset"
+        Me.cmdERreset.Size = New System.Drawing.Size(60, 22)
+        Me.cmdERreset.TabIndex = 2
+        Me.cmdERreset.Text = "Reset"
+        Me.cmdERreset.UseVisualStyleBackColor = True
+        '
+        'Label17
+        '
+        Me.Label17.AutoSize = True
+        Me.Label17.Location = New System.Drawing.Point(6, 41)
+        Me.Label17.Name = "Label17"
+        Me.Label17.TabIndex = 3
+        Me.Label17.Text = "IT"
+        '
+        'txtIT
+        '
+        Me.txtIT.Location = New System.Drawing.Point(34, 38)
+        Me.txtIT.Name = "txtIT"
+        Me.txtIT.ReadOnly = True
+        Me.txtIT.Size = New System.Drawing.Size(50, 20)
+        Me.txtIT.TabIndex = 4
+        '
+        'Label48
+        '
+        Me.Label48.AutoSize = True
+        Me.Label48.Location = New System.Drawing.Point(90, 41)
+        Me.Label48.Name = "Label48"
+        Me.Label48.TabIndex = 5
+        Me.Label48.Text = "IT2"
+        '
+        'txtIT2
+        '
+        Me.txtIT2.Location = New System.Drawing.Point(120, 38)
+        Me.txtIT2.Name = "txtIT2"
+        Me.txtIT2.ReadOnly = True
+        Me.txtIT2.Size = New System.Drawing.Size(50, 20)
+        Me.txtIT2.TabIndex = 6
+        '
+        'lblSupply
+        '
+        Me.lblSupply.AutoSize = True
+        Me.lblSupply.Location = New System.Drawing.Point(6, 63)
+        Me.lblSupply.Name = "lblSupply"
+        Me.lblSupply.TabIndex = 7
+        Me.lblSupply.Text = "VT"
+        '
+        'txtVT
+        '
+        Me.txtVT.Location = New System.Drawing.Point(34, 60)
+        Me.txtVT.Name = "txtVT"
+        Me.txtVT.ReadOnly = True
+        Me.txtVT.Size = New System.Drawing.Size(80, 20)
+        Me.txtVT.TabIndex = 8
+        '
+        'fraMain
+        '
+        Me.fraMain.Controls.Add(Me.cboPort)
+        Me.fraMain.Controls.Add(Me.cmdFindCom)
+        Me.fraMain.Controls.Add(Me.zzzlblDebug)
+        Me.fraMain.Controls.Add(Me.cmdRecall)
+        Me.fraMain.Controls.Add(Me.cmdSet)
+        Me.fraMain.Controls.Add(Me.cmdAppDefs)
+        Me.fraMain.Controls.Add(Me.chkPScan)
+        Me.fraMain.Controls.Add(Me.lblSVdisabled)
+        Me.fraMain.Controls.Add(Me.lblDebug)
+        Me.fraMain.Controls.Add(Me.lblDLstatus)
+        Me.fraMain.Controls.Add(Me.ssbProgBar)
+        Me.fraMain.Controls.Add(Me.fraAppSelect)
+        Me.fraMain.Location = New System.Drawing.Point(12, 52)
+        Me.fraMain.Name = "fraMain"
+        Me.fraMain.Size = New System.Drawing.Size(770, 84)
+        Me.fraMain.TabIndex = 4
+        Me.fraMain.TabStop = False
+        Me.fraMain.Text = "CyriRio"
+        '
+        'cboPort
+        '
+        Me.cboPort.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboPort.FormattingEnabled = True
+        Me.cboPort.Location = New System.Drawing.Point(8, 16)
+        Me.cboPort.Name = "cboPort"
+        Me.cboPort.Size = New System.Drawing.Size(110, 21)
+        Me.cboPort.TabIndex = 0
+        '
+        'cmdFindCom
+        '
+        Me.cmdFindCom.Location = New System.Drawing.Point(8, 38)
+        Me.cmdFindCom.Name = "cmdFindCom"
+        Me.cmdFindCom.Size = New System.Drawing.Size(110, 22)
+        Me.cmdFindCom.TabIndex = 1
+        Me.cmdFindCom.Text = "Find Com"
+        Me.cmdFindCom.UseVisualStyleBackColor = True
+        '
+        'zzzlblDebug
+        '
+        Me.zzzlblDebug.Location = New System.Drawing.Point(8, 60)
+        Me.zzzlblDebug.Name = "zzzlblDebug"
+        Me.zzzlblDebug.Size = New System.Drawing.Size(60, 22)
+        Me.zzzlblDebug.TabIndex = 2
+        Me.zzzlblDebug.Text = "Debug"
+        Me.zzzlblDebug.UseVisualStyleBackColor = True
+        '
+        'cmdRecall
+        '
+        Me.cmdRecall.Location = New System.Drawing.Point(124, 14)
+        Me.cmdRecall.Name = "cmdRecall"
+        Me.cmdRecall.Size = New System.Drawing.Size(100, 22)
+        Me.cmdRecall.TabIndex = 3
+        Me.cmdRecall.Text = "Read"
+        Me.cmdRecall.UseVisualStyleBackColor = True
+        '
+        'cmdSet
+        '
+        Me.cmdSet.Location = New System.Drawing.Point(124, 38)
+        Me.cmdSet.Name = "cmdSet"
+        Me.cmdSet.Size = New System.Drawing.Size(100, 22)
+        Me.cmdSet.TabIndex = 4
+        Me.cmdSet.Text = "Set"
+        Me.cmdSet.UseVisualStyleBackColor = True
+        '
+        'cmdAppDefs
+        '
+        Me.cmdAppDefs.Location = New System.Drawing.Point(124, 60)
+        Me.cmdAppDefs.Name = "cmdAppDefs"
+        Me.cmdAppDefs.Size = New System.Drawing.Size(100, 22)
+        Me.cmdAppDefs.TabIndex = 5
+        Me.cmdAppDefs.Text = "App. Defaults"
+        Me.cmdAppDefs.UseVisualStyleBackColor = True
+        '
+        'chkPScan
+        '
+        Me.chkPScan.Location = New System.Drawing.Point(232, 15)
+        Me.chkPScan.Name = "chkPScan"
+        Me.chkPScan.Size = New System.Drawing.Size(124, 20)
+        Me.chkPScan.TabIndex = 6
+        Me.chkPScan.Text = "Parameter Scan"
+        Me.chkPScan.UseVisualStyleBackColor = True
+        '
+        'lblSVdisabled
+        '
+        Me.lblSVdisabled.AutoSize = True
+        Me.lblSVdisabled.ForeColor = System.Drawing.Color.Red
+        Me.lblSVdisabled.Location = New System.Drawing.Point(232, 42)
+        Me.lblSVdisabled.Name = "lblSVdisabled"
+        Me.lblSVdisabled.TabIndex = 7
+        Me.lblSVdisabled.Text = "Save (SV) disabled"
+        Me.lblSVdisabled.Visible = False
+        '
+        'lblDebug
+        '
+        Me.lblDebug.Location = New System.Drawing.Point(232, 64)
+        Me.lblDebug.Name = "lblDebug"
+        Me.lblDebug.Size = New System.Drawing.Size(264, 16)
+        Me.lblDebug.TabIndex = 8
+        '
+        'lblDLstatus
+        '
+        Me.lblDLstatus.Location = New System.Drawing.Point(362, 18)
+        Me.lblDLstatus.Name = "lblDLstatus"
+        Me.lblDLstatus.Size = New System.Drawing.Size(134, 16)
+        Me.lblDLstatus.TabIndex = 9
+        Me.lblDLstatus.Text = "Status: Ready"
+        '
+        'ssbProgBar
+        '
+        Me.ssbProgBar.Location = New System.Drawing.Point(362, 40)
+        Me.ssbProgBar.Name = "ssbProgBar"
+        Me.ssbProgBar.Size = New System.Drawing.Size(134, 16)
+        Me.ssbProgBar.TabIndex = 10
+        Me.ssbProgBar.Visible = False
+        '
+        'fraAppSelect
+        '
+        Me.fraAppSelect.Controls.Add(Me.lblApplication)
+        Me.fraAppSelect.Controls.Add(Me.nupdnApp)
+        Me.fraAppSelect.Controls.Add(Me.txtApp)
+        Me.fraAppSelect.Controls.Add(Me.radBasicMode)
+        Me.fraAppSelect.Controls.Add(Me.radAdvancedMode)
+        Me.fraAppSelect.Controls.Add(Me.cmdLoadAp)
+        Me.fraAppSelect.Location = New System.Drawing.Point(502, 8)
+        Me.fraAppSelect.Name = "fraAppSelect"
+        Me.fraAppSelect.Size = New System.Drawing.Size(262, 72)
+        Me.fraAppSelect.TabIndex = 11
+        Me.fraAppSelect.TabStop = False
+        Me.fraAppSelect.Text = "Application"
+        '
+        'lblApplication
+        '
+        Me.lblApplication.AutoSize = True
+        Me.lblApplication.Location = New System.Drawing.Point(6, 21)
+        Me.lblApplication.Name = "lblApplication"
+        Me.lblApplication.TabIndex = 0
+        Me.lblApplication.Text = "Application"
+        '
+        'nupdnApp
+        '
+        Me.nupdnApp.Location = New System.Drawing.Point(76, 18)
+        Me.nupdnApp.Maximum = New Decimal(New Integer() {4, 0, 0, 0})
+        Me.nupdnApp.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nupdnApp.Name = "nupdnApp"
+        Me.nupdnApp.Size = New System.Drawing.Size(40, 20)
+        Me.nupdnApp.TabIndex = 1
+        Me.nupdnApp.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        '
+        'txtApp
+        '
+        Me.txtApp.Location = New System.Drawing.Point(122, 18)
+        Me.txtApp.Name = "txtApp"
+        Me.txtApp.ReadOnly = True
+        Me.txtApp.Size = New System.Drawing.Size(134, 20)
+        Me.txtApp.TabIndex = 2
+        '
+        'radBasicMode
+        '
+        Me.radBasicMode.Checked = True
+        Me.radBasicMode.Location = New System.Drawing.Point(6, 44)
+        Me.radBasicMode.Name = "radBasicMode"
+        Me.radBasicMode.Size = New System.Drawing.Size(61, 20)
+        Me.radBasicMode.TabIndex = 3
+        Me.radBasicMode.TabStop = True
+        Me.radBasicMode.Text = "Basic"
+        Me.radBasicMode.UseVisualStyleBackColor = True
+        '
+        'radAdvancedMode
+        '
+        Me.radAdvancedMode.Location = New System.Drawing.Point(76, 44)
+        Me.radAdvancedMode.Name = "radAdvancedMode"
+        Me.radAdvancedMode.Size = New System.Drawing.Size(82, 20)
+        Me.radAdvancedMode.TabIndex = 4
+        Me.radAdvancedMode.Text = "Advanced"
+        Me.radAdvancedMode.UseVisualStyleBackColor = True
+        '
+        'cmdLoadAp
+        '
+        Me.cmdLoadAp.Location = New System.Drawing.Point(180, 42)
+        Me.cmdLoadAp.Name = "cmdLoadAp"
+        Me.cmdLoadAp.Size = New System.Drawing.Size(76, 24)
+        Me.cmdLoadAp.TabIndex = 5
+        Me.cmdLoadAp.Text = "Load App"
+        Me.cmdLoadAp.UseVisualStyleBackColor = True
+        '
         'StatusStrip1
         '
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.tsslblBaud, Me.ToolStripStatusLabel2, Me.tsslblComStat, Me.tsslblPic, Me.tsslCyriRioStat, Me.ToolStripStatusLabel3, Me.tsslHartBeatInd})
@@ -4449,11 +4449,11 @@ Partial Class frmMain
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1018, 522)
-        Me.Controls.Add(Me.fraMain)
-        Me.Controls.Add(Me.fraError)
+        Me.Controls.Add(Me.tabMain)
         Me.Controls.Add(Me.fraBasic)
         Me.Controls.Add(Me.fraDevIDb)
-        Me.Controls.Add(Me.tabMain)
+        Me.Controls.Add(Me.fraError)
+        Me.Controls.Add(Me.fraMain)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.MenuStrip1)
@@ -4467,6 +4467,27 @@ Partial Class frmMain
         Me.ToolStrip1.PerformLayout()
         Me.StatusStrip1.ResumeLayout(False)
         Me.StatusStrip1.PerformLayout()
+        CType(Me.nupdnApp, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.fraAppSelect.ResumeLayout(False)
+        Me.fraAppSelect.PerformLayout()
+        Me.fraMain.ResumeLayout(False)
+        Me.fraMain.PerformLayout()
+        Me.fraError.ResumeLayout(False)
+        Me.fraError.PerformLayout()
+        Me.fraDevIDb.ResumeLayout(False)
+        Me.fraDevIDb.PerformLayout()
+        Me.fraCIb.ResumeLayout(False)
+        Me.fraCIb.PerformLayout()
+        CType(Me.nupdnFEb, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nupdnCMb, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nupdnFMb, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nupdnEAb, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nupdnMSELb, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nupdnRCb, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nupdnHCb, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.nupdnHTb, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.fraBasic.ResumeLayout(False)
+        Me.fraBasic.PerformLayout()
         Me.fraOptionSet.ResumeLayout(False)
         Me.fraOptionSet.PerformLayout()
         Me.fraPNft.ResumeLayout(False)
@@ -4612,27 +4633,6 @@ Partial Class frmMain
         Me.tbgAccuStep.PerformLayout()
         Me.tabMain.ResumeLayout(False)
         Me.tabMain.PerformLayout()
-        Me.fraDevIDb.ResumeLayout(False)
-        Me.fraDevIDb.PerformLayout()
-        Me.fraCIb.ResumeLayout(False)
-        Me.fraCIb.PerformLayout()
-        CType(Me.nupdnFEb, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.nupdnCMb, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.nupdnFMb, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.nupdnEAb, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.nupdnMSELb, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.nupdnRCb, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.nupdnHCb, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.nupdnHTb, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.fraBasic.ResumeLayout(False)
-        Me.fraBasic.PerformLayout()
-        Me.fraError.ResumeLayout(False)
-        Me.fraError.PerformLayout()
-        CType(Me.nupdnApp, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.fraAppSelect.ResumeLayout(False)
-        Me.fraAppSelect.PerformLayout()
-        Me.fraMain.ResumeLayout(False)
-        Me.fraMain.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
