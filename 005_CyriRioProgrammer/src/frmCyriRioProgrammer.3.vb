@@ -398,6 +398,7 @@ Partial Public Class frmCyriRioProgrammer
             ' Doc_Win().Tab is one-based, so one is subtracted to select the page.
             tbEditor_Terminal.SelectedIndex = Doc_Win(iCt).Tab - 1
             mnuFindComm.Enabled = False
+            Configure_Main_Menu(TabID.eDocument)
             iActiveDoc = TabType(iSelectedTab).TypePtr
 
             If bLoaded Then
@@ -635,6 +636,7 @@ Partial Public Class frmCyriRioProgrammer
             TBP(iTabCt).Text = ANSI_Win(iCt).Window.Name
 
             tbEditor_Terminal.SelectedIndex = ANSI_Win(iCt).Tab - 1
+            Configure_Main_Menu(TabID.eCommunication)
             ReDim Preserve CTLt(iCt)
             ' iActiveCom points at the new connection while its terminal control is built and
             ' added. Afterwards it goes back to the previous value, or to 1 when none was active.
