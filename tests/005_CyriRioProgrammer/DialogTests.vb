@@ -10,10 +10,6 @@ Public Class DialogTests
         TakeMsgs()
     End Sub
 
-    Private Function Lines(ed As userctlEditor) As String()
-        Return Run(Function() ed.rtbEditor.Lines.Select(Function(l) l.Split("'"c)(0).Trim).Where(Function(l) l <> "").ToArray)
-    End Function
-
     <Fact>
     Public Sub SlewAtFullStepSetsOneMicrostep()
         Dim ed As userctlEditor = NewProgram()

@@ -13,10 +13,6 @@ Public Class JobTests
         TakeMsgs()
     End Sub
 
-    Private Function Lines(ed As userctlEditor) As String()
-        Return Run(Function() ed.rtbEditor.Lines.Select(Function(l) l.Split("'"c)(0).Trim).Where(Function(l) l <> "").ToArray)
-    End Function
-
     <Fact>
     Public Sub SetPositionInsertsItsInstructionWithTheComment()
         Dim ed As userctlEditor = NewProgram()

@@ -90,6 +90,11 @@ Public Module Ui
         End SyncLock
     End Function
 
+    ''' <summary>The editor's non-empty lines, without comments and indent.</summary>
+    Public Function Lines(ed As userctlEditor) As String()
+        Return Run(Function() ed.rtbEditor.Lines.Select(Function(l) l.Split("'"c)(0).Trim).Where(Function(l) l <> "").ToArray)
+    End Function
+
     ''' <summary>A new, empty program tab, made active, as File › New Program does.</summary>
     Public Function NewProgram() As userctlEditor
         Dialog(Sub() Frm.mnuNewEditTab.PerformClick(),
