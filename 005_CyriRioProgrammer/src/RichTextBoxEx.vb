@@ -55,7 +55,8 @@ Public Class RichTextBoxEx
             Dim iLength As Integer = TextLength - SelectionLength
             MyBase.SelectedText = value
             iLength = TextLength - iLength
-            If iLength <= 0 Then Exit Property
+            ' Mono may count a selected line break twice, so a deletion is told by the empty value.
+            If iLength <= 0 Or value.Length = 0 Then Exit Property
             [Select](iStart, iLength)
             If clrNextFore.HasValue Then MyBase.SelectionColor = clrNextFore.Value
             If clrNextBack.HasValue Then MyBase.SelectionBackColor = clrNextBack.Value
@@ -69,7 +70,8 @@ Public Class RichTextBoxEx
         Dim fsStyle As FontStyle = fntSel.Style
         If bNextBold.HasValue Then fsStyle = If(bNextBold.Value, fsStyle Or FontStyle.Bold, fsStyle And Not FontStyle.Bold)
         If bNextItalic.HasValue Then fsStyle = If(bNextItalic.Value, fsStyle Or FontStyle.Italic, fsStyle And Not FontStyle.Italic)
-        If fsStyle <> fntSel.Style Then MyBase.SelectionFont = New Font(fntSel, fsStyle)
+        ' Mono answers the style of the selection's first character, so the style is set every time.
+        MyBase.SelectionFont = New Font(fntSel, fsStyle)
     End Sub
 
     ''' <summary>

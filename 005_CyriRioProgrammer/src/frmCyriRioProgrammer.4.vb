@@ -192,7 +192,7 @@ Partial Public Class frmCyriRioProgrammer
             If .iHighlightedLine > 0 Then .Highlight_Line(.iHighlightedLine, False)
             .iPgmCurLine += 1
             'NOTE: currently starts at line zero
-            If .iPgmCurLine < UBound(CTLe(iActiveDoc).rtbEditor.Lines) Then
+            If .iPgmCurLine <= UBound(CTLe(iActiveDoc).rtbEditor.Lines) Then
                 'highlight current line
                 .Highlight_Line(.iPgmCurLine, True)
                 p.X = 0
