@@ -113,7 +113,7 @@ Partial Public Class frmMain
     ''' Needs an open port; "Closed" in the status label is the only connection check made before
     ''' sending.
     ''' </summary>
-    Private Sub cmdAppDefs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAppDefs.Click
+    Private Sub cmdAppDefs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAppDefs.Click, cmdFDb.Click
         Try
             If tsslblComStat.Text = "Closed" Then
                 MsgBox("Com port is not connected.", vbCritical, "Connect then retry")
@@ -154,5 +154,81 @@ Partial Public Class frmMain
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Ends the wait of msDelay; the timer stops itself.
+    ''' </summary>
+    Private Sub tDelay_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tDelay.Tick
+        iTimed_Out = -1
+        tDelay.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Reads every parameter from the drive; a running scan is stopped and a closed port opened first.
+    ''' </summary>
+    Public Sub cmdRecall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRecall.Click
+        If blnDPscan Then chkPScan.Checked = False
+        cmdRecall.Enabled = False
+        cmdSet.Enabled = False
+        fraAppSelect.Enabled = False
+        cmdSL.Enabled = False
+        If Not SerialPort1.IsOpen Then SetCommSettings()
+        If SerialPort1.IsOpen Then Recall()
+        cmdRecall.Enabled = True
+        cmdSet.Enabled = Not blnDPscan
+        fraAppSelect.Enabled = True
+        cmdSL.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Looks for the drive on each port, the current one first, at each baud rate, the current one
+    ''' first, with "PR VR"; the first that answers with a known application is kept and read.
+    ''' </summary>
+    Public Sub cmdFindCom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFindCom.Click
+        Dim lBauds() As Long = {lBaud, 9600, 19200, 38400, 115200, 4800}
+        Dim iStart As Integer = Math.Max(cboPort.SelectedIndex, 0)
+
+        If blnDPscan Then chkPScan.Checked = False
+        ' FD and FD 1 bring the drive back to plain mode: no party name, CR, no checksum
+        blnParty = False
+        iMsgTerm = 13
+        blnCKenb = False
+        For iPort As Integer = 0 To cboPort.Items.Count - 1
+            If cboPort.SelectedIndex <> (iStart + iPort) Mod cboPort.Items.Count Then cboPort.SelectedIndex = (iStart + iPort) Mod cboPort.Items.Count
+            For Each lTry As Long In lBauds
+                lBaud = lTry
+                SetCommSettings()
+                If Not SerialPort1.IsOpen Then Exit For
+                Select Case DetectApp(False)
+                    Case "MDM", "ASM", "MDO", "ASO", "AST", "MDV", "ASV"
+                        SetBaudChecks()
+                        cmdRecall_Click(sender, e)
+                        Exit Sub
+                End Select
+            Next
+        Next
+        lBaud = lBauds(0)
+        If cboPort.Items.Count > 0 Then cboPort.SelectedIndex = iStart
+        SetCommSettings()
+        MsgBox("No drive answered on any port or baud rate.", MsgBoxStyle.Exclamation, "Find Com")
+    End Sub
+
+    ''' <summary>
+    ''' One handler for the five baud items; the baud comes from the sender's Tag.
+    ''' </summary>
+    Friend Sub mnuBaud4800_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBaud4800.Click, mnuBaud9600.Click, mnuBaud19200.Click, mnuBaud38400.Click, mnuBaud115200.Click
+        lBaud = CLng(sender.Tag)
+        SetBaudChecks()
+        If SerialPort1.IsOpen Then SetCommSettings()
+    End Sub
+
+    ''' <summary>
+    ''' Checks the baud item whose Tag is lBaud and unchecks the others.
+    ''' </summary>
+    Private Sub SetBaudChecks()
+        For Each mnuItem As ToolStripMenuItem In {mnuBaud4800, mnuBaud9600, mnuBaud19200, mnuBaud38400, mnuBaud115200}
+            mnuItem.Checked = (CLng(mnuItem.Tag) = lBaud)
+        Next
     End Sub
 End Class

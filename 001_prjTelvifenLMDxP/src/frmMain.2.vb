@@ -45,11 +45,11 @@ Partial Public Class frmMain
             tabMain.TabPages.Remove(tbgFactory)
 
             ' set some graphic images
-            imgPortOpen = Image.FromFile(Application.StartupPath & "\NET10A.ICO")
-            imgPortClosed = Image.FromFile(Application.StartupPath & "\NET10B.ICO")
-            imgRedLED = Image.FromFile(Application.StartupPath & "\Red_Ind_wSpruceBak.bmp")
-            imgGreenLED = Image.FromFile(Application.StartupPath & "\Green_Ind_wSpruceBak.bmp")
-            imgBlankLED = Image.FromFile(Application.StartupPath & "\Spruce_Ind_wSpruceBak.bmp")
+            imgPortOpen = Image.FromFile(IO.Path.Combine(Application.StartupPath, "NET10A.ICO"))
+            imgPortClosed = Image.FromFile(IO.Path.Combine(Application.StartupPath, "NET10B.ICO"))
+            imgRedLED = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Red_Ind_wSpruceBak.bmp"))
+            imgGreenLED = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Green_Ind_wSpruceBak.bmp"))
+            imgBlankLED = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Spruce_Ind_wSpruceBak.bmp"))
 
             ' get some static settings from the project DB
             lngHistoryTime = My.Settings.HistoryTime

@@ -104,7 +104,7 @@ Partial Public Class frmMain
                     ' suffix must stay in this order.
                     If strVT & " V." <> txtVT.Text Then txtVT.ForeColor = Color.Red
                     txtVT.Text = strVT
-                    If Val(txtIT.Text) < 12 Then fraError.Visible = True : mnuFaultFrame.Checked = True : txtVT.ForeColor = Color.Red
+                    If Val(txtVT.Text) < 12 Then fraError.Visible = True : mnuFaultFrame.Checked = True : txtVT.ForeColor = Color.Red
                     txtVT.Text = txtVT.Text & " V."
                     'Get Motor Voltage and Voltage Command
                     serWrite("PR MV,VC" & Chr(iMsgTerm))

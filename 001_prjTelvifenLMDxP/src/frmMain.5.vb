@@ -90,7 +90,7 @@ Partial Public Class frmMain
                 txtDN.ForeColor = VerifyWrite("DN=", blnSet)
                 txtDefaults.Text += "DN=" & Format(strDNprev) & vbCrLf
                 If txtDN.ForeColor = Color.Blue Then
-                    strDN = Chr(strDNprev)
+                    strDN = strDNprev
                 End If
             End If
             'check error mask

@@ -582,9 +582,9 @@ Partial Public Class frmMain
             msDelay(75)
 
             iMSEL = CInt(SendToScript((serRead), "PR MS", False, False))
-            ' An index over 19 is shown as Error and leaves nupdnMSEL as it was.
+            ' An unknown resolution (index 21) is shown as Error and leaves nupdnMSEL as it was.
             iBDidx = MSELlookUPtbl(iMSEL)
-            If iBDidx > 19 Then         ' Set screen value
+            If iBDidx > 20 Then         ' Set screen value
                 txtMSEL.Text = "Error"
                 txtMSEL.ForeColor = Color.Red
             Else

@@ -250,7 +250,7 @@ Partial Public Class frmMain
 
         ' ************************************************************************
 
-        tsslblBaud.Text = cboPort.Text + ":" + Format(SerialPort1.BaudRate, "")
+        tsslblBaud.Text = cboPort.Text + ":" + Format(lBaud, "")
 
         ' Exactly one menu item is checked. A rate outside these five leaves all checks as they
         ' were.

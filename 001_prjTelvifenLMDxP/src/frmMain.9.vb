@@ -126,10 +126,7 @@ Partial Public Class frmMain
                 serWrite("DN=" & Format(strDNnew, "") & Chr(iMsgTerm))
                 msDelay(150)
                 txtDN.ForeColor = VerifyWrite("DN=", blnHeader)
-                ' strDNnew must hold a numeric string. DN is stored as the character with that
-                ' code, for example "65" gives "A". A non-numeric value throws, and the remaining
-                ' writes are abandoned.
-                If txtDN.ForeColor = clrVerifyCOL Then strDN = Chr(CInt(strDNnew))
+                If txtDN.ForeColor = clrVerifyCOL Then strDN = strDNnew
             End If
 
 
@@ -320,7 +317,7 @@ Partial Public Class frmMain
                 msDelay(150)
                 fraCI.ForeColor = VerifyWrite("CI=", blnHeader)
                 If fraCI.ForeColor = Color.Black Then iCI = iCInew
-                fraCI.ForeColor = fraCI.ForeColor
+                fraCIb.ForeColor = fraCI.ForeColor
             End If
 
             If txtEA.ForeColor = Color.Blue Then

@@ -59,7 +59,7 @@ Partial Public Class frmMain
 
     Private blnAskPWRcycle As Boolean 'used to avoid multi click open message after close message in single error condition
 
-    Private clrVerifyCOL As Color 'used to manage verified background colors of text boxes
+    Private clrVerifyCOL As Color = Color.Blue 'used to manage verified background colors of text boxes
 
 
     Private blnRecallOnSet As Boolean '### used to trigger auto recall after user sets FE, EA, FM, FD, EV, OA, CF, FX, etc.

@@ -1,0 +1,119 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program as it starts itself (My.MyApplication names frmMain, its default instance)
+''' on one UI thread with a message loop, and hands the tests' steps to that thread. Message boxes
+''' are answered with their first button (Yes or OK) as they appear and their texts kept in Msgs. frmMain is never closed, so no settings
+''' are saved. Run with the single argument -f, this assembly starts the program in factory mode
+''' and prints what Load showed.
+''' </summary>
+Public Module Ui
+    Public Frm As frmMain
+    Public ReadOnly Msgs As New List(Of String)
+    ''' <summary>What Load showed: title|application frame|basic view|tabs|Factory tab|messages.</summary>
+    Public Loaded As String
+    Private uiThread As Thread
+    Private watcher As System.Windows.Forms.Timer
+    Private ReadOnly ptys As New Dictionary(Of Integer, Process)
+    Private ptyLock As Process
+    ''' <summary>The test build's folder (the runner loads a shadow copy of this assembly).</summary>
+    Public ReadOnly BinDir As String = Path.GetDirectoryName(New Uri(GetType(Ui).Assembly.CodeBase).LocalPath)
+    Private Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+
+    Public Sub Start()
+        If uiThread IsNot Nothing Then Return
+        ' The program reads its images from the folder of the running exe, here the test host's.
+        For Each strFile As String In {"NET10A.ICO", "NET10B.ICO", "Red_Ind_wSpruceBak.bmp", "Green_Ind_wSpruceBak.bmp", "Spruce_Ind_wSpruceBak.bmp"}
+            If Not File.Exists(Path.Combine(Application.StartupPath, strFile)) Then File.Copy(Path.Combine(BinDir, strFile), Path.Combine(Application.StartupPath, strFile))
+        Next
+        Dim ready As New ManualResetEvent(False)
+        uiThread = New Thread(Sub()
+                                  Dim app As New Global.prjTelvifenLMDxP.My.MyApplication()
+                                  app.GetType.GetMethod("OnCreateMainForm", NP).Invoke(app, Nothing)
+                                  Frm = CType(GetType(Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase).GetProperty("MainForm", NP).GetValue(app), frmMain)
+                                  watcher = New System.Windows.Forms.Timer With {.Interval = 100}
+                                  AddHandler watcher.Tick, AddressOf Answer
+                                  watcher.Start()
+                                  Frm.Show()
+                                  ready.Set()
+                                  Application.Run()
+                              End Sub)
+        uiThread.SetApartmentState(ApartmentState.STA)
+        uiThread.IsBackground = True
+        uiThread.Start()
+        ready.WaitOne()
+        Thread.Sleep(300)
+        Loaded = Run(Function() Frm.Text & "|" & Frm.fraAppSelect.Text & "|" & Frm.fraBasic.Visible & "|" & Frm.tabMain.Visible & "|" & Frm.tabMain.TabPages.Contains(Frm.tbgFactory) & "|" & TakeMsgs())
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs)
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToArray
+            Dim btns() As Button = If(frm.GetType.Name = "MessageBoxForm" And frm.Visible, CType(frm.GetType.GetField("buttons", NP).GetValue(frm), Button()), Nothing)
+            If btns IsNot Nothing Then
+                SyncLock Msgs
+                    Msgs.Add(frm.Text & ": " & CStr(frm.GetType.GetField("msgbox_text", NP).GetValue(frm)))
+                End SyncLock
+                btns(0).PerformClick()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs a step on the UI thread and waits for it.</summary>
+    Public Sub Run(act As Action)
+        Frm.Invoke(act)
+    End Sub
+
+    Public Function Run(Of T)(fn As Func(Of T)) As T
+        Return CType(Frm.Invoke(fn), T)
+    End Function
+
+    Public Function TakeMsgs() As String
+        SyncLock Msgs
+            TakeMsgs = String.Join(" | ", Msgs)
+            Msgs.Clear()
+        End SyncLock
+    End Function
+
+    ''' <summary>
+    ''' Starts a command that ends with this test process: it is stopped when its standard input
+    ''' closes (Quit, or the process ending).
+    ''' </summary>
+    Public Function Spawn(strCmd As String) As Process
+        Return Process.Start(New ProcessStartInfo("sh", "-c """ & strCmd & " & trap 'kill $!' EXIT; cat >/dev/null""") With {.UseShellExecute = False, .RedirectStandardInput = True})
+    End Function
+
+    Public Sub Quit(p As Process)
+        p.StandardInput.Close()
+        p.WaitForExit()
+    End Sub
+
+    ''' <summary>
+    ''' A socat pseudo-terminal pair: the program opens /dev/ttyUSB{n}, the other end is
+    ''' /dev/ttyUSB{n+1}; a pair made before is ended first. The first call waits until no other
+    ''' test process holds the pairs, and holds them until this one ends.
+    ''' </summary>
+    Public Sub PtyPair(n As Integer)
+        Dim far As String = "/dev/ttyUSB" & (n + 1)
+        If ptyLock Is Nothing Then
+            ptyLock = Process.Start(New ProcessStartInfo("flock", "/tmp/001-ptys.lock -c 'echo held; exec cat >/dev/null'") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+            ptyLock.StandardOutput.ReadLine()
+        End If
+        If ptys.ContainsKey(n) Then Quit(ptys(n))
+        File.Delete(far)
+        ptys(n) = Spawn("socat pty,raw,echo=0,link=/dev/ttyUSB" & n & " pty,raw,echo=0,link=" & far)
+        Dim t As DateTime = Now.AddSeconds(5)
+        While Not File.Exists(far) And Now < t
+            Thread.Sleep(50)
+        End While
+    End Sub
+
+    ''' <summary>Factory-mode child: Load with the command line "-f", then what it showed.</summary>
+    Public Sub Main()
+        Start()
+        Console.WriteLine(Loaded)
+    End Sub
+End Module
