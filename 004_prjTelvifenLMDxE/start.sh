@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Starts 004 (the Ethernet configurator) against the stand-in Ethernet module of stubs/004-module,
 # which listens on 127.0.0.1 only (TCP 502 Modbus, TCP 503 config frames and terminal, UDP 503
-# discovery). The saved settings point the program's IP box at 127.0.0.1 before it starts; set the
+# discovery, and a TFTP client). The saved settings point the program's IP box at 127.0.0.1 before it starts; set the
 # Broadcast Address box to 127.0.0.1 before a UDP Broadcast. Extra arguments go to the program
 # (-f factory mode, -P PROFINET).
 # Usage: bash 004_prjTelvifenLMDxE/start.sh [-f|-P]
@@ -39,5 +39,13 @@ else
 XML
 fi
 
-#STANDIN#
+# The stand-in module (stubs/004-module) on 127.0.0.1: each line appended to $power cycles its
+# power, which in upgrade mode makes it ask the program's TFTP server for its file.
+dotnet build "$root/stubs/004-module/ModuleStandIn.vbproj" -nologo -v q
+power=${TMPDIR:-/tmp}/004-module.power
+: > "$power"
+tail -f --pid=$$ "$power" | mono "$root/stubs/004-module/bin/Debug/net48/ModuleStandIn.exe" 127.0.0.1 &
+standin=$!
+trap 'kill $standin 2>/dev/null' EXIT
+echo "Module stand-in on 127.0.0.1; to cycle its power: echo >> $power"
 mono "$exe" "$@"

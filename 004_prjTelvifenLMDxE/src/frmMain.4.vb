@@ -112,6 +112,7 @@ Partial Public Class frmMain
                 ' Port 0 leaves the choice of local port to the operating system.
                 Dim netLocalEndPoint As Net.IPEndPoint = New Net.IPEndPoint(addys(0), 0) ' bind to the first element in addys array
                 l_LocalEP = netLocalEndPoint
+                l_LocEPxfer = l_LocalEP ' the TFTP server sends its data from this address
                 csSock.Bind(l_LocalEP)
             Catch exNetSock As System.Exception
                 MsgBox(exNetSock.ToString & vbCrLf & "addys(0) = " & addys(0).ToString & vbCrLf, MsgBoxStyle.Critical, "NIC Bind Error")

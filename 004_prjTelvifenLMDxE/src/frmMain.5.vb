@@ -67,7 +67,7 @@ Partial Public Class frmMain
                 ' is kept in lblMaxTime.
                 lblDebugTime.Text = (dblEndTime - dblBeginTime).ToString
                 If Val(lblDebugTime.Text) > Val(lblMaxTime.Text) Then lblMaxTime.Text = lblDebugTime.Text
-                If chkERpause.Checked = True And Val(Hex(ucTmpBytes(7))) > 128 Then System.Windows.Forms.Application.DoEvents()
+                If chkERpause.Checked = True And ucTmpBytes(7) > 128 Then System.Windows.Forms.Application.DoEvents()
             Else
                 If tabMain.SelectedIndex = 1 Then
                     For I = 0 To UpLim
@@ -187,7 +187,7 @@ Partial Public Class frmMain
                                             fraApp.Visible = False
                                             txtSEMaltPort.Enabled = False : lblSEMport.Enabled = False : cmdAltSEMportWR.Enabled = False
                                             txtPNIOdn.Visible = True : lblPNIOdn.Visible = True : cmdProfiDn.Visible = True
-                                            ReDim ucAryHolder(32)
+                                            ReDim ucAryHolder(31)
                                             For k = 0 To 31
                                                 ucAryHolder(k) = Chr(ucTmpBytes(k + 25))
                                             Next

@@ -304,7 +304,7 @@ Partial Public Class frmMain
             Call msDelay(1485)
             'count the lines of the file
             intFlNo = FreeFile()
-            FileOpen(1, strDownloadFile, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
+            FileOpen(intFlNo, strDownloadFile, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
             ' The first pass only counts lines, for the "Line n of m" progress text.
             Do While EOF(intFlNo) <> True
                 linCnt += 1
@@ -313,7 +313,7 @@ Partial Public Class frmMain
 
             FileClose(intFlNo)
             Call msDelay(250)
-            FileOpen(1, strDownloadFile, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
+            FileOpen(intFlNo, strDownloadFile, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
             Call msDelay(250)
             Do While EOF(intFlNo) <> True
                 lngLoop += 1

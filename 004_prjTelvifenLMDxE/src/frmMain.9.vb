@@ -15,36 +15,45 @@ Partial Public Class frmMain
             MsgBox(ex.ToString)
         End Try
     End Sub
-    Private Sub cboPNoutReg2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPNoutReg2.SelectedIndexChanged
+    Private Sub cboPNoutReg2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPNoutReg2.SelectedIndexChanged, cboPNoutReg.SelectedIndexChanged
         Dim cont As Control
+        ' cboPNoutReg picks among the outputs (tabIOouts, registers from 1), cboPNoutReg2 among
+        ' the inputs (tabIOins, registers from 39).
+        Dim blnOuts As Boolean = sender Is cboPNoutReg
         Try
             ' The handler only acts while tab index 5 is selected, so changes to the selection on
             ' other tabs are ignored.
             If Not (tabMain.SelectedIndex = 5) Then Exit Sub
             ' The list is cleared and Add is disabled before any rebuild, so a register with no
             ' matching label leaves both empty.
-            cboPNmnem2.Items.Clear()
-            cmdAddMnem2.Enabled = False
-            For Each cont In tabIOins.Controls
+            Dim cboMnem As ComboBox = If(blnOuts, cboPNmnem, cboPNmnem2)
+            Dim cmdAdd As Button = If(blnOuts, cmdAddMnem, cmdAddMnem2)
+            cboMnem.Items.Clear()
+            cmdAdd.Enabled = False
+            For Each cont In If(blnOuts, tabIOouts, tabIOins).Controls
                 If TypeOf cont Is Label Then
                     ' Combo index 0 maps to register 39. The trailing space keeps "Register 39 "
                     ' from also matching labels such as "Register 390".
-                    If InStr(cont.Text, "Register " & (cboPNoutReg2.SelectedIndex + 39).ToString & " ") > 0 Then BuildPNIOmnemLst2(cont)
+                    If InStr(cont.Text, "Register " & If(blnOuts, cboPNoutReg.SelectedIndex + 1, cboPNoutReg2.SelectedIndex + 39).ToString & " ") > 0 Then
+                        If blnOuts Then BuildPNIOmnemLst(cont) Else BuildPNIOmnemLst2(cont)
+                    End If
                 End If
             Next cont
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
     End Sub
-    Private Sub cmdAddMnem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddMnem2.Click
+    Private Sub cmdAddMnem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddMnem2.Click, cmdAddMnem.Click
         Dim cont As Control
+        ' cmdAddMnem adds to the outputs, cmdAddMnem2 to the inputs, as in the selection handler.
+        Dim blnOuts As Boolean = sender Is cmdAddMnem
         Try
-            For Each cont In tabIOins.Controls
+            For Each cont In If(blnOuts, tabIOouts, tabIOins).Controls
                 If TypeOf cont Is Label Then
                     ' Labels are keyed by a tag of "l" plus the register number. This uses the
                     ' same +39 offset as the selection handler, so the two must change together.
-                    If cont.Tag = "l" & (cboPNoutReg2.SelectedIndex + 39).ToString Then
-                        cont.Text = cboPNmnem2.Text
+                    If cont.Tag = "l" & If(blnOuts, cboPNoutReg.SelectedIndex + 1, cboPNoutReg2.SelectedIndex + 39).ToString Then
+                        cont.Text = If(blnOuts, cboPNmnem, cboPNmnem2).Text
                         cont.ForeColor = Color.Blue
                         cmdPNIOset.Enabled = True
                     End If

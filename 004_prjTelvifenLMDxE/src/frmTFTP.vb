@@ -165,7 +165,7 @@ Public Class frmTFTP
                     FileGet(tftpd_fid, strBufChar)
                     ' DATA header: opcode 3, block 1, placed ahead of the file bytes.
                     strBufChar = Chr(0) & Chr(3) & Chr(0) & Chr(1) & strBufChar
-                    bufMsg = System.Text.Encoding.UTF8.GetBytes(strBufChar)
+                    bufMsg = System.Text.Encoding.GetEncoding(1252).GetBytes(strBufChar)
                     send_socket(bufMsg, 1)
                     FileClose(tftpd_fid)
                 Else
@@ -208,9 +208,10 @@ Public Class frmTFTP
                     ' and block 3 gives 1300-1025 = 275, the last block.
                     iPacketInt = LOF(tftpd_fid) - (iBlock * 512 - 511)    'Limited to Integer range ~2Gb.
                     sslblConnInfo.Text = "Ethernet application firmware update in progress! Do not close or remove power!"
-                    If iPacketInt < 512 Then
+                    If iPacketInt < 511 Then
                         ' The +1 restores the true remainder, so block 3 of a 1300-byte file reads
-                        ' 276 bytes.
+                        ' 276 bytes. A file that ends on a full block gets one more, empty block,
+                        ' which ends the transfer.
                         strBufChar = Space(iPacketInt + 1)
                         ' Record position is 1-based, matching the start computed above.
                         FileGet(tftpd_fid, strBufChar, (iBlock * 512 - 511), 0)
@@ -228,7 +229,7 @@ Public Class frmTFTP
                     ' 100; a 1300-byte file reaches 1536 counted bytes after block 3.
                     sspbFlood.Value = CInt(Math.Min(100, 100 * (iNumOfBytes / iByteCount)))
                     sspbFlood.ToolTipText = Format(100 * (iNumOfBytes / iByteCount), "0.0") + "% Complete"
-                    bufMsg = System.Text.Encoding.GetEncoding(0).GetBytes(strBufChar)
+                    bufMsg = System.Text.Encoding.GetEncoding(1252).GetBytes(strBufChar)
                     send_socket(bufMsg, 1)
                     FileClose(tftpd_fid)
                 End If

@@ -522,14 +522,11 @@ Module modEthernet
         ''' means the peer closed or reset.
         ''' </summary>
         Public Function IsConnected() As Boolean
-            If Sock1 Is Nothing Then Return False
             Dim blockingState As Boolean, AvailData As Integer
+            ' Sock1 is tested under the lock that Disconnect holds while it closes and clears it.
             SyncLock _socketSyncObj
+                If Sock1 Is Nothing Then Return False
                 blockingState = Sock1.Poll(1, SelectMode.SelectRead)
-            End SyncLock
-            ' Sock1 is read again because Disconnect can set it to Nothing between the two locks.
-            If Sock1 Is Nothing Then Return False
-            SyncLock _socketSyncObj
                 AvailData = Sock1.Available
             End SyncLock
             If (blockingState And AvailData = 0) Then
