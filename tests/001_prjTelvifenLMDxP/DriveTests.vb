@@ -183,14 +183,24 @@ Public Class DriveTests
     End Sub
 
     <Fact>
-    Public Sub PartyMode_PrefixesDriveName()
+    Public Sub PartyMode_PrefixesNewDriveName()
         Run(Sub()
+                Frm.txtDN.Text = "A"
                 Frm.radPYenb.Checked = True
                 Frm.nupdnHT.Value = 700
                 Frm.cmdSet.PerformClick()
             End Sub)
-        Assert.Equal(10, iMsgTerm)
+        Assert.Equal("10|A", iMsgTerm & "|" & strDN)
         Assert.Equal("MDM 1.07|700|Black", Recalled())
+    End Sub
+
+    <Fact>
+    Public Sub Recall_ShowsResolution108()
+        Run(Sub()
+                Frm.nupdnMSEL.Value = 20
+                Frm.cmdSet.PerformClick()
+            End Sub)
+        Assert.Equal("108|Black", Run(Function() Frm.txtMSEL.Text & "|" & Frm.txtMSEL.ForeColor.Name))
     End Sub
 
     <Fact>
