@@ -53,8 +53,19 @@ Public Module Ui
             ElseIf f.Modal AndAlso onDialog IsNot Nothing Then
                 Dim act As Action(Of Form) = onDialog
                 onDialog = Nothing
-                ' Posted, so that a message box the step opens is answered by the next tick.
-                f.BeginInvoke(New Action(Sub() act(f)))
+                ' Posted, so that a message box the step opens is answered by the next tick. A
+                ' step that fails is kept in Msgs and its dialog closed, so the test fails on its
+                ' checks instead of waiting.
+                f.BeginInvoke(New Action(Sub()
+                                             Try
+                                                 act(f)
+                                             Catch ex As Exception
+                                                 SyncLock Msgs
+                                                     Msgs.Add("Exception: " & ex.Message)
+                                                 End SyncLock
+                                                 f.Close()
+                                             End Try
+                                         End Sub))
             End If
         Next
     End Sub
