@@ -22,6 +22,7 @@ Public Class frmInstruction
         ControlBox = False
         AutoSize = True
         AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        CancelButton = btnCancel
         Controls.Add(tlpFields)
         AddField("Label", txtLabel)
         AddField("Comment", txtPgmComment)
