@@ -208,6 +208,8 @@ Partial Public Class frmCyriRioProgrammer
                 ' from the upgrade dialog reports a failure.
                 If dr = Windows.Forms.DialogResult.OK Then
                     dr = frmUpgrade.ShowDialog(Me)
+                    ' Under Mono a dialog that disposes itself leaves its owner disabled.
+                    Me.Enabled = True
                     If dr = Windows.Forms.DialogResult.No Then
                         MDMsgBox("Update Firmware Failed." & vbCr _
                           & "Make sure Drive is properly" & vbCr _

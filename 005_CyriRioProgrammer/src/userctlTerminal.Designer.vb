@@ -55,7 +55,7 @@ Partial Class userctlTerminal
         Me.vellenoComm.Dock = System.Windows.Forms.DockStyle.Fill
         Me.vellenoComm.Location = New System.Drawing.Point(0, 0)
         Me.vellenoComm.Name = "vellenoComm"
-        Me.vellenoComm.Size = New System.Drawing.Size(600, 370)
+        Me.vellenoComm.Size = New System.Drawing.Size(600, 344)
         Me.vellenoComm.TabIndex = 0
         '
         'pnlKeys
@@ -69,9 +69,9 @@ Partial Class userctlTerminal
         Me.pnlKeys.Controls.Add(Me.btnF5)
         Me.pnlKeys.Controls.Add(Me.lblSettings)
         Me.pnlKeys.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pnlKeys.Location = New System.Drawing.Point(0, 370)
+        Me.pnlKeys.Location = New System.Drawing.Point(0, 344)
         Me.pnlKeys.Name = "pnlKeys"
-        Me.pnlKeys.Size = New System.Drawing.Size(600, 30)
+        Me.pnlKeys.Size = New System.Drawing.Size(600, 56)
         Me.pnlKeys.TabIndex = 1
         '
         'ckbConnect
@@ -86,56 +86,56 @@ Partial Class userctlTerminal
         '
         'btnFGroup
         '
-        Me.btnFGroup.Location = New System.Drawing.Point(86, 3)
+        Me.btnFGroup.Location = New System.Drawing.Point(2, 29)
         Me.btnFGroup.Name = "btnFGroup"
-        Me.btnFGroup.Size = New System.Drawing.Size(70, 24)
+        Me.btnFGroup.Size = New System.Drawing.Size(64, 24)
         Me.btnFGroup.TabIndex = 1
         Me.btnFGroup.Text = "Group1"
         '
         'btnF1
         '
-        Me.btnF1.Location = New System.Drawing.Point(160, 3)
+        Me.btnF1.Location = New System.Drawing.Point(70, 29)
         Me.btnF1.Name = "btnF1"
-        Me.btnF1.Size = New System.Drawing.Size(70, 24)
+        Me.btnF1.Size = New System.Drawing.Size(66, 24)
         Me.btnF1.TabIndex = 2
         Me.btnF1.Text = "F1"
         '
         'btnF2
         '
-        Me.btnF2.Location = New System.Drawing.Point(232, 3)
+        Me.btnF2.Location = New System.Drawing.Point(140, 29)
         Me.btnF2.Name = "btnF2"
-        Me.btnF2.Size = New System.Drawing.Size(70, 24)
+        Me.btnF2.Size = New System.Drawing.Size(66, 24)
         Me.btnF2.TabIndex = 3
         Me.btnF2.Text = "F2"
         '
         'btnF3
         '
-        Me.btnF3.Location = New System.Drawing.Point(304, 3)
+        Me.btnF3.Location = New System.Drawing.Point(210, 29)
         Me.btnF3.Name = "btnF3"
-        Me.btnF3.Size = New System.Drawing.Size(70, 24)
+        Me.btnF3.Size = New System.Drawing.Size(66, 24)
         Me.btnF3.TabIndex = 4
         Me.btnF3.Text = "F3"
         '
         'btnF4
         '
-        Me.btnF4.Location = New System.Drawing.Point(376, 3)
+        Me.btnF4.Location = New System.Drawing.Point(280, 29)
         Me.btnF4.Name = "btnF4"
-        Me.btnF4.Size = New System.Drawing.Size(70, 24)
+        Me.btnF4.Size = New System.Drawing.Size(66, 24)
         Me.btnF4.TabIndex = 5
         Me.btnF4.Text = "F4"
         '
         'btnF5
         '
-        Me.btnF5.Location = New System.Drawing.Point(448, 3)
+        Me.btnF5.Location = New System.Drawing.Point(350, 29)
         Me.btnF5.Name = "btnF5"
-        Me.btnF5.Size = New System.Drawing.Size(70, 24)
+        Me.btnF5.Size = New System.Drawing.Size(66, 24)
         Me.btnF5.TabIndex = 6
         Me.btnF5.Text = "F5"
         '
         'lblSettings
         '
         Me.lblSettings.AutoSize = True
-        Me.lblSettings.Location = New System.Drawing.Point(524, 8)
+        Me.lblSettings.Location = New System.Drawing.Point(88, 8)
         Me.lblSettings.Name = "lblSettings"
         Me.lblSettings.TabIndex = 7
         '
