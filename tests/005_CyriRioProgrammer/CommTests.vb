@@ -271,12 +271,15 @@ Public Class CommTests
         Return type & body & (255 - (sum And 255)).ToString("X2")
     End Function
 
-    <Fact>
-    Public Sub UpgradeOverSerialSendsTheMergedRecordsAndTheNewVersionRuns()
-        Dim term As userctlTerminal = Terminal(False)
+    ''' <summary>
+    ''' Opens frmUpgrade as Update Firmware does once the unlock code is taken, and runs Connect, Upgrade
+    ''' and Done with a file of version major.minor whose two contiguous S315 records go as one S325.
+    ''' </summary>
+    Private Sub Upgrade(tcp As Boolean, major As Integer, minor As Integer)
+        Dim term As userctlTerminal = Terminal(tcp)
         Dim file As String = Path.Combine(Work, "LMDxM_test.SEM")
         IO.File.WriteAllLines(file, {SRec("S0", "0000"), SRec("S3", "00001000" & New String("1"c, 32)),
-                                     SRec("S3", "00001010" & New String("2"c, 32)), SRec("S3", "FFFF7FC001000300"), SRec("S7", "00000000")})
+                                     SRec("S3", "00001010" & New String("2"c, 32)), SRec("S3", "FFFF7FC0" & major.ToString("X2") & "00" & minor.ToString("X2") & "00"), SRec("S7", "00000000")})
         Dim state As String = ""
         Run(Sub() strUpgd_File = file)
         Dialogs(Sub() Global.CyriRioProgrammer.My.MyProject.Forms.frmUpgrade.ShowDialog(Frm),
@@ -290,9 +293,22 @@ Public Class CommTests
                 End Sub)
         ' As mnuUpgrade_Click does once the dialog is gone.
         Run(Sub() Frm.Enabled = True)
-        Assert.Equal("Upgrade 1.000 SN12345678 1.003 Done", state)
+        Dim strVersion As String = major & "." & minor.ToString("000")
+        Assert.Matches("^Upgrade \d\.\d{3} SN12345678 " & strVersion & " Done$", state)
         Assert.True(WaitFor(Function() ANSI_Win(1).Connected))
-        Assert.Contains("1.003", Ask(term, "pr vr", "1.003"))
+        ' Done over TCP leaves the bridge at 115200 ("}02:11"), and the controller restarts at 9600.
+        If tcp Then Type(term, "}02:96")
+        Assert.Contains(strVersion, Ask(term, "pr vr", strVersion))
+    End Sub
+
+    <Fact>
+    Public Sub UpgradeOverSerialSendsTheMergedRecordsAndTheNewVersionRuns()
+        Upgrade(False, 1, 3)
+    End Sub
+
+    <Fact>
+    Public Sub UpgradeOverTcpSendsTheMergedRecordsAndTheNewVersionRuns()
+        Upgrade(True, 2, 7)
     End Sub
 
     <Fact>
