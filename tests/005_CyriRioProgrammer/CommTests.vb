@@ -39,12 +39,19 @@ Public Class CommTests
     Private Sub Dialogs(open As Action, ParamArray fills() As Action(Of Form))
         Dim queue As New Queue(Of Action(Of Form))(fills)
         Dim seen As New HashSet(Of Form)
+        Dim failure As Exception = Nothing
         Dim tmr As New System.Windows.Forms.Timer With {.Interval = 150}
         AddHandler tmr.Tick, Sub()
                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
                                      If f.Modal AndAlso f.Visible AndAlso Not TypeOf f Is frmMDMsgBox AndAlso Not seen.Contains(f) AndAlso queue.Count > 0 Then
                                          seen.Add(f)
-                                         queue.Dequeue()(f)
+                                         Try
+                                             queue.Dequeue()(f)
+                                         Catch ex As Exception
+                                             ' A step that fails closes its dialog, so the test fails instead of hanging.
+                                             failure = ex
+                                             f.Close()
+                                         End Try
                                      End If
                                  Next
                              End Sub
@@ -54,6 +61,7 @@ Public Class CommTests
         Finally
             Run(Sub() tmr.Dispose())
         End Try
+        If failure IsNot Nothing Then Throw New Exception("dialog step failed", failure)
     End Sub
 
     ''' <summary>Answers a file dialog of the main form with a file name, as the user does.</summary>
