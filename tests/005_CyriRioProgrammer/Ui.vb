@@ -54,8 +54,8 @@ Public Module Ui
                 Dim act As Action(Of Form) = onDialog
                 onDialog = Nothing
                 ' Posted, so that a message box the step opens is answered by the next tick. A
-                ' step that fails is kept in Msgs and its dialog closed, so the test fails on its
-                ' checks instead of waiting.
+                ' step that fails, or leaves its dialog open, has the dialog closed (a failure is
+                ' kept in Msgs), so the test fails on its checks instead of waiting.
                 f.BeginInvoke(New Action(Sub()
                                              Try
                                                  act(f)
@@ -63,8 +63,8 @@ Public Module Ui
                                                  SyncLock Msgs
                                                      Msgs.Add("Exception: " & ex.Message)
                                                  End SyncLock
-                                                 f.Close()
                                              End Try
+                                             If Not f.IsDisposed AndAlso f.Visible Then f.Close()
                                          End Sub))
             End If
         Next
