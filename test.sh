@@ -6,7 +6,7 @@ set -u
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 . stubs/mono-pty.sh
-log=${TMPDIR:-/tmp}/test-logs; mkdir -p "$log"
+log=$(mktemp -d "${TMPDIR:-/tmp}/test-logs.XXXXXX")
 if ! dotnet build Parts.sln -nologo -v q -clp:ErrorsOnly > "$log/build.txt" 2>&1; then
     cat "$log/build.txt"; echo "0 passed, 1 failed"; exit 1
 fi
@@ -16,12 +16,12 @@ for proj in tests/*/*.vbproj; do
     name=$(basename "$(dirname "$proj")")
     timeout 900 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$proj" --no-build -nologo > "$log/$name.txt" 2>&1
     rc=$?
-    line=$(grep -E '(Passed|Failed)! +- Failed:' "$log/$name.txt" | tail -1)
+    line=$(grep -aE '(Passed|Failed)! +- Failed:' "$log/$name.txt" | tail -1)
     p=$(echo "$line" | sed -n 's/.*Passed: *\([0-9]*\).*/\1/p'); f=$(echo "$line" | sed -n 's/.*Failed: *\([0-9]*\),.*/\1/p')
     [ -n "$p" ] || p=0
     [ -n "$f" ] || f=0
     if [ $rc -ne 0 ] && [ "$f" -eq 0 ]; then f=1; fi   # a crash, a hang or an aborted run counts as a failure
-    [ $rc -ne 0 ] && grep -E '^\s+(Failed |Error Message|Stack Trace)|^\s+at |Assert|Exception' "$log/$name.txt" | head -60
+    [ $rc -ne 0 ] && grep -aE '^\s+(Failed |Error Message|Stack Trace)|^\s+at |Assert|Exception' "$log/$name.txt" | head -60
     echo "$name: $p passed, $f failed"
     passed=$((passed + p)); failed=$((failed + f))
 done
