@@ -79,11 +79,12 @@ Public Class Controller
     Public Sub Start(ByVal comLink As String, ByVal tcpPort As Integer)
         If comLink.Length > 0 Then
             comLink = Path.GetFullPath(comLink)
-            socat = Process.Start(New ProcessStartInfo("socat", "PTY,link=" & comLink & ",raw,echo=0 STDIO") With {
+            socat = Process.Start(New ProcessStartInfo("socat", """PTY,link=" & comLink & ",raw,echo=0"" STDIO") With {
                 .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-            Do Until File.Exists(comLink)
+            Do Until File.Exists(comLink) OrElse socat.HasExited
                 Thread.Sleep(20)
             Loop
+            If Not File.Exists(comLink) Then Throw New IOException("socat made no " & comLink)
             ' Holding the pty open keeps socat running while the program has the port closed, and
             ' gives the program's termios, so its baud rate. O_RDWR | O_NOCTTY | O_NONBLOCK.
             iSlaveFd = sys_open(comLink, &H2 Or &H100 Or &H800)

@@ -18,7 +18,9 @@ Public Class CommTests
         Start()
         If device Is Nothing Then
             device = New Global.Controller.Controller()
-            linkDir = Environment.CurrentDirectory
+            ' The link lies beside the tests, wherever the program's ChDir has moved the working directory.
+            linkDir = AppDomain.CurrentDomain.BaseDirectory
+            Environment.CurrentDirectory = linkDir
             device.Start("Com7", 503)
         End If
     End Sub
