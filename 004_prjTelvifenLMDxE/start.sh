@@ -10,6 +10,8 @@ root=$(cd "$(dirname "$0")/.." && pwd)
 dotnet build "$root/004_prjTelvifenLMDxE/src/prjTelvifenLMDxE.vbproj" -nologo -v q
 exe=$root/004_prjTelvifenLMDxE/src/bin/Debug/net48/prjTelvifenLMDxE.exe
 export MONO_IOMAP=all
+# Captions of the small buttons and labels fit with a narrower stand-in for Microsoft Sans Serif.
+export FONTCONFIG_FILE=$root/004_prjTelvifenLMDxE/fonts.conf
 
 # Mono keeps user settings in <LocalApplicationData>/<company>/<exe>_Url_<sha1 of the exe URL>/user.config.
 dir=${XDG_DATA_HOME:-$HOME/.local/share}/prjTelvifenLMDxE/prjTelvifenLMDxE.exe_Url_$(printf 'file://%s' "$exe" | sha1sum | cut -c1-40)

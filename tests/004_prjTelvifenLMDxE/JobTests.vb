@@ -20,6 +20,39 @@ Public Class JobTests
         Assert.Equal("", TakeMsgs())
     End Sub
 
+    ''' <summary>
+    ''' A Read All record of each length the decoding accepts fills what that length carries: IP (5),
+    ''' mask and alternate port (15, gateway N/A), gateway (20), application (22), I/O test flag (24),
+    ''' PROFINET name (57).
+    ''' </summary>
+    <Theory>
+    <InlineData(5, "10.1.2.3||||0|-1|False|")>
+    <InlineData(15, "10.1.2.3|255.255.255.0|502|N/A.N/A.N/A.N/A|0|-1|False|")>
+    <InlineData(20, "10.1.2.3|255.255.255.0|502|10.1.2.254|0|-1|False|")>
+    <InlineData(22, "10.1.2.3|255.255.255.0|502|10.1.2.254|1|-1|False|")>
+    <InlineData(24, "10.1.2.3|255.255.255.0|502|10.1.2.254|1|1|False|")>
+    <InlineData(57, "10.1.2.3|255.255.255.0|502|10.1.2.254|1|1|True|pn-dev")>
+    Public Sub ReadAllRecord_EachLengthFillsItsFields(length As Integer, expected As String)
+        Dim record(56) As Byte
+        Dim fields = {New Byte() {&H25, 10, 1, 2, 3, &H7B, 255, 255, 255, 0, 0, 0, &H82, 1, &HF6, &H81, 10, 1, 2, 254, &H80, 2 Or 4, &H86, 1, &H85},
+                      Text.Encoding.ASCII.GetBytes("pn-dev".PadRight(32))}
+        fields(0).CopyTo(record, 0) : fields(1).CopyTo(record, 25)
+        Use(3, 503, connect:=False)
+        Run(Sub()
+                For Each box In {Main.txtSubMsk3, Main.txtSubMsk2, Main.txtSubMsk1, Main.txtSubMsk0, Main.txtSEMaltPort, Main.txtGateWY3, Main.txtGateWY2, Main.txtGateWY1, Main.txtGateWY0, Main.txtPNIOdn}
+                    box.Text = ""
+                Next
+                Main.cboIOtest.SelectedIndex = -1
+            End Sub)
+        Reply(record.Take(length).ToArray)
+        Assert.Equal(expected, Run(Function() String.Join("|", String.Join(".", Main.txtIPaddy3.Text, Main.txtIPaddy2.Text, Main.txtIPaddy1.Text, Main.txtIPaddy0.Text),
+            String.Join(".", Main.txtSubMsk3.Text, Main.txtSubMsk2.Text, Main.txtSubMsk1.Text, Main.txtSubMsk0.Text).Trim("."c), Main.txtSEMaltPort.Text,
+            String.Join(".", Main.txtGateWY3.Text, Main.txtGateWY2.Text, Main.txtGateWY1.Text, Main.txtGateWY0.Text).Trim("."c),
+            Main.cboApp.SelectedIndex, Main.cboIOtest.SelectedIndex, Main.txtPNIOdn.Visible, Main.txtPNIOdn.Text.TrimEnd)))
+        Assert.Equal(If(length = 57, 32, 0), Run(Function() Main.txtPNIOdn.Text.Length))
+        Assert.Equal("", TakeMsgs())
+    End Sub
+
     <Fact>
     Public Sub UdpMode_ReadAllByDatagram()
         Use(3, 503, connect:=False)

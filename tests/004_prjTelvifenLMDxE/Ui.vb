@@ -97,6 +97,8 @@ Public Module Ui
             Click(Main.cmdConnect)
             Pump(300)
         End If
+        ' What closing the old connection said is not the next job's.
+        Dim closing = TakeMsgs()
         Run(Sub()
                 Main.radProtoTCP.Checked = True
                 Main.cboIPAddy.Text = "127.0.0.1"
@@ -104,7 +106,7 @@ Public Module Ui
                 Main.tabMain.SelectedIndex = tab
                 If connect Then Main.cmdConnect.PerformClick()
             End Sub)
-        If connect Then Xunit.Assert.True(WaitFor(Function() Main.txtConnectBox.Text.EndsWith("127.0.0.1:" & port)), Main.txtConnectBox.Text)
+        If connect Then Xunit.Assert.True(WaitFor(Function() Main.txtConnectBox.Text.EndsWith("127.0.0.1:" & port)), Run(Function() Main.txtConnectBox.Text) & " | " & closing & " | " & TakeMsgs())
         Pump(100)
     End Sub
 
