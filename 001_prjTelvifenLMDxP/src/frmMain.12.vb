@@ -202,7 +202,8 @@ Partial Public Class frmMain
                 If Not SerialPort1.IsOpen Then Exit For
                 Select Case DetectApp(False)
                     Case "MDM", "ASM", "MDO", "ASO", "AST", "MDV", "ASV"
-                        SetBaudChecks()
+                        My.Settings.BaudRate = lBaud
+                        SetComDefaults()
                         cmdRecall_Click(sender, e)
                         Exit Sub
                 End Select
@@ -215,20 +216,12 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' One handler for the five baud items; the baud comes from the sender's Tag.
+    ''' One handler for the five baud items; the baud comes from the sender's Tag and is taken up
+    ''' as the saved setting, with its check mark.
     ''' </summary>
     Friend Sub mnuBaud4800_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBaud4800.Click, mnuBaud9600.Click, mnuBaud19200.Click, mnuBaud38400.Click, mnuBaud115200.Click
-        lBaud = CLng(sender.Tag)
-        SetBaudChecks()
+        My.Settings.BaudRate = CInt(sender.Tag)
+        SetComDefaults()
         If SerialPort1.IsOpen Then SetCommSettings()
-    End Sub
-
-    ''' <summary>
-    ''' Checks the baud item whose Tag is lBaud and unchecks the others.
-    ''' </summary>
-    Private Sub SetBaudChecks()
-        For Each mnuItem As ToolStripMenuItem In {mnuBaud4800, mnuBaud9600, mnuBaud19200, mnuBaud38400, mnuBaud115200}
-            mnuItem.Checked = (CLng(mnuItem.Tag) = lBaud)
-        Next
     End Sub
 End Class

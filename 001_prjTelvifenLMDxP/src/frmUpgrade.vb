@@ -174,8 +174,8 @@ Public Class frmUpgrade
                     bAbort = True
                 Case "Done"
                     Connect_Comm(False)
-                    ' After an upgrade the main form goes back to 4800 baud and sends Chr(3) on
-                    ' the new settings before the dialog closes.
+                    ' After an upgrade the main form goes back to the baud in btnUpgrade's Tag
+                    ' (9600) and sends Chr(3) on the new settings before the dialog closes.
                     frmMain.mnuBaud4800_Click(sender, e)
                     frmMain.SetCommSettings()
                     frmMain.serWrite(Chr(3))

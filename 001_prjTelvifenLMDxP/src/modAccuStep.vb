@@ -1,5 +1,3 @@
-Imports System.IO.Ports
-
 ''' <summary>
 ''' Shared state of the configurator: the drive's parameters, the serial settings and the lookup
 ''' tables. For each mnemonic XX the drive's value is xXX, the pending value xXXnew, the default

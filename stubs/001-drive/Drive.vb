@@ -5,11 +5,9 @@
 ' stores one, "S" saves, "FD" and "FD 1" restore the defaults, "SC 1"/"SC 0" set or clear the
 ' calibration bits of ST, "SL n" slews, "FT=n" selects a flash table (only after FT=51200).
 ' Echo and the ">" prompt follow EM; in party mode (PY=1) only lines that start with its name DN
-' (or "*") are answered; in checksum mode (CK=1/2) each line ends in a checksum byte and is
+' are answered; in checksum mode (CK=1/2) each line ends in a checksum byte and is
 ' answered with ACK, or NAK when the sum is wrong, and each value carries its own checksum byte.
 ' Anything else gets "?", and so does a drive name DN longer than one character.
-Imports System.IO.Ports
-
 Module Drive
     ''' <summary>
     ''' Flash-table entries are named NAME@table.
@@ -24,7 +22,7 @@ Module Drive
         {"EL", "1000"}, {"CB", "0"}, {"LL", "0"}, {"LD", "0"}, {"LG", "0"}, {"MU", "0"}, {"MF", "50000"},
         {"TQ", "0"}, {"T", "0"}, {"TS", "0"}, {"LT", "500"}, {"LR", "0"}, {"ST", "0"}, {"AF", "1023"},
         {"AC", "512"}, {"AD", "0"}, {"AA", "10"}, {"AM", "0"}, {"AI", "0"}, {"VT", "24"}, {"ER", "0"},
-        {"FX", "0"}, {"O1", "0"}, {"O2", "0"}, {"CF", "0"}, {"SS", "0"}, {"CW", "0"}, {"PW", "0"},
+        {"FX", "0"}, {"O1", "0"}, {"O2", "0"}, {"CF", "0"}, {"PW", "0"},
         {"R1@7", "6, 0, 0,"}, {"PW@2", "10, 20, 30, 40"}, {"R1@9", "1.02"}, {"R1@10", "2.01"}}
     ''' <summary>
     ''' The PR VR family for each application MM.
@@ -67,13 +65,8 @@ Module Drive
             strOut &= ChrW(6)
         End If
         If par("PY") = "1" Then
-            If strCmd.StartsWith(par("DN")) Then
-                strCmd = strCmd.Substring(par("DN").Length)
-            ElseIf strCmd.StartsWith("*") Then
-                strCmd = strCmd.Substring(1)
-            Else
-                Return
-            End If
+            If Not strCmd.StartsWith(par("DN")) Then Return
+            strCmd = strCmd.Substring(par("DN").Length)
         End If
 
         Dim strReply As String = Execute(strCmd.Trim)

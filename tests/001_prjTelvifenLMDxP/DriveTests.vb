@@ -1,32 +1,20 @@
-Imports System.IO
-Imports System.Reflection
 Imports System.Threading
 Imports Xunit
 
 ''' <summary>
-''' The jobs against the stand-in drive (stubs/001-drive) over a fresh socat pty pair: the program
-''' refreshes its port list, opens /dev/ttyUSB10 and finds the drive with Find Com, as a user does,
-''' and shows the advanced view to reach the pages.
+''' The jobs against the stand-in drive (stubs/001-drive), started afresh for each test and found
+''' with Find Com as a user does; the advanced view shows to reach the pages.
 ''' </summary>
 Public Class DriveTests
-    Private Shared drive As Process
-
     Public Sub New()
         Ui.Start()
-        If drive IsNot Nothing Then Quit(drive)
         Run(Sub()
                 Frm.chkPScan.Checked = False
                 Frm.radAdvancedMode.Checked = True
             End Sub)
         TakeMsgs()
-        PtyPair(10)
-        drive = Spawn("mono '" & Path.Combine(BinDir, "Drive.exe") & "' /dev/ttyUSB11")
-        Thread.Sleep(1500)
-        Run(Sub()
-                GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Frm.cboPort, {EventArgs.Empty})
-                Frm.cboPort.SelectedItem = "/dev/ttyUSB10"
-                Frm.cmdFindCom.PerformClick()
-            End Sub)
+        StartDrive()
+        Run(Sub() Frm.cmdFindCom.PerformClick())
     End Sub
 
     Private Function Recalled() As String
@@ -43,7 +31,7 @@ Public Class DriveTests
     <Fact>
     Public Sub FindCom_OpensChosenPortFindsDriveAndReads()
         Assert.Equal("", TakeMsgs())
-        Assert.Equal("Open|/dev/ttyUSB10:9600", Run(Function() Frm.tsslblComStat.Text & "|" & Frm.tsslblBaud.Text))
+        Assert.Equal("Open|/dev/ttyUSB20:9600", Run(Function() Frm.tsslblComStat.Text & "|" & Frm.tsslblBaud.Text))
         Assert.Equal("MDM 1.07|500|Black", Recalled())
         Assert.Equal("256|24 V.", Run(Function() Frm.txtMSEL.Text & "|" & Frm.txtVT.Text))
     End Sub
@@ -58,36 +46,47 @@ Public Class DriveTests
         Assert.False(Run(Function() Frm.ssbProgBar.Visible))
     End Sub
 
+    ''' <summary>
+    ''' A value entered in the basic view shows in both views; Set writes the edited fields of each
+    ''' kind and recalls: the values below are the drive's answers.
+    ''' </summary>
     <Fact>
-    Public Sub Set_WritesChangedFieldMirroredInBasicView()
+    Public Sub Set_WritesEditedFieldsOfEachKindToDrive()
         Run(Sub() Frm.nupdnHTb.Value = 600)
         Assert.Equal("600|600|Blue", Run(Function() Frm.nupdnHT.Value & "|" & Frm.txtHTb.Text & "|" & Frm.txtHTb.ForeColor.Name))
-        Run(Sub() Frm.cmdSet.PerformClick())
-        Run(Sub() Frm.cmdRecall.PerformClick())
-        Assert.Equal("MDM 1.07|600|Black", Recalled())
+        Run(Sub()
+                Frm.nupdnWT.Value = 90
+                Frm.nupdnMSELb.Value = 7
+                Frm.chkCI2b.Checked = True
+                Frm.txtC1.Text = "1234"
+                Frm.nupdnApp.Value = 2
+                Frm.cmdSet.PerformClick()
+            End Sub)
+        Assert.Equal("MDO 1.07|600|Black", Recalled())
+        Assert.Equal("90|128|2|1234|2", iWT & "|" & iMSEL & "|" & iCI & "|" & lngC1 & "|" & iMM)
         Assert.Equal("", TakeMsgs())
+    End Sub
+
+    ''' <summary>Sets HT to 600, then presses Restore with the given choice.</summary>
+    Private Sub RestoreAfterSet(rad As RadioButton)
+        SetHT(600)
+        Run(Sub()
+                Frm.tabMain.SelectedTab = Frm.tbgDeviceID
+                rad.Checked = True
+                Frm.cmdRestore.PerformClick()
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub RestorePrevious_WritesBackValuesBeforeSet()
-        SetHT(600)
-        Run(Sub()
-                Frm.tabMain.SelectedTab = Frm.tbgDeviceID
-                Frm.radRestoPrev.Checked = True
-                Frm.cmdRestore.PerformClick()
-            End Sub)
+        RestoreAfterSet(Frm.radRestoPrev)
         Assert.Equal("MDM 1.07|500|Black", Recalled())
         Assert.StartsWith("Previous mnemonic values restored:", Run(Function() Frm.txtDefaults.Text))
     End Sub
 
     <Fact>
     Public Sub FactoryDefaults_RestoresDriveAndFindsItAgain()
-        SetHT(600)
-        Run(Sub()
-                Frm.tabMain.SelectedTab = Frm.tbgDeviceID
-                Frm.radRestoDef.Checked = True
-                Frm.cmdRestore.PerformClick()
-            End Sub)
+        RestoreAfterSet(Frm.radRestoDef)
         Assert.Equal("MDM 1.07|500|Black", Recalled())
         Assert.False(Run(Function() Frm.radRestoPrev.Enabled))
     End Sub
@@ -142,7 +141,7 @@ Public Class DriveTests
     <Fact>
     Public Sub BaudMenu_ChecksItemAndReopensPort()
         Run(Sub() Frm.mnuBaud19200.PerformClick())
-        Assert.Equal("19200|True|False|/dev/ttyUSB10:19200", Run(Function() Frm.SerialPort1.BaudRate & "|" & Frm.mnuBaud19200.Checked & "|" & Frm.mnuBaud9600.Checked & "|" & Frm.tsslblBaud.Text))
+        Assert.Equal("19200|True|False|/dev/ttyUSB20:19200", Run(Function() Frm.SerialPort1.BaudRate & "|" & Frm.mnuBaud19200.Checked & "|" & Frm.mnuBaud9600.Checked & "|" & Frm.tsslblBaud.Text))
     End Sub
 
     <Fact>
@@ -203,14 +202,35 @@ Public Class DriveTests
         Assert.Equal("108|Black", Run(Function() Frm.txtMSEL.Text & "|" & Frm.txtMSEL.ForeColor.Name))
     End Sub
 
+    ''' <summary>
+    ''' Through a cable: in checksum mode a line goes out as its text, a byte that brings the text's
+    ''' sum to a multiple of 128 with the high bit set ("CF=1": 247 + 137), and the terminator. A
+    ''' line spoilt on the cable is answered with NAK, which the status bar shows.
+    ''' </summary>
     <Fact>
-    Public Sub ChecksumMode_WritesAndReadsWithChecksums()
+    Public Sub ChecksumMode_WritesAndReadsWithChecksums_ShowsNak()
+        StartDrive(True)
         Run(Sub()
+                Frm.cmdFindCom.PerformClick()
                 Frm.radCK1.Checked = True
                 Frm.nupdnHT.Value = 700
                 Frm.cmdSet.PerformClick()
+                Frm.cmdCF.PerformClick()
             End Sub)
         Assert.True(blnCKenb)
         Assert.Equal("MDM 1.07|700|Black", Recalled())
+        Assert.Equal("CF=1" & ChrW(137) & vbCr, CableLines.Last)
+        Spoil = "PR ER"
+        Run(Sub() Frm.cmdERreset.PerformClick())
+        Assert.EndsWith(" -NAK Detected", Run(Function() Frm.tsslCyriRioStat.Text))
+    End Sub
+
+    <Fact>
+    Public Sub UnlockCode_IsCheckedByDrive()
+        Run(Sub()
+                Frm.txtUnlock.Text = "1234"
+                Click(Frm.cmdUnLock)
+            End Sub)
+        Assert.Equal(Color.Red, Run(Function() Frm.txtUnlock.ForeColor))
     End Sub
 End Class

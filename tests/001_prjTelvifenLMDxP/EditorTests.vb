@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
@@ -10,10 +9,6 @@ Imports Xunit
 Public Class EditorTests
     Public Sub New()
         Ui.Start()
-    End Sub
-
-    Public Shared Sub Click(ctl As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, {EventArgs.Empty})
     End Sub
 
     <Fact>
@@ -123,40 +118,5 @@ Public Class EditorTests
                 Click(Frm.zzzlblDebug)
                 Assert.Equal("PR VR" & vbCrLf & "MDM 1.07" & vbCrLf & ">", Frm.lblDebug.Text)
             End Sub)
-    End Sub
-End Class
-
-''' <summary>
-''' Edits that reach the stand-in drive: the drive is started and found as DriveTests does it.
-''' </summary>
-Public Class EditorDriveTests
-    Private ReadOnly drive As New DriveTests()
-
-    <Fact>
-    Public Sub Set_WritesEditedFieldsOfEachKindToDrive()
-        Try
-            Run(Sub()
-                    Frm.nupdnWT.Value = 90
-                    Frm.nupdnMSELb.Value = 7
-                    Frm.chkCI2b.Checked = True
-                    Frm.txtC1.Text = "1234"
-                    Frm.nupdnApp.Value = 2
-                    Frm.cmdSet.PerformClick()
-                End Sub)
-            ' Set recalls: the values below are the drive's answers
-            Assert.Equal("90|128|2|1234|2|MDO 1.07", iWT & "|" & iMSEL & "|" & iCI & "|" & lngC1 & "|" & iMM & "|" & Run(Function() Frm.fraMain.Text))
-            Assert.Equal("", TakeMsgs())
-        Finally
-            Run(Sub() Frm.radBasicMode.Checked = True)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub UnlockCode_IsCheckedByDrive()
-        Run(Sub()
-                Frm.txtUnlock.Text = "1234"
-                EditorTests.Click(Frm.cmdUnLock)
-            End Sub)
-        Assert.Equal(Color.Red, Run(Function() Frm.txtUnlock.ForeColor))
     End Sub
 End Class

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.IO.Ports
 Imports System.Reflection
 Imports System.Threading
 
@@ -20,9 +21,15 @@ Public Module Ui
     Private watcher As System.Windows.Forms.Timer
     Private ReadOnly ptys As New Dictionary(Of Integer, Process)
     Private ptyLock As Process
+    Private drive As Process
+    Private cable() As SerialPort
+    ''' <summary>The lines the program sent down the cable to the stand-in drive.</summary>
+    Public ReadOnly CableLines As New List(Of String)
+    ''' <summary>The next line from the program that starts with this gets one bit flipped on the cable.</summary>
+    Public Spoil As String
     ''' <summary>The test build's folder (the runner loads a shadow copy of this assembly).</summary>
     Public ReadOnly BinDir As String = Path.GetDirectoryName(New Uri(GetType(Ui).Assembly.CodeBase).LocalPath)
-    Private Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+    Public Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
     Public Sub Start()
         If uiThread IsNot Nothing Then Return
@@ -62,6 +69,11 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>A user's click on a control: its Click event.</summary>
+    Public Sub Click(ctl As Control)
+        GetType(Control).GetMethod("OnClick", NP).Invoke(ctl, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Runs a step on the UI thread and waits for it.</summary>
     Public Sub Run(act As Action)
         Frm.Invoke(act)
@@ -96,7 +108,7 @@ Public Module Ui
     ''' /dev/ttyUSB{n+1}; a pair made before is ended first. The first call waits until no other
     ''' test process holds the pairs, and holds them until this one ends.
     ''' </summary>
-    Public Sub PtyPair(n As Integer)
+    Private Sub PtyPair(n As Integer)
         Dim far As String = "/dev/ttyUSB" & (n + 1)
         If ptyLock Is Nothing Then
             ptyLock = Process.Start(New ProcessStartInfo("flock", "/tmp/001-ptys.lock -c 'echo held; exec cat >/dev/null'") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
@@ -109,6 +121,57 @@ Public Module Ui
         While Not File.Exists(far) And Now < t
             Thread.Sleep(50)
         End While
+    End Sub
+
+    ''' <summary>
+    ''' Starts a fresh stand-in drive (the one before is ended) and chooses its port in the refreshed
+    ''' port list, as a user does, and opens it. The program's side is /dev/ttyUSB20, the drive's
+    ''' /dev/ttyUSB21; or, with a cable in this process from 21 to 22, the drive listens on 23.
+    ''' </summary>
+    Public Sub StartDrive(Optional blnCable As Boolean = False)
+        If drive IsNot Nothing Then Quit(drive)
+        If cable IsNot Nothing Then Array.ForEach(cable, Sub(p) p.Close())
+        PtyPair(20)
+        If blnCable Then
+            PtyPair(22)
+            ' Reads blocked in the cable would keep the test domain from unloading.
+            If cable Is Nothing Then AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Array.ForEach(cable, Sub(p) p.Close())
+            cable = {New SerialPort("/dev/ttyUSB21", 9600), New SerialPort("/dev/ttyUSB22", 9600)}
+            Array.ForEach(cable, Sub(p) p.Open())
+            CableLines.Clear()
+            Dim ends() As SerialPort = cable
+            For Each pass As ThreadStart In {Sub() Relay(ends(0), ends(1), True), Sub() Relay(ends(1), ends(0), False)}
+                Call New Thread(pass) With {.IsBackground = True}.Start()
+            Next
+        End If
+        drive = Spawn("mono '" & Path.Combine(BinDir, "Drive.exe") & "' /dev/ttyUSB" & If(blnCable, 23, 21))
+        Thread.Sleep(1500)
+        Run(Sub()
+                Click(Frm.cboPort)
+                Frm.cboPort.SelectedItem = "/dev/ttyUSB20"
+                Frm.SetCommSettings()
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Passes bytes on until the cable is closed: the program's lines whole (see Spoil and
+    ''' CableLines), the drive's as they come.
+    ''' </summary>
+    Private Sub Relay(source As SerialPort, target As SerialPort, blnLines As Boolean)
+        Dim bIn(255) As Byte
+        Dim bLine As New List(Of Byte)
+        Try
+            Do
+                bLine.AddRange(bIn.Take(source.Read(bIn, 0, If(blnLines, 1, bIn.Length))))
+                If blnLines And bLine.Last <> 13 And bLine.Last <> 10 Then Continue Do
+                Dim strLine As String = New String(bLine.Select(Function(b) ChrW(b)).ToArray)
+                If blnLines Then CableLines.Add(strLine)
+                If Spoil IsNot Nothing AndAlso blnLines AndAlso strLine.StartsWith(Spoil) Then bLine(2) = bLine(2) Xor CByte(1) : Spoil = Nothing
+                target.Write(bLine.ToArray, 0, bLine.Count)
+                bLine.Clear()
+            Loop
+        Catch ex As Exception
+        End Try
     End Sub
 
     ''' <summary>Factory-mode child: Load with the command line "-f", then what it showed.</summary>

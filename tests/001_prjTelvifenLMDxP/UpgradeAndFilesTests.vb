@@ -1,16 +1,12 @@
 Imports System.IO
-Imports System.IO.Ports
-Imports System.Reflection
 Imports System.Threading
 Imports Xunit
 
 ''' <summary>
 ''' Firmware upgrade through the stand-in drive's boot loader, parameter files, About and the
-''' manual. The program's port is /dev/ttyUSB20; the drive listens on /dev/ttyUSB21, or on
-''' /dev/ttyUSB23 behind a noisy cable that the test plays between 21 and 22.
+''' manual.
 ''' </summary>
 Public Class UpgradeAndFilesTests
-    Private Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
     ''' <summary>Header, the version record (1.003) and one data record.</summary>
     Private Shared ReadOnly strRecords() As String = {"S00600004844521B", "S309FFFF7FC001000300B5", "S31500001000000102030405060708090A0B0C0D0E0F62"}
 
@@ -23,22 +19,6 @@ Public Class UpgradeAndFilesTests
     Public Sub New()
         Ui.Start()
     End Sub
-
-    ''' <summary>
-    ''' Starts a stand-in drive on /dev/ttyUSB{n} (the caller ends it) and opens the program's port on
-    ''' /dev/ttyUSB20.
-    ''' </summary>
-    Private Shared Function ConnectDrive(n As Integer) As Process
-        PtyPair(20)
-        If n = 23 Then PtyPair(22)
-        ConnectDrive = Process.Start("mono", """" & Path.Combine(BinDir, "Drive.exe") & """ /dev/ttyUSB" & n)
-        Thread.Sleep(1500)
-        Run(Sub()
-                If Not Frm.cboPort.Items.Contains("/dev/ttyUSB20") Then Frm.cboPort.Items.Add("/dev/ttyUSB20")
-                Frm.cboPort.SelectedItem = "/dev/ttyUSB20"
-                Frm.SetCommSettings()
-            End Sub)
-    End Function
 
     ''' <summary>
     ''' Lets a step open a file dialog (without waiting, as the dialog is modal), then answers it as
@@ -81,15 +61,11 @@ Public Class UpgradeAndFilesTests
     ''' </summary>
     <Fact>
     Public Sub Upgrade_ThroughBootLoader_ReachesDoneWithVersions()
-        Dim drive As Process = ConnectDrive(21)
-        Try
-            Assert.Equal(strDone, Upgrade(strRecords))
-            Run(Sub() Application.OpenForms.OfType(Of frmUpgrade).First.btnUpgrade.PerformClick())
-            Assert.True(upgradeStep.AsyncWaitHandle.WaitOne(5000))
-            Assert.Equal("|True|/dev/ttyUSB20:9600", Run(Function() TakeMsgs() & "|" & Frm.Enabled & "|" & Frm.tsslblBaud.Text))
-        Finally
-            drive.Kill()
-        End Try
+        StartDrive()
+        Assert.Equal(strDone, Upgrade(strRecords))
+        Run(Sub() Application.OpenForms.OfType(Of frmUpgrade).First.btnUpgrade.PerformClick())
+        Assert.True(upgradeStep.AsyncWaitHandle.WaitOne(5000))
+        Assert.Equal("|True|/dev/ttyUSB20:9600", Run(Function() TakeMsgs() & "|" & Frm.Enabled & "|" & Frm.tsslblBaud.Text))
     End Sub
 
     ''' <summary>
@@ -98,45 +74,14 @@ Public Class UpgradeAndFilesTests
     ''' </summary>
     <Fact>
     Public Sub Upgrade_NakedLineIsResent()
-        Dim drive As Process = ConnectDrive(23)
-        Dim cable() As SerialPort = {New SerialPort("/dev/ttyUSB21", 9600), New SerialPort("/dev/ttyUSB22", 9600)}
-        Array.ForEach(cable, Sub(p) p.Open())
-        Dim iSent As Integer = 0
-        Dim tProgram As New Thread(Sub()
-                                       Try
-                                           Dim bLine As New List(Of Byte)
-                                           Do
-                                               bLine.Add(CByte(cable(0).ReadByte()))
-                                               If bLine.Last = 13 Then
-                                                   If System.Text.Encoding.ASCII.GetString(bLine.ToArray).StartsWith(strRecords(2)) Then
-                                                       iSent += 1
-                                                       If iSent = 1 Then bLine(10) = AscW("F"c)
-                                                   End If
-                                                   cable(1).Write(bLine.ToArray, 0, bLine.Count)
-                                                   bLine.Clear()
-                                               End If
-                                           Loop
-                                       Catch ex As Exception
-                                       End Try
-                                   End Sub) With {.IsBackground = True}
-        Dim tDrive As New Thread(Sub()
-                                     Try
-                                         Do
-                                             cable(0).Write({CByte(cable(1).ReadByte())}, 0, 1)
-                                         Loop
-                                     Catch ex As Exception
-                                     End Try
-                                 End Sub) With {.IsBackground = True}
-        tProgram.Start()
-        tDrive.Start()
+        StartDrive(True)
+        Spoil = strRecords(2)
         Try
             Assert.Equal(strDone, Upgrade(strRecords.Concat({"S70500001000EA"}).ToArray))
-            Assert.Equal(2, iSent)
+            Assert.Equal(2, CableLines.Where(Function(l) l.StartsWith(strRecords(2))).Count)
         Finally
             Run(Sub() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault?.btnCancel.PerformClick())
             upgradeStep?.AsyncWaitHandle.WaitOne(5000)
-            Array.ForEach(cable, Sub(p) p.Close())
-            drive.Kill()
         End Try
     End Sub
 
