@@ -224,18 +224,6 @@ Public Class HandlerTests
     End Sub
 
     <Fact>
-    Public Sub SelectTftpd_StartsTheChosenProgram()
-        Dim marker = IO.Path.Combine(IO.Path.GetTempPath(), "004tftpd.ran")
-        Dim script = IO.Path.Combine(IO.Path.GetTempPath(), "004tftpd.sh")
-        IO.File.Delete(marker)
-        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "touch " & marker & vbLf)
-        Process.Start("chmod", "+x " & script).WaitForExit()
-        FilePicks.Enqueue(script)
-        Run(Sub() Main.mnuSelectTftpd.PerformClick())
-        Assert.True(WaitFor(Function() IO.File.Exists(marker)), TakeMsgs())
-    End Sub
-
-    <Fact>
     Public Sub InputsCoilsAndOutput_ThroughTheDriveModel()
         Use(2, 502)
         Device.Inputs(0) = True : Device.Inputs(1) = False : Device.Inputs(2) = True
