@@ -1,8 +1,6 @@
 Imports prgCyriRioCANopenUtility
 Imports Xunit
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The helpers that the jobs rest on: adapter status text, CiA 402 texts, the receive queues.
 ''' </summary>
