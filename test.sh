@@ -21,7 +21,7 @@ for proj in tests/*/*.vbproj; do
     [ -n "$p" ] || p=0
     [ -n "$f" ] || f=0
     if [ $rc -ne 0 ] && [ "$f" -eq 0 ]; then f=1; fi   # a crash, a hang or an aborted run counts as a failure
-    [ $rc -ne 0 ] && grep -aE '^\s+(Failed |Error Message|Stack Trace)|^\s+at |Assert|Exception' "$log/$name.txt" | head -60
+    [ $rc -ne 0 ] && grep -aE -B1 -A4 '^\s+Error Message' "$log/$name.txt" | head -60
     echo "$name: $p passed, $f failed"
     passed=$((passed + p)); failed=$((failed + f))
 done
