@@ -11,6 +11,18 @@ Public Class RichTextBoxEx
     Private clrNextBack As Color?
     Private bNextBold As Boolean?
     Private bNextItalic As Boolean?
+    ' Mono's RichTextBox may put text inserted after a one-character run into an earlier run
+    ' (Mr 5 then a line break colours the 5 as Mr), so the runs inserted since the last line
+    ' break are kept with their formats and given them again after each insertion.
+    Private Structure Run
+        Dim Start, Length As Integer
+        Dim Fore, Back As Color?
+        Dim Font As Font
+    End Structure
+    Private ReadOnly lstRuns As New List(Of Run)
+    Private Const BF As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+    Private Shared ReadOnly fiDocument As Reflection.FieldInfo = GetType(TextBoxBase).GetField("document", BF)
+    Private iRunsEnd, iRunsAfter As Integer
 
     Public Shadows Property SelectionColor As Color
         Get
@@ -18,7 +30,7 @@ Public Class RichTextBoxEx
         End Get
         Set(ByVal value As Color)
             clrNextFore = value
-            If SelectionLength > 0 Then MyBase.SelectionColor = value
+            If SelectionLength > 0 Then FormatSelection(value, Nothing, False)
         End Set
     End Property
 
@@ -28,18 +40,50 @@ Public Class RichTextBoxEx
         End Get
         Set(ByVal value As Color)
             clrNextBack = value
-            If SelectionLength > 0 Then MyBase.SelectionBackColor = value
+            If SelectionLength > 0 Then FormatSelection(Nothing, value, False)
         End Set
     End Property
 
+    ''' <summary>
+    ''' Formats the selected text at once. Mono gives a format that reaches over a closing line
+    ''' break to the next line's first character as well, so that break is left out.
+    ''' </summary>
+    Private Sub FormatSelection(ByVal clrFore As Color?, ByVal clrBack As Color?, ByVal bFont As Boolean)
+        ' The length comes from the text, as Mono counts a selected line break twice.
+        Dim iStart As Integer = SelectionStart, iLength As Integer = MyBase.SelectedText.Length
+        If MyBase.SelectedText.EndsWith(vbLf) Then [Select](iStart, iLength - 1)
+        If clrFore.HasValue Then MyBase.SelectionColor = clrFore.Value
+        If clrBack.HasValue Then PaintBackColor(clrBack.Value)
+        If bFont Then ApplyFontStyle()
+        [Select](iStart, iLength)
+        lstRuns.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Mono's RichTextBox keeps SelectionBackColor without giving it to the text, while its
+    ''' document paints each run's own back colour, so the colour is given to the selected text
+    ''' there, as Mono's SelectionColor does with the fore colour.
+    ''' </summary>
+    Private Sub PaintBackColor(ByVal clrBack As Color)
+        MyBase.SelectionBackColor = clrBack
+        Dim doc As Object = fiDocument.GetValue(Me)
+        Dim mkStart As Object = doc.GetType.GetField("selection_start", BF).GetValue(doc)
+        Dim mkEnd As Object = doc.GetType.GetField("selection_end", BF).GetValue(doc)
+        Dim fiLine As Reflection.FieldInfo = mkStart.GetType.GetField("line", BF), fiPos As Reflection.FieldInfo = mkStart.GetType.GetField("pos", BF)
+        Dim tFormat As Type = GetType(TextBoxBase).Assembly.GetType("System.Windows.Forms.FormatSpecified")
+        doc.GetType.GetMethod("FormatText", BF).Invoke(doc, {fiLine.GetValue(mkStart), CInt(fiPos.GetValue(mkStart)) + 1, fiLine.GetValue(mkEnd), CInt(fiPos.GetValue(mkEnd)) + 1,
+                                                           Nothing, Color.Empty, clrBack, [Enum].Parse(tFormat, "BackColor")})
+        Invalidate()
+    End Sub
+
     Public Sub SetSelectionBold(ByVal bBold As Boolean)
         bNextBold = bBold
-        If SelectionLength > 0 Then ApplyFontStyle()
+        If SelectionLength > 0 Then FormatSelection(Nothing, Nothing, True)
     End Sub
 
     Public Sub SetSelectionItalic(ByVal bItalic As Boolean)
         bNextItalic = bItalic
-        If SelectionLength > 0 Then ApplyFontStyle()
+        If SelectionLength > 0 Then FormatSelection(Nothing, Nothing, True)
     End Sub
 
     ''' <summary>
@@ -51,28 +95,42 @@ Public Class RichTextBoxEx
         End Get
         Set(ByVal value As String)
             Dim iStart As Integer = SelectionStart
+            ' The runs of this line hold while the text has changed only through this setter.
+            If SelectionLength > 0 Or iStart <> iRunsEnd Or TextLength <> iRunsEnd + iRunsAfter Then lstRuns.Clear()
             ' The box may store a line break shorter than given, so the length comes from the text.
             Dim iLength As Integer = TextLength - SelectionLength
             MyBase.SelectedText = value
             iLength = TextLength - iLength
             ' Mono may count a selected line break twice, so a deletion is told by the empty value.
             If iLength <= 0 Or value.Length = 0 Then Exit Property
-            [Select](iStart, iLength)
-            If clrNextFore.HasValue Then MyBase.SelectionColor = clrNextFore.Value
-            If clrNextBack.HasValue Then MyBase.SelectionBackColor = clrNextBack.Value
-            ApplyFontStyle()
-            [Select](iStart + iLength, 0)
+            iRunsEnd = iStart + iLength
+            iRunsAfter = TextLength - iRunsEnd
+            ' A line break is left as it is: Mono would give its format to the next line's first character.
+            If value.EndsWith(vbLf) Then iLength -= 1
+            If iLength > 0 Then
+                [Select](iStart, iLength)
+                lstRuns.Add(New Run With {.Start = iStart, .Length = iLength, .Fore = clrNextFore, .Back = clrNextBack, .Font = ApplyFontStyle()})
+            End If
+            For Each r As Run In lstRuns
+                [Select](r.Start, r.Length)
+                If r.Fore.HasValue Then MyBase.SelectionColor = r.Fore.Value
+                If r.Back.HasValue Then PaintBackColor(r.Back.Value)
+                MyBase.SelectionFont = r.Font
+            Next
+            If value.Contains(vbLf) Then lstRuns.Clear()
+            [Select](iRunsEnd, 0)
         End Set
     End Property
 
-    Private Sub ApplyFontStyle()
+    Private Function ApplyFontStyle() As Font
         Dim fntSel As Font = If(MyBase.SelectionFont, Font)
         Dim fsStyle As FontStyle = fntSel.Style
         If bNextBold.HasValue Then fsStyle = If(bNextBold.Value, fsStyle Or FontStyle.Bold, fsStyle And Not FontStyle.Bold)
         If bNextItalic.HasValue Then fsStyle = If(bNextItalic.Value, fsStyle Or FontStyle.Italic, fsStyle And Not FontStyle.Italic)
         ' Mono answers the style of the selection's first character, so the style is set every time.
-        MyBase.SelectionFont = New Font(fntSel, fsStyle)
-    End Sub
+        ApplyFontStyle = New Font(fntSel, fsStyle)
+        MyBase.SelectionFont = ApplyFontStyle
+    End Function
 
     ''' <summary>
     ''' Draws the text from charFrom on one page, line by line inside the page's margins, and

@@ -282,8 +282,8 @@ Public Class userctlEditor
 
     ''' <summary>
     ''' Rebuilds the program label list from scratch on each call. A line counts when its
-    ''' lower-cased text contains strLBL anywhere, so strLBL must be lower case. Entries run from 1
-    ''' to iProgUV_Ct and index 0 is unused. When no label is found the array keeps its old entries,
+    ''' lower-cased text starts with strLBL after the indent, so strLBL must be lower case. Entries
+    ''' run from 1 to iProgUV_Ct and index 0 is unused. When no label is found the array keeps its old entries,
     ''' so readers must go by the count.
     ''' </summary>
     Friend Sub UpdateProgUV()
@@ -297,6 +297,7 @@ Public Class userctlEditor
             For k = 0 To .Lines.Count - 1
 
                 j = InStr(.Lines(k).ToLower, strLBL)                                'Search for Labels
+                If j > 1 AndAlso .Lines(k).Substring(0, j - 1).Trim <> "" Then j = 0      ' "lb" further on (a comment) is no label
 
                 If j > 0 Then
                     iProgUV_Ct += 1                                                 'Inc Label (Value) Counter

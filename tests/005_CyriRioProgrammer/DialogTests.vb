@@ -5,23 +5,17 @@ Imports Xunit
 ''' check of Call If, and the print text a dialog starts with.
 ''' </summary>
 Public Class DialogTests
-    Public Sub New()
-        Start()
-        TakeMsgs()
-    End Sub
+    Inherits ProgramTests
 
     <Fact>
     Public Sub SlewAtFullStepSetsOneMicrostep()
         Dim ed As userctlEditor = NewProgram()
-        Dialog(Sub() Frm.btnSlew.PerformClick(),
-               Sub(f)
-                   Dim d As frmSlewAt = CType(f, frmSlewAt)
-                   d.ckbUseCurrentSettings.Checked = False
-                   d.ckbSetChangesOnly.Checked = False
-                   d.cboMicrostepPerRev.SelectedIndex = 0
-                   d.txtSlewVel.Text = "5000"
-                   Click(d, "btnSet")
-               End Sub)
+        SetDialog(Frm.btnSlew, Sub(d As frmSlewAt)
+                                   d.ckbUseCurrentSettings.Checked = False
+                                   d.ckbSetChangesOnly.Checked = False
+                                   d.cboMicrostepPerRev.SelectedIndex = 0
+                                   d.txtSlewVel.Text = "5000"
+                               End Sub)
         Dim l() As String = Lines(ed)
         Assert.Contains("Ms = 1", l)
         Assert.Equal("Sl 5000", l.Last)
@@ -30,21 +24,15 @@ Public Class DialogTests
     <Fact>
     Public Sub CallIfRefusesAReservedWordAsDestination()
         Dim ed As userctlEditor = NewProgram()
-        Dialog(Sub() Frm.btnCallIf.PerformClick(),
-               Sub(f)
-                   Dim d As frmCallSubIf = CType(f, frmCallSubIf)
-                   d.cboDestinationLbl.Text = "vm"
-                   Click(d, "btnSet")
-                   Click(d, "btnCancel")
-               End Sub)
+        ' Set refuses the destination and leaves the dialog open, which the step then closes.
+        SetDialog(Frm.btnCallIf, Sub(d As frmCallSubIf) d.cboDestinationLbl.Text = "vm")
         Assert.Empty(Lines(ed))
         Assert.Contains("One or more Values are Invalid!", TakeMsgs())
     End Sub
 
     <Fact>
     Public Sub PrintStartsWithAnEmptyText()
-        NewProgram()
-        Run(Sub() MakeLoad_Cmd("VA Qq = 1", "", True, False))
+        ProgramOf("VA Qq = 1")
         Dim text As String = Nothing
         Dialog(Sub() Frm.btnPrint.PerformClick(),
                Sub(f)
@@ -56,16 +44,13 @@ Public Class DialogTests
     <Fact>
     Public Sub UserVariablesRefuseReservedWordsAndDeclareNewOnes()
         Dim ed As userctlEditor = NewProgram()
-        Dialog(Sub() Frm.btnUserVariables.PerformClick(),
-               Sub(f)
-                   Dim d As frmGlobalUserVars = CType(f, frmGlobalUserVars)
-                   d.txtName.Text = "PG"
-                   Click(d, "btnNew")
-                   d.txtName.Text = "QZ"
-                   d.txtValue.Text = "3"
-                   Click(d, "btnNew")
-                   Click(d, "btnSet")
-               End Sub)
+        SetDialog(Frm.btnUserVariables, Sub(d As frmGlobalUserVars)
+                                            d.txtName.Text = "PG"
+                                            Click(d, "btnNew")
+                                            d.txtName.Text = "QZ"
+                                            d.txtValue.Text = "3"
+                                            Click(d, "btnNew")
+                                        End Sub)
         Assert.Contains("RESERVED WORD", TakeMsgs())
         Assert.Equal({"VA Qz = 3"}, Lines(ed))
         Assert.Equal(TBLTYPE.GBL_LBL, Run(Function() wFindLabel("QZ", True, DummyUV, 1).Table))

@@ -6,9 +6,7 @@ Imports Xunit
 ''' through MakeLoad_Cmd, each field in the colour of its kind.
 ''' </summary>
 Public Class EditorTests
-    Public Sub New()
-        Start()
-    End Sub
+    Inherits ProgramTests
 
     ''' <summary>The colour of the text at [start, start + len) of the editor.</summary>
     Private Function ColourAt(ed As userctlEditor, start As Integer, len As Integer) As Color
@@ -26,14 +24,42 @@ Public Class EditorTests
     <Fact>
     Public Sub MakeLoadCmdColoursEachFieldInItsOwnColour()
         Dim ed As userctlEditor = NewProgram()
-        Run(Sub() MakeLoad_Cmd("Ma 1000", "go there", True, False))
+        Run(Sub()
+                MakeLoad_Cmd("Ma 1000", "go there", True, False)
+                MakeLoad_Cmd("Mr 5", "", True, False)
+            End Sub)
         Dim text As String = Run(Function() ed.rtbEditor.Text)
         Assert.StartsWith("Ma 1000", text)
         Dim vw = ed.DOCView
         Assert.Equal(vw.KWdFGnd.ToArgb, Run(Function() ColourAt(ed, 0, 2).ToArgb))
         Assert.Equal(vw.NumFGnd.ToArgb, Run(Function() ColourAt(ed, 3, 4).ToArgb))
         Assert.Equal(vw.CmtFGnd.ToArgb, Run(Function() ColourAt(ed, text.IndexOf("'"), 5).ToArgb))
+        ' A one-character field keeps its own colour once the line is ended.
+        Assert.Equal(vw.NumFGnd.ToArgb, Run(Function() ColourAt(ed, text.IndexOf("Mr 5") + 3, 1).ToArgb))
     End Sub
+
+    <Fact>
+    Public Sub ToggleBreakpointPaintsTheLineBackground()
+        Dim ed As userctlEditor = ProgramOf("Ma 1000", "Mr 5", "E")
+        Run(Sub()
+                ed.rtbEditor.SelectionStart = ed.rtbEditor.GetFirstCharIndexFromLine(1)
+                ed.toggleBP.PerformClick()
+            End Sub)
+        Dim brk As Integer = ed.DOCView.BrkBGnd.ToArgb
+        Assert.InRange(Run(Function() PixelsOnLine(ed, 1).Count(Function(c) c = brk)), 10, Integer.MaxValue)
+        Assert.DoesNotContain(brk, Run(Function() PixelsOnLine(ed, 0)))
+        Assert.DoesNotContain(brk, Run(Function() PixelsOnLine(ed, 2)))
+    End Sub
+
+    ''' <summary>The colours of one pixel row through a line of the editor, as it paints itself.</summary>
+    Private Function PixelsOnLine(ed As userctlEditor, iLine As Integer) As Integer()
+        Dim rtb As RichTextBoxEx = ed.rtbEditor
+        Using bmp As New Bitmap(rtb.Width, rtb.Height)
+            rtb.DrawToBitmap(bmp, New Rectangle(Point.Empty, rtb.Size))
+            Dim y As Integer = rtb.GetPositionFromCharIndex(rtb.GetFirstCharIndexFromLine(iLine)).Y + 2
+            Return Enumerable.Range(0, rtb.Width).Select(Function(x) bmp.GetPixel(x, y).ToArgb).ToArray
+        End Using
+    End Function
 
     <Fact>
     Public Sub EnterReentersTheTypedLineColoured()

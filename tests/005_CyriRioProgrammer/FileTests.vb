@@ -1,6 +1,4 @@
-Imports System.Drawing.Printing
 Imports System.IO
-Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
@@ -8,32 +6,25 @@ Imports Xunit
 ''' on exit, the editor settings dialog, the error lists and the program label selector.
 ''' </summary>
 Public Class FileTests
-    Private Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+    Inherits ProgramTests
 
-    Public Sub New()
-        Start()
-        TakeMsgs()
-    End Sub
-
+    ''' <summary>
+    ''' File › Print sends the program page by page (FormatRange through PrintPage) to the
+    ''' stand-in printer (stubs/005-printer), whose queue writes the PostScript to a file.
+    ''' </summary>
     <Fact>
-    Public Sub PrintPagesTheProgramThroughFormatRange()
+    Public Sub FilePrintPagesTheProgramToThePrinter()
+        Dim printed As String = Path.Combine(Work, "printed.ps")
+        Dim sh As New ProcessStartInfo("bash", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/005-printer/printer.sh") & """ """ & printed & """") With {.UseShellExecute = False}
+        Process.Start(sh).WaitForExit()
         Dim ed As userctlEditor = NewProgram()
-        Dim pages As Integer = Run(Function()
-                                       ed.rtbEditor.Text = String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(i) "Mr " & i))
-                                       Dim doc As PrintDocument = Frm.PrintDocument1
-                                       Dim n As Integer = 0
-                                       GetType(PrintDocument).GetMethod("OnBeginPrint", NP).Invoke(doc, {New PrintEventArgs})
-                                       Using bmp As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(bmp)
-                                           Dim args As PrintPageEventArgs
-                                           Do
-                                               args = New PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), Nothing)
-                                               GetType(PrintDocument).GetMethod("OnPrintPage", NP).Invoke(doc, {args})
-                                               n += 1
-                                           Loop While args.HasMorePages And n < 20
-                                       End Using
-                                       Return n
-                                   End Function)
-        Assert.InRange(pages, 2, 19)
+        Run(Sub() ed.rtbEditor.Text = String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(i) "Mr " & i)))
+        Dialog(Sub() Frm.mnuPrint.PerformClick(), Sub(f) CType(f.AcceptButton, Button).PerformClick())
+        Dim until As Date = Now.AddSeconds(20)
+        Do Until (File.Exists(printed) AndAlso File.ReadAllText(printed).Contains("%%EOF")) OrElse Now > until
+            Threading.Thread.Sleep(200)
+        Loop
+        Assert.InRange(File.ReadAllLines(printed).Count(Function(l) l.StartsWith("%%Page: ")), 2, 19)
     End Sub
 
     <Fact>
@@ -81,13 +72,8 @@ Public Class FileTests
 
     <Fact>
     Public Sub SelectingAProgramLabelBoldsItsLine()
-        Dim ed As userctlEditor = NewProgram()
-        Run(Sub()
-                MakeLoad_Cmd("Pg 100", "", True, False)
-                MakeLoad_Cmd("Lb Ab", "", True, False)
-                MakeLoad_Cmd("Pg", "", True, False)
-                Frm.tscboSelectProgram.SelectedIndex = 1
-            End Sub)
+        Dim ed As userctlEditor = ProgramOf("Pg 100", "Lb Ab", "Pg")
+        Run(Sub() Frm.tscboSelectProgram.SelectedIndex = 1)
         Assert.True(Run(Function()
                             ed.rtbEditor.Select(ed.rtbEditor.GetFirstCharIndexFromLine(1) + 1, 2)
                             Return ed.rtbEditor.SelectionFont.Bold

@@ -8,21 +8,15 @@ Imports Xunit
 ''' (labels, user variables, reserved words).
 ''' </summary>
 Public Class JobTests
-    Public Sub New()
-        Start()
-        TakeMsgs()
-    End Sub
+    Inherits ProgramTests
 
     <Fact>
     Public Sub SetPositionInsertsItsInstructionWithTheComment()
         Dim ed As userctlEditor = NewProgram()
-        Dialog(Sub() Frm.btnSetPosition.PerformClick(),
-               Sub(f)
-                   Dim d As frmSetPosition = CType(f, frmSetPosition)
-                   d.txtPosition.Text = "1000"
-                   d.txtComment.Text = "home"
-                   Click(d, "btnSet")
-               End Sub)
+        SetDialog(Frm.btnSetPosition, Sub(d As frmSetPosition)
+                                          d.txtPosition.Text = "1000"
+                                          d.txtComment.Text = "home"
+                                      End Sub)
         Assert.Matches("^P = 1000 +' home$", Run(Function() ed.rtbEditor.Lines(0)))
         Assert.True(Run(Function() Frm.Enabled))
     End Sub
@@ -30,21 +24,14 @@ Public Class JobTests
     <Fact>
     Public Sub ProgrammingFrameHoldsLabelsCountedFromLineOne()
         Dim ed As userctlEditor = NewProgram()
-        Dialog(Sub() Frm.btnStartPgmming.PerformClick(),
-               Sub(f)
-                   CType(f, frmStartPgmming).txtAddress.Text = "200"
-                   Click(f, "btnSet")
-               End Sub)
+        SetDialog(Frm.btnStartPgmming, Sub(d As frmStartPgmming) d.txtAddress.Text = "200")
         Assert.Equal("End Programming", Run(Function() Frm.btnStartPgmming.Text))
-        Dialog(Sub() Frm.btnPosTrip.PerformClick(),
-               Sub(f)
-                   Dim d As frmPosTrip = CType(f, frmPosTrip)
-                   d.txtLabel.Text = "aa"
-                   d.txtValue.Text = "500"
-                   d.cboDestinationLbl.Text = "bb"
-                   Click(d, "btnSet")
-               End Sub)
-        Dialog(Sub() Frm.btnHold.PerformClick(), Sub(f) Click(f, "btnSet"))
+        SetDialog(Frm.btnPosTrip, Sub(d As frmPosTrip)
+                                      d.txtLabel.Text = "aa"
+                                      d.txtValue.Text = "500"
+                                      d.cboDestinationLbl.Text = "bb"
+                                  End Sub)
+        SetDialog(Of Form)(Frm.btnHold)
         Run(Sub() Frm.btnStartPgmming.PerformClick())
         Assert.Equal({"PG 200", "Lb Aa", "TP = 500, Bb", "H", "PG"}, Lines(ed))
         Assert.Equal("Start Programming", Run(Function() Frm.btnStartPgmming.Text))
@@ -57,12 +44,8 @@ Public Class JobTests
     Public Sub InputAndOutputLinesKeepTheirNumbersWithoutI1()
         Dim ed As userctlEditor = NewProgram()
         Run(Sub() Doc_Win(iActiveDoc).LMD_Device = 0)
-        Dialog(Sub() Frm.btnConfigOputputs.PerformClick(), Sub(f) Click(f, "btnSet"))
-        Dialog(Sub() Frm.btnInputTrip.PerformClick(),
-               Sub(f)
-                   CType(f, frmInpTrip).cboDestinationLbl.Text = "CC"
-                   Click(f, "btnSet")
-               End Sub)
+        SetDialog(Of Form)(Frm.btnConfigOputputs)
+        SetDialog(Frm.btnInputTrip, Sub(d As frmInpTrip) d.cboDestinationLbl.Text = "CC")
         Dim l() As String = Lines(ed)
         Assert.StartsWith("OS = 3,", l(0))
         Assert.Equal("Ti = 2, Cc", l(1))
@@ -72,22 +55,17 @@ Public Class JobTests
     Public Sub TripEnablesFollowTheBoxes()
         Dim ed As userctlEditor = NewProgram()
         Run(Sub() ed.strReadSet_Var(False, "te", "3", False))
-        Dialog(Sub() Frm.btnTripEnables.PerformClick(),
-               Sub(f)
-                   Dim d As frmTripEnables = CType(f, frmTripEnables)
-                   d.chkInput.Checked = False
-                   d.chkTime.Checked = True
-                   Click(d, "btnSet")
-               End Sub)
+        SetDialog(Frm.btnTripEnables, Sub(d As frmTripEnables)
+                                          d.chkInput.Checked = False
+                                          d.chkTime.Checked = True
+                                      End Sub)
         Assert.Equal({"Te = 10"}, Lines(ed))
     End Sub
 
     <Fact>
     Public Sub ReplaceAllReplacesEveryMatchAndSaysSoOnce()
-        Dim ed As userctlEditor = NewProgram()
+        Dim ed As userctlEditor = ProgramOf("ma 10", "ma 20")
         Run(Sub()
-                MakeLoad_Cmd("ma 10", "", True, False)
-                MakeLoad_Cmd("ma 20", "", True, False)
                 ed.rtbEditor.Select(0, 0)
                 Frm.replace.PerformClick()
                 Dim find As frmFind = Application.OpenForms.OfType(Of frmFind).First
@@ -136,10 +114,8 @@ Public Class JobTests
     End Sub
     <Fact>
     Public Sub CopyAndPasteRepeatTheLinesColoured()
-        Dim ed As userctlEditor = NewProgram()
+        Dim ed As userctlEditor = ProgramOf("ma 100", "mr 5")
         Run(Sub()
-                MakeLoad_Cmd("ma 100", "", True, False)
-                MakeLoad_Cmd("mr 5", "", True, False)
                 ed.rtbEditor.Select(0, ed.rtbEditor.TextLength)
                 Frm.copy.PerformClick()
                 ed.rtbEditor.Select(ed.rtbEditor.TextLength, 0)
@@ -148,3 +124,40 @@ Public Class JobTests
         Assert.Equal({"Ma 100", "Mr 5", "Ma 100", "Mr 5"}, Lines(ed))
     End Sub
 End Class
+
+''' <summary>
+''' The test classes that drive the program: it is started once, and each test begins with no
+''' message kept.
+''' </summary>
+Public MustInherit Class ProgramTests
+    Protected Sub New()
+        Start()
+        TakeMsgs()
+    End Sub
+End Class
+
+''' <summary>Steps that the test classes share.</summary>
+Friend Module Steps
+    ''' <summary>A new program tab with the lines entered as the editor enters a line (MakeLoad_Cmd).</summary>
+    Friend Function ProgramOf(ParamArray lines() As String) As userctlEditor
+        Dim ed As userctlEditor = NewProgram()
+        Run(Sub()
+                For Each l As String In lines
+                    MakeLoad_Cmd(l, "", True, False)
+                Next
+            End Sub)
+        Return ed
+    End Function
+
+    ''' <summary>
+    ''' Opens an instruction dialog with its button on the main window, has fill set its fields
+    ''' as a user does, and clicks its Set.
+    ''' </summary>
+    Friend Sub SetDialog(Of T As Form)(btn As Button, Optional fill As Action(Of T) = Nothing)
+        Dialog(Sub() btn.PerformClick(),
+               Sub(f)
+                   If fill IsNot Nothing Then fill(CType(f, T))
+                   Click(f, "btnSet")
+               End Sub)
+    End Sub
+End Module

@@ -8,10 +8,7 @@ Imports Xunit
 ''' program, closing a tab, preferences, the watch list, the print console and the simulator.
 ''' </summary>
 Public Class MenuTests
-    Public Sub New()
-        Start()
-        TakeMsgs()
-    End Sub
+    Inherits ProgramTests
 
     ''' <summary>Types each line into the editor and presses Enter, as a user does.</summary>
     Private Sub Type(ed As userctlEditor, ParamArray lines() As String)
@@ -104,6 +101,50 @@ Public Class MenuTests
         Assert.Equal("00001: [5] - BAD_VAR", Run(Function() Clipboard.GetText()))
         Run(Sub() Frm.pcclear.PerformClick())
         Assert.Equal("", Run(Function() Frm.txtPrintConsole.Text))
+    End Sub
+
+    ''' <summary>
+    ''' Read info, a button that only a start in factory mode (-f) shows, writes the user
+    ''' variables and program labels to the print console.
+    ''' </summary>
+    <Fact>
+    Public Sub ReadInfoListsTheUserVariablesAndProgramLabels()
+        ProgramOf("VA Qx = 5", "Pg 100", "Lb Ab", "Pg")
+        Run(Sub() Frm.txtPrintConsole.Clear())
+        Assert.False(Run(Function() Frm.btnReadInfo.Visible))
+        Run(Sub()
+                Frm.btnReadInfo.Visible = True
+                Frm.btnReadInfo.PerformClick()
+                Frm.btnReadInfo.Visible = False
+            End Sub)
+        Assert.Equal({"Global User Variables", "Qx, 5,", "Local User Variables", "Program Labels", "Ab, 3,"},
+                     Run(Function() Frm.txtPrintConsole.Lines.Select(Function(l) l.Trim).Where(Function(l) l <> "").ToArray))
+    End Sub
+
+    <Fact>
+    Public Sub ACommentNamingLbIsNoProgramLabel()
+        Dim ed As userctlEditor = NewProgram()
+        Type(ed, "Lb AA", "Ma 100 ' 5 lbs")
+        Assert.Equal({"no labels", "Aa"}, Run(Function() Frm.tscboSelectProgram.Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray))
+    End Sub
+
+    ''' <summary>
+    ''' A call to itself overflows the program stack; the error log lists the error with its line.
+    ''' </summary>
+    <Fact>
+    Public Sub ErrorLogListsAStackOverflowAtItsLine()
+        Dim ed As userctlEditor = NewProgram()
+        Type(ed, "Lb AA", "Cl AA")
+        Simulate(True)
+        Run(Sub() Frm.tsbtnRun.PerformClick())
+        WaitFor(Function() ed.iErCt > 0)
+        Run(Sub()
+                Frm.tsbtnStop.PerformClick()
+                Frm.txtPrintConsole.Clear()
+                Frm.tsbtnErrorLog.PerformClick()
+            End Sub)
+        Assert.Equal("00002: [31] - Tried to OverFlow Program STACK", Run(Function() Frm.txtPrintConsole.Lines(0)))
+        Simulate(False)
     End Sub
 
     ''' <summary>
