@@ -1,34 +1,25 @@
-Imports System.Reflection
-Imports System.Threading
-
-<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Starts the program as it starts itself in factory mode (My.MyApplication creates frmMain, its
-''' default instance; factory mode shows every tab) on one UI thread with a message
-''' loop, and hands the tests' steps to that thread. The stand-in module listens on 127.0.0.1.
-''' Message boxes are closed as they appear and their texts kept in Msgs; a file dialog is answered
-''' with the next path in FilePicks. frmMain is never closed: its FormClosed ends the process.
+''' default instance; factory mode shows every tab) on the UI thread of tests/Common/UiThread.vb.
+''' The stand-in module listens on 127.0.0.1. Message boxes are closed as they appear and their
+''' texts kept in Msgs; a file dialog is answered with the next path in FilePicks. frmMain is never
+''' closed: its FormClosed ends the process.
 ''' </summary>
 Public Module Ui
     Public Main As frmMain
     ''' <summary>The tab that frmMain showed when it had loaded.</summary>
     Public StartTab As TabPage
     Public Device As ModuleStandIn.ModuleStandIn
-    Public ReadOnly Msgs As New List(Of String)
     ''' <summary>The paths that the next file dialogs are answered with, in turn.</summary>
     Public ReadOnly FilePicks As New Queue(Of String)
     ''' <summary>Set: a message box that asks Yes or No is answered Yes.</summary>
     Public MsgYes As Boolean
-    Private uiThread As Thread
     ''' <summary>The program's default form instances (My.Forms).</summary>
     Friend ReadOnly Property Forms As prjTelvifenLMDxE.My.MyProject.MyForms
         Get
             Return prjTelvifenLMDxE.My.MyProject.Forms
         End Get
     End Property
-    Private watcher As System.Windows.Forms.Timer
-    Private Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
     Public Sub Start()
         If uiThread IsNot Nothing Then Return
@@ -37,56 +28,27 @@ Public Module Ui
         ' What "-f" sets in Load, before Load runs (under Mono, Command() gives the test host's
         ' arguments): the factory tabs and buttons, and the PROFINET tab.
         modEthernet.blnFACTORY = True : modEthernet.blnPROFIenb = True
-        Dim ready As New ManualResetEvent(False)
-        uiThread = New Thread(Sub()
-                                  Main = CreateMain()
-                                  watcher = New System.Windows.Forms.Timer With {.Interval = 100}
-                                  AddHandler watcher.Tick, AddressOf Answer
-                                  watcher.Start()
-                                  Main.Show()
-                                  StartTab = Main.tabMain.SelectedTab
-                                  ready.Set()
-                                  Application.Run()
-                              End Sub)
-        uiThread.SetApartmentState(ApartmentState.STA)
-        uiThread.IsBackground = True
-        uiThread.Start()
-        ready.WaitOne()
+        Main = CType(StartUi(AddressOf CreateMain), frmMain)
+        StartTab = Run(Function() Main.tabMain.SelectedTab)
         Pump(300)
     End Sub
 
     ''' <summary>The main form as My.MyApplication creates it.</summary>
     Friend Function CreateMain() As frmMain
-        Dim app As New Global.prjTelvifenLMDxE.My.MyApplication()
-        app.GetType.GetMethod("OnCreateMainForm", NP).Invoke(app, Nothing)
-        Return CType(GetType(Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase).GetProperty("MainForm", NP).GetValue(app), frmMain)
+        Return CType(CreateMainForm(New Global.prjTelvifenLMDxE.My.MyApplication()), frmMain)
     End Function
 
-    Private Sub Answer(sender As Object, e As EventArgs)
-        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToArray
-            If frm.GetType.Name = "MessageBoxForm" Then
-                SyncLock Msgs
-                    Msgs.Add(frm.Text & ": " & CStr(frm.GetType.GetField("msgbox_text", NP).GetValue(frm)))
-                End SyncLock
-                Dim yes = frm.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                If MsgYes AndAlso yes IsNot Nothing Then yes.PerformClick() Else frm.Close()
-            ElseIf frm.GetType.Name = "DialogForm" AndAlso frm.Visible Then
-                Dim dlg As Object = frm.GetType.GetField("owner", NP)?.GetValue(frm)
-                If FilePicks.Count = 0 OrElse Not TypeOf dlg Is FileDialog Then frm.Close() : Continue For
-                CType(GetType(FileDialog).GetField("fileNameComboBox", NP).GetValue(dlg), ComboBox).Text = FilePicks.Dequeue
-                CType(GetType(FileDialog).GetField("openSaveButton", NP).GetValue(dlg), Button).PerformClick()
-            End If
-        Next
+    Private Sub Answer(frm As Form)
+        If KeepMessageBox(frm, True) Then
+            Dim yes = frm.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+            If MsgYes AndAlso yes IsNot Nothing Then yes.PerformClick() Else frm.Close()
+        ElseIf frm.GetType.Name = "DialogForm" AndAlso frm.Visible Then
+            Dim dlg As Object = frm.GetType.GetField("owner", NP)?.GetValue(frm)
+            If FilePicks.Count = 0 OrElse Not TypeOf dlg Is FileDialog Then frm.Close() : Return
+            CType(GetType(FileDialog).GetField("fileNameComboBox", NP).GetValue(dlg), ComboBox).Text = FilePicks.Dequeue
+            CType(GetType(FileDialog).GetField("openSaveButton", NP).GetValue(dlg), Button).PerformClick()
+        End If
     End Sub
-
-    ''' <summary>Runs a step on the UI thread and waits for it (message boxes inside it are answered).</summary>
-    Public Sub Run(act As Action)
-        Main.Invoke(act)
-    End Sub
-
-    Public Function Run(Of T)(fn As Func(Of T)) As T
-        Return CType(Main.Invoke(fn), T)
-    End Function
 
     ''' <summary>
     ''' Points the program at the stand-in as a user does: TCP, the IP box, the port box, the tab,
@@ -136,29 +98,6 @@ Public Module Ui
     Public Sub Reply(ParamArray bytes As Byte())
         Run(Sub() GetType(frmMain).GetMethod("ProcReceive", NP).Invoke(Main, {bytes}))
     End Sub
-
-    ''' <summary>Lets the UI thread work (socket replies arrive through it) for ms milliseconds.</summary>
-    Public Sub Pump(ms As Integer)
-        Thread.Sleep(ms)
-        Run(Sub() Application.DoEvents())
-    End Sub
-
-    ''' <summary>Waits up to ms for a condition read on the UI thread.</summary>
-    Public Function WaitFor(cond As Func(Of Boolean), Optional ms As Integer = 3000) As Boolean
-        Dim sw = Stopwatch.StartNew
-        Do
-            If Run(cond) Then Return True
-            Thread.Sleep(50)
-        Loop While sw.ElapsedMilliseconds < ms
-        Return Run(cond)
-    End Function
-
-    Public Function TakeMsgs() As String
-        SyncLock Msgs
-            TakeMsgs = String.Join(" | ", Msgs)
-            Msgs.Clear()
-        End SyncLock
-    End Function
 End Module
 
 Public Class ExitRun
