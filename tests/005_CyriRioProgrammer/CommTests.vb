@@ -10,12 +10,12 @@ Imports Xunit
 ''' with its gates.
 ''' </summary>
 Public Class CommTests
+    Inherits ProgramTests
     Private Shared device As Global.Controller.Controller
     Private Shared linkDir As String
     Private Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
     Public Sub New()
-        Start()
         If device Is Nothing Then
             device = New Global.Controller.Controller()
             ' The link lies beside the tests, wherever the program's ChDir has moved the working directory.

@@ -14,17 +14,14 @@ Public Class FileTests
     ''' </summary>
     <Fact>
     Public Sub FilePrintPagesTheProgramToThePrinter()
-        Dim printed As String = Path.Combine(Work, "printed.ps")
-        Dim sh As New ProcessStartInfo("bash", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/005-printer/printer.sh") & """ """ & printed & """") With {.UseShellExecute = False}
-        Process.Start(sh).WaitForExit()
         Dim ed As userctlEditor = NewProgram()
         Run(Sub() ed.rtbEditor.Text = String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(i) "Mr " & i)))
         Dialog(Sub() Frm.mnuPrint.PerformClick(), Sub(f) CType(f.AcceptButton, Button).PerformClick())
         Dim until As Date = Now.AddSeconds(20)
-        Do Until (File.Exists(printed) AndAlso File.ReadAllText(printed).Contains("%%EOF")) OrElse Now > until
+        Do Until (File.Exists(Printed) AndAlso File.ReadAllText(Printed).Contains("%%EOF")) OrElse Now > until
             Threading.Thread.Sleep(200)
         Loop
-        Assert.InRange(File.ReadAllLines(printed).Count(Function(l) l.StartsWith("%%Page: ")), 2, 19)
+        Assert.InRange(File.ReadAllLines(Printed).Count(Function(l) l.StartsWith("%%Page: ")), 2, 19)
     End Sub
 
     <Fact>

@@ -130,7 +130,15 @@ End Class
 ''' message kept.
 ''' </summary>
 Public MustInherit Class ProgramTests
+    ''' <summary>The file that the stand-in printer (stubs/005-printer) prints to.</summary>
+    Protected Shared ReadOnly Printed As String = Path.Combine(Work, "printed.ps")
+
     Protected Sub New()
+        ' The printer is set up before the program starts: Mono's PrintDocument keeps the
+        ' default printer of that moment.
+        If Frm Is Nothing Then
+            Process.Start(New ProcessStartInfo("bash", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/005-printer/printer.sh") & """ """ & Printed & """") With {.UseShellExecute = False}).WaitForExit()
+        End If
         Start()
         TakeMsgs()
     End Sub
