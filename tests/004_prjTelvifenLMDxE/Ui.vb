@@ -56,8 +56,17 @@ Public Module Ui
     ''' </summary>
     Public Sub Use(tab As Integer, port As Integer, Optional connect As Boolean = True)
         If Run(Function() Main.cmdConnect.Text = "Disconnect") Then
+            ' The old socket's pending receive ends on a pool thread and reports the lost
+            ' connection a second time; a new connection made before that report would be shown
+            ' closed. So both reports are awaited.
+            Dim lost = 0
+            Dim sock = CType(GetType(frmMain).GetProperty("csSock", NP).GetValue(Main), modEthernet.ClientSocket)
+            Dim counter As modEthernet.ClientSocket.ConnectedEventHandler = Sub(connected, s) If Not connected Then lost += 1
+            AddHandler sock.Connected, counter
             Click(Main.cmdConnect)
-            Pump(300)
+            Xunit.Assert.True(WaitFor(Function() lost >= 2), "the old connection reported lost " & lost & " times")
+            RemoveHandler sock.Connected, counter
+            Pump(100)
         End If
         ' What closing the old connection said is not the next job's.
         Dim closing = TakeMsgs()
