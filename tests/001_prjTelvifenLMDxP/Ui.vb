@@ -1,24 +1,18 @@
 Imports System.IO
 Imports System.IO.Ports
-Imports System.Reflection
 Imports System.Threading
-
-<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' Starts the program as it starts itself (My.MyApplication names frmMain, its default instance)
-''' on one UI thread with a message loop, and hands the tests' steps to that thread. Message boxes
-''' are answered with their first button (Yes or OK) as they appear and their texts kept in Msgs. frmMain is never closed, so no settings
+''' on the UI thread of tests/Common/UiThread.vb. Message boxes are answered with their first button
+''' (Yes or OK) as they appear and their texts kept in Msgs. frmMain is never closed, so no settings
 ''' are saved. Run with the single argument -f, this assembly starts the program in factory mode
 ''' and prints what Load showed.
 ''' </summary>
 Public Module Ui
     Public Frm As frmMain
-    Public ReadOnly Msgs As New List(Of String)
     ''' <summary>What Load showed: title|application frame|basic view|tabs|Factory tab|messages.</summary>
     Public Loaded As String
-    Private uiThread As Thread
-    Private watcher As System.Windows.Forms.Timer
     Private ReadOnly ptys As New Dictionary(Of Integer, Process)
     Private ptyLock As Process
     Private drive As Process
@@ -29,7 +23,6 @@ Public Module Ui
     Public Spoil As String
     ''' <summary>The test build's folder (the runner loads a shadow copy of this assembly).</summary>
     Public ReadOnly BinDir As String = Path.GetDirectoryName(New Uri(GetType(Ui).Assembly.CodeBase).LocalPath)
-    Public Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
     Public Sub Start()
         If uiThread IsNot Nothing Then Return
@@ -37,58 +30,19 @@ Public Module Ui
         For Each strFile As String In {"NET10A.ICO", "NET10B.ICO", "Red_Ind_wSpruceBak.bmp", "Green_Ind_wSpruceBak.bmp", "Spruce_Ind_wSpruceBak.bmp"}
             If Not File.Exists(Path.Combine(Application.StartupPath, strFile)) Then File.Copy(Path.Combine(BinDir, strFile), Path.Combine(Application.StartupPath, strFile))
         Next
-        Dim ready As New ManualResetEvent(False)
-        uiThread = New Thread(Sub()
-                                  Dim app As New Global.prjTelvifenLMDxP.My.MyApplication()
-                                  app.GetType.GetMethod("OnCreateMainForm", NP).Invoke(app, Nothing)
-                                  Frm = CType(GetType(Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase).GetProperty("MainForm", NP).GetValue(app), frmMain)
-                                  watcher = New System.Windows.Forms.Timer With {.Interval = 100}
-                                  AddHandler watcher.Tick, AddressOf Answer
-                                  watcher.Start()
-                                  Frm.Show()
-                                  ready.Set()
-                                  Application.Run()
-                              End Sub)
-        uiThread.SetApartmentState(ApartmentState.STA)
-        uiThread.IsBackground = True
-        uiThread.Start()
-        ready.WaitOne()
+        Frm = CType(StartUi(Function() CreateMainForm(New Global.prjTelvifenLMDxP.My.MyApplication())), frmMain)
         Thread.Sleep(300)
         Loaded = Run(Function() Frm.Text & "|" & Frm.fraAppSelect.Text & "|" & Frm.fraBasic.Visible & "|" & Frm.tabMain.Visible & "|" & Frm.tabMain.TabPages.Contains(Frm.tbgFactory) & "|" & TakeMsgs())
     End Sub
 
-    Private Sub Answer(sender As Object, e As EventArgs)
-        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToArray
-            Dim btns() As Button = If(frm.GetType.Name = "MessageBoxForm" And frm.Visible, CType(frm.GetType.GetField("buttons", NP).GetValue(frm), Button()), Nothing)
-            If btns IsNot Nothing Then
-                SyncLock Msgs
-                    Msgs.Add(frm.Text & ": " & CStr(frm.GetType.GetField("msgbox_text", NP).GetValue(frm)))
-                End SyncLock
-                btns(0).PerformClick()
-            End If
-        Next
+    Private Sub Answer(frm As Form)
+        If frm.Visible AndAlso KeepMessageBox(frm, True) Then CType(frm.GetType.GetField("buttons", NP).GetValue(frm), Button())(0).PerformClick()
     End Sub
 
     ''' <summary>A user's click on a control: its Click event.</summary>
     Public Sub Click(ctl As Control)
         GetType(Control).GetMethod("OnClick", NP).Invoke(ctl, {EventArgs.Empty})
     End Sub
-
-    ''' <summary>Runs a step on the UI thread and waits for it.</summary>
-    Public Sub Run(act As Action)
-        Frm.Invoke(act)
-    End Sub
-
-    Public Function Run(Of T)(fn As Func(Of T)) As T
-        Return CType(Frm.Invoke(fn), T)
-    End Function
-
-    Public Function TakeMsgs() As String
-        SyncLock Msgs
-            TakeMsgs = String.Join(" | ", Msgs)
-            Msgs.Clear()
-        End SyncLock
-    End Function
 
     ''' <summary>
     ''' Starts a command that ends with this test process: it is stopped when its standard input
