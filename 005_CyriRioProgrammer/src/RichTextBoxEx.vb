@@ -66,6 +66,8 @@ Public Class RichTextBoxEx
     ''' </summary>
     Private Sub PaintBackColor(ByVal clrBack As Color)
         MyBase.SelectionBackColor = clrBack
+        ' .NET Framework gives SelectionBackColor to the text itself and has no such document.
+        If fiDocument Is Nothing Then Exit Sub
         Dim doc As Object = fiDocument.GetValue(Me)
         Dim mkStart As Object = doc.GetType.GetField("selection_start", BF).GetValue(doc)
         Dim mkEnd As Object = doc.GetType.GetField("selection_end", BF).GetValue(doc)

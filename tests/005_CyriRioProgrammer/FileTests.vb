@@ -15,7 +15,12 @@ Public Class FileTests
     <Fact>
     Public Sub FilePrintPagesTheProgramToThePrinter()
         Dim ed As userctlEditor = NewProgram()
-        Run(Sub() ed.rtbEditor.Text = String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(i) "Mr " & i)))
+        ' The program's tab is clicked, as a user does: only a click on an editor tab enables Print
+        ' again after a terminal tab was clicked.
+        Run(Sub()
+                ed.rtbEditor.Text = String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(i) "Mr " & i))
+                GetType(Control).GetMethod("OnClick", NP).Invoke(Frm.tbEditor_Terminal, {EventArgs.Empty})
+            End Sub)
         Dialog(Sub() Frm.mnuPrint.PerformClick(), Sub(f) CType(f.AcceptButton, Button).PerformClick())
         Dim until As Date = Now.AddSeconds(20)
         Do Until (File.Exists(Printed) AndAlso File.ReadAllText(Printed).Contains("%%EOF")) OrElse Now > until
