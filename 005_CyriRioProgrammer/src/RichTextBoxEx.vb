@@ -22,6 +22,13 @@ Public Class RichTextBoxEx
     Private ReadOnly lstRuns As New List(Of Run)
     Private Const BF As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
     Private Shared ReadOnly fiDocument As Reflection.FieldInfo = GetType(TextBoxBase).GetField("document", BF)
+    ' Mono's document members that PaintBackColor uses, looked up once (Nothing on .NET Framework).
+    Private Shared ReadOnly fiSelStart As Reflection.FieldInfo = fiDocument?.FieldType.GetField("selection_start", BF)
+    Private Shared ReadOnly fiSelEnd As Reflection.FieldInfo = fiDocument?.FieldType.GetField("selection_end", BF)
+    Private Shared ReadOnly fiLine As Reflection.FieldInfo = fiSelStart?.FieldType.GetField("line", BF)
+    Private Shared ReadOnly fiPos As Reflection.FieldInfo = fiSelStart?.FieldType.GetField("pos", BF)
+    Private Shared ReadOnly miFormatText As Reflection.MethodInfo = fiDocument?.FieldType.GetMethod("FormatText", BF)
+    Private Shared ReadOnly objBackColorOnly As Object = If(fiDocument Is Nothing, Nothing, [Enum].Parse(GetType(TextBoxBase).Assembly.GetType("System.Windows.Forms.FormatSpecified"), "BackColor"))
     Private iRunsEnd, iRunsAfter As Integer
 
     Public Shadows Property SelectionColor As Color
@@ -69,12 +76,9 @@ Public Class RichTextBoxEx
         ' .NET Framework gives SelectionBackColor to the text itself and has no such document.
         If fiDocument Is Nothing Then Exit Sub
         Dim doc As Object = fiDocument.GetValue(Me)
-        Dim mkStart As Object = doc.GetType.GetField("selection_start", BF).GetValue(doc)
-        Dim mkEnd As Object = doc.GetType.GetField("selection_end", BF).GetValue(doc)
-        Dim fiLine As Reflection.FieldInfo = mkStart.GetType.GetField("line", BF), fiPos As Reflection.FieldInfo = mkStart.GetType.GetField("pos", BF)
-        Dim tFormat As Type = GetType(TextBoxBase).Assembly.GetType("System.Windows.Forms.FormatSpecified")
-        doc.GetType.GetMethod("FormatText", BF).Invoke(doc, {fiLine.GetValue(mkStart), CInt(fiPos.GetValue(mkStart)) + 1, fiLine.GetValue(mkEnd), CInt(fiPos.GetValue(mkEnd)) + 1,
-                                                           Nothing, Color.Empty, clrBack, [Enum].Parse(tFormat, "BackColor")})
+        Dim mkStart As Object = fiSelStart.GetValue(doc), mkEnd As Object = fiSelEnd.GetValue(doc)
+        miFormatText.Invoke(doc, {fiLine.GetValue(mkStart), CInt(fiPos.GetValue(mkStart)) + 1, fiLine.GetValue(mkEnd), CInt(fiPos.GetValue(mkEnd)) + 1,
+                                  Nothing, Color.Empty, clrBack, objBackColorOnly})
         Invalidate()
     End Sub
 
