@@ -14,8 +14,14 @@ passed=0; failed=0
 for proj in tests/*/*.vbproj; do
     case "$proj" in *"${1:-}"*) ;; *) continue ;; esac
     name=$(basename "$(dirname "$proj")")
-    timeout 900 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$proj" --no-build -nologo > "$log/$name.txt" 2>&1
+    # Each test project gets its own Xvfb: -displayfd has it pick a free display and write its number once it takes clients.
+    Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3> "$log/$name.display" 2> "$log/$name.xvfb.txt" &
+    xvfb=$!
+    for i in $(seq 300); do [ -s "$log/$name.display" ] || ! kill -0 $xvfb 2>/dev/null && break; sleep 0.1; done
+    DISPLAY=:$(head -1 "$log/$name.display") timeout 900 dotnet test "$proj" --no-build -nologo > "$log/$name.txt" 2>&1
     rc=$?
+    kill $xvfb 2>/dev/null; wait $xvfb 2>/dev/null
+    [ $rc -ne 0 ] && grep -q "Could not open display" "$log/$name.txt" && cat "$log/$name.xvfb.txt"
     line=$(grep -aE '(Passed|Failed)! +- Failed:' "$log/$name.txt" | tail -1)
     p=$(echo "$line" | sed -n 's/.*Passed: *\([0-9]*\).*/\1/p'); f=$(echo "$line" | sed -n 's/.*Failed: *\([0-9]*\),.*/\1/p')
     [ -n "$p" ] || p=0
