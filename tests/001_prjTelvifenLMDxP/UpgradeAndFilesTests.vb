@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Threading
 Imports Xunit
 
 ''' <summary>
@@ -26,10 +25,7 @@ Public Class UpgradeAndFilesTests
     ''' </summary>
     Private Shared Function WithFile(dlg As FileDialog, strPath As String, act As Action) As IAsyncResult
         WithFile = Frm.BeginInvoke(act)
-        Dim t As DateTime = Now.AddSeconds(10)
-        While Not Run(Function() If(CType(GetType(FileDialog).GetField("form", NP).GetValue(dlg), Form)?.Visible, False)) And Now < t
-            Thread.Sleep(100)
-        End While
+        WaitFor(Function() If(CType(GetType(FileDialog).GetField("form", NP).GetValue(dlg), Form)?.Visible, False), 10000)
         Run(Sub()
                 CType(GetType(FileDialog).GetField("fileNameComboBox", NP).GetValue(dlg), ComboBox).Text = strPath
                 CType(GetType(FileDialog).GetField("openSaveButton", NP).GetValue(dlg), Button).PerformClick()
@@ -44,12 +40,8 @@ Public Class UpgradeAndFilesTests
         Dim strFile As String = Path.Combine(Path.GetTempPath(), "upgrade" & Guid.NewGuid.ToString("N") & ".mot")
         File.WriteAllLines(strFile, strLines)
         upgradeStep = WithFile(Frm.ofdOpenUpgrade, strFile, Sub() Frm.mnuUpgrade.PerformClick())
-        Dim upg As frmUpgrade = Nothing
-        Dim t As DateTime = Now.AddSeconds(10)
-        While upg Is Nothing And Now < t
-            Thread.Sleep(100)
-            upg = Run(Function() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault)
-        End While
+        WaitFor(Function() Application.OpenForms.OfType(Of frmUpgrade).Any, 10000)
+        Dim upg As frmUpgrade = Run(Function() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault)
         Run(Sub() upg.btnUpgrade.PerformClick())
         Upgrade = Run(Function() upg.btnUpgrade.Text & "|" & upg.txtNewVer.Text & "|" & upg.txtCurVer.Text & "|" & upg.txtSN.Text & "|" & upg.txtDebug.Lines(0) & "|" & TakeMsgs())
         File.Delete(strFile)

@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.Reflection
-Imports System.Threading
 Imports Xunit
 
 ''' <summary>
@@ -13,7 +11,6 @@ Public Class CommTests
     Inherits ProgramTests
     Private Shared device As Global.Controller.Controller
     Private Shared linkDir As String
-    Private Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
     Public Sub New()
         If device Is Nothing Then
@@ -24,15 +21,6 @@ Public Class CommTests
             device.Start("Com7", 503)
         End If
     End Sub
-
-    Private Function WaitFor(cond As Func(Of Boolean), Optional seconds As Integer = 10) As Boolean
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        Do Until Run(cond)
-            If sw.Elapsed.TotalSeconds > seconds Then Return False
-            Thread.Sleep(100)
-        Loop
-        Return True
-    End Function
 
     ''' <summary>
     ''' Runs open on the UI thread, and hands each modal dialog that comes up, in turn, to the next
@@ -118,7 +106,7 @@ Public Class CommTests
     Private Function Ask(term As userctlTerminal, line As String, expect As String) As String
         Run(Sub() term.vellenoComm.ctlText = "")
         Type(term, line & vbCr)
-        WaitFor(Function() term.vellenoComm.ctlText.Contains(expect), 5)
+        WaitFor(Function() term.vellenoComm.ctlText.Contains(expect))
         Return Run(Function() term.vellenoComm.ctlText)
     End Function
 
@@ -137,7 +125,7 @@ Public Class CommTests
                 Clipboard.SetText("pr hc" & vbCr)
                 Frm.tsbtnPaste.PerformClick()
             End Sub)
-        Assert.True(WaitFor(Function() term.vellenoComm.ctlText.Replace(vbCr, "").Contains("pr hc" & vbLf & "5")))
+        Assert.True(WaitFor(Function() term.vellenoComm.ctlText.Replace(vbCr, "").Contains("pr hc" & vbLf & "5"), 10000))
     End Sub
 
     <Fact>
@@ -160,7 +148,7 @@ Public Class CommTests
         Assert.Equal("VI", Run(Function() term.btnF1.Text))
         Run(Sub() term.vellenoComm.ctlText = "")
         Run(Sub() term.Play_Func_Key(1))
-        Assert.True(WaitFor(Function() term.vellenoComm.ctlText.Contains("1000")))
+        Assert.True(WaitFor(Function() term.vellenoComm.ctlText.Contains("1000"), 10000))
     End Sub
 
     <Fact>
@@ -305,7 +293,7 @@ Public Class CommTests
         Run(Sub() Frm.Enabled = True)
         Dim strVersion As String = major & "." & minor.ToString("000")
         Assert.Matches("^Upgrade \d\.\d{3} SN12345678 " & strVersion & " Done$", state)
-        Assert.True(WaitFor(Function() ANSI_Win(1).Connected))
+        Assert.True(WaitFor(Function() ANSI_Win(1).Connected, 10000))
         ' Done over TCP leaves the bridge at 115200 ("}02:11"), and the controller restarts at 9600.
         If tcp Then Type(term, "}02:96")
         Assert.Contains(strVersion, Ask(term, "pr vr", strVersion))

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
@@ -67,7 +66,7 @@ Public Class EditorTests
         Run(Sub()
                 ed.rtbEditor.Focus()
                 ed.rtbEditor.SelectedText = "mr 50"
-                GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ed.rtbEditor, {New KeyEventArgs(Keys.Enter)})
+                GetType(Control).GetMethod("OnKeyDown", NP).Invoke(ed.rtbEditor, {New KeyEventArgs(Keys.Enter)})
             End Sub)
         Assert.Equal({"Mr 50", ""}, Run(Function() ed.rtbEditor.Lines))
         Assert.Equal(ed.DOCView.KWdFGnd.ToArgb, Run(Function() ColourAt(ed, 0, 2).ToArgb))
@@ -78,7 +77,7 @@ Public Class EditorTests
         For Each l As String In {"pg 100", "ma 5", "pg"}
             Run(Sub()
                     ed.rtbEditor.SelectedText = l
-                    GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ed.rtbEditor, {New KeyEventArgs(Keys.Enter)})
+                    GetType(Control).GetMethod("OnKeyDown", NP).Invoke(ed.rtbEditor, {New KeyEventArgs(Keys.Enter)})
                 End Sub)
         Next
         Dim tab As Integer = ed.DOCView.TabSize

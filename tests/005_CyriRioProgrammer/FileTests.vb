@@ -22,10 +22,7 @@ Public Class FileTests
                 GetType(Control).GetMethod("OnClick", NP).Invoke(Frm.tbEditor_Terminal, {EventArgs.Empty})
             End Sub)
         Dialog(Sub() Frm.mnuPrint.PerformClick(), Sub(f) CType(f.AcceptButton, Button).PerformClick())
-        Dim until As Date = Now.AddSeconds(20)
-        Do Until (File.Exists(Printed) AndAlso File.ReadAllText(Printed).Contains("%%EOF")) OrElse Now > until
-            Threading.Thread.Sleep(200)
-        Loop
+        WaitFor(Function() File.Exists(Printed) AndAlso File.ReadAllText(Printed).Contains("%%EOF"), 20000)
         Assert.InRange(File.ReadAllLines(Printed).Count(Function(l) l.StartsWith("%%Page: ")), 2, 19)
     End Sub
 

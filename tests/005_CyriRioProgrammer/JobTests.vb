@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
@@ -85,7 +84,7 @@ Public Class JobTests
         Dim file As String = Path.Combine(Work, "axis.ixt")
         IO.File.WriteAllText(file, "Lb AA" & vbLf & "ma 100" & vbLf)
         Run(Sub()
-                GetType(frmCyriRioProgrammer).GetMethod("PutDocInCurDocTab", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Frm, {file})
+                GetType(frmCyriRioProgrammer).GetMethod("PutDocInCurDocTab", NP).Invoke(Frm, {file})
                 ed.rtbEditor.Select(ed.rtbEditor.TextLength, 0)
                 MakeLoad_Cmd("e", "", True, False)
                 Frm.mnuSave.PerformClick()

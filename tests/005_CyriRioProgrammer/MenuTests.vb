@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.Reflection
-Imports System.Threading
 Imports Xunit
 
 ''' <summary>
@@ -16,17 +14,10 @@ Public Class MenuTests
             Run(Sub()
                     ed.rtbEditor.SelectedText = l
                     For Each m As String In {"OnKeyDown", "OnKeyUp"}
-                        GetType(Control).GetMethod(m, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ed.rtbEditor, {New KeyEventArgs(Keys.Enter)})
+                        GetType(Control).GetMethod(m, NP).Invoke(ed.rtbEditor, {New KeyEventArgs(Keys.Enter)})
                     Next
                 End Sub)
         Next
-    End Sub
-
-    Private Sub WaitFor(cond As Func(Of Boolean))
-        Dim until As Date = Now.AddSeconds(20)
-        Do Until Run(cond) OrElse Now > until
-            Thread.Sleep(100)
-        Loop
     End Sub
 
     Private Function Viewer() As frmStackViewer
@@ -79,7 +70,7 @@ Public Class MenuTests
                End Sub)
         Assert.Equal("P", Run(Function() Frm.lvWatchList.Items(0).Text))
         Assert.Equal("0", Run(Function() Frm.lvWatchList.Items(0).SubItems(1).Text))
-        Run(Sub() GetType(ListView).GetMethod("OnAfterLabelEdit", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Frm.lvWatchList, {New LabelEditEventArgs(0, "vm")}))
+        Run(Sub() GetType(ListView).GetMethod("OnAfterLabelEdit", NP).Invoke(Frm.lvWatchList, {New LabelEditEventArgs(0, "vm")}))
         Assert.Equal({"Vm", "768000"}, Run(Function() Frm.lvWatchList.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray))
         Run(Sub()
                 Frm.lvWatchList.Items(0).Selected = True
@@ -137,7 +128,7 @@ Public Class MenuTests
         Type(ed, "Lb AA", "Cl AA")
         Simulate(True)
         Run(Sub() Frm.tsbtnRun.PerformClick())
-        WaitFor(Function() ed.iErCt > 0)
+        WaitFor(Function() ed.iErCt > 0, 20000)
         Run(Sub()
                 Frm.tsbtnStop.PerformClick()
                 Frm.txtPrintConsole.Clear()
@@ -162,12 +153,12 @@ Public Class MenuTests
         Simulate(True)
         Assert.True(Run(Function() Frm.pnlPgmDisplay.Visible))
         Run(Sub() Frm.tsbtnRun.PerformClick())
-        WaitFor(Function() ed.bPgmPaused)
+        WaitFor(Function() ed.bPgmPaused, 20000)
         Assert.Equal(5, Run(Function() ed.iHighlightedLine))
         Assert.Equal("3", Run(Function() Frm.txtPosition.Text))
         Assert.False(Run(Function() Frm.ckbO1.Checked))
         Run(Sub() Frm.tsbtnRun.PerformClick())
-        WaitFor(Function() ed.bPgmStopped)
+        WaitFor(Function() ed.bPgmStopped, 20000)
         Assert.True(Run(Function() Frm.ckbO1.Checked))
         Assert.Equal(0, Run(Function() ed.iHighlightedLine))
         Assert.False(Run(Function()
