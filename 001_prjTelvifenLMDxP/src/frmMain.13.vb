@@ -108,16 +108,12 @@ Partial Public Class frmMain
         SetViewFrames(radAdvancedMode.Checked)
     End Sub
 
-    ''' <summary>
-    ''' Shows the pages of the chosen application; SetPARAview clears them all, so the Factory tab
-    ''' comes back in factory mode.
-    ''' </summary>
+    ''' <summary>Shows the pages of the chosen application.</summary>
     Private Sub nupdnApp_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nupdnApp.Click, nupdnApp.ValueChanged
         txtApp.Text = {"", "MDM/ASM", "MDO/ASO", "AST", "MDV/ASV"}(nupdnApp.Value)
         iMMnew = Convert.ToInt16(nupdnApp.Value)
         fraAppSelect.ForeColor = If(iMMnew = iMM, Color.Black, Color.Blue)
         SetPARAview(nupdnApp.Value, 1)
-        If blnFactory And Not tabMain.TabPages.Contains(tbgFactory) Then tabMain.TabPages.Add(tbgFactory)
     End Sub
 
     ''' <summary>

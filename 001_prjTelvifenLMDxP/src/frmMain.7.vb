@@ -382,7 +382,10 @@ Partial Public Class frmMain
                 blnMDV = False
 
                 ' Pages are cleared and re-added, so the visible set and their order follow this
-                ' list. AccuStep appears only with an encoder.
+                ' list. AccuStep appears only with an encoder. No page is selected while they are
+                ' cleared: Mono reads the selected page while it takes away the one that holds
+                ' the focus. The first page added is selected; Recall then selects the one shown.
+                tabMain.SelectedIndex = -1
                 tabMain.TabPages.Clear()
 
                 If blnHasENC Then
@@ -441,6 +444,7 @@ Partial Public Class frmMain
                 blnMDV = False
 
 
+                tabMain.SelectedIndex = -1
                 tabMain.TabPages.Clear()
                 If blnHasENC Then
                     tabMain.TabPages.Add(tbgAccuStep)
@@ -504,6 +508,7 @@ Partial Public Class frmMain
                 ' without an encoder.
                 nupdnAS.Maximum = 3
 
+                tabMain.SelectedIndex = -1
                 tabMain.TabPages.Clear()
                 tabMain.TabPages.Add(tbgAccuStep)
                 tabMain.TabPages.Add(tbgComm)
@@ -554,6 +559,7 @@ Partial Public Class frmMain
                 blnMDT = False
                 blnMDM = False
 
+                tabMain.SelectedIndex = -1
                 tabMain.TabPages.Clear()
                 If blnHasENC Then
                     tabMain.TabPages.Add(tbgAccuStep)
@@ -607,6 +613,8 @@ Partial Public Class frmMain
             Case Else
                 fraAppSelect.ForeColor = Color.Red
         End Select
+        ' In factory mode the Factory tab follows the pages of every rebuild.
+        If blnFactory And Not tabMain.TabPages.Contains(tbgFactory) Then tabMain.TabPages.Add(tbgFactory)
     End Sub
 
 End Class

@@ -181,16 +181,23 @@ Public Class DriveTests
         Assert.Equal(Color.Red, Run(Function() Frm.txtDN.ForeColor))
     End Sub
 
+    ''' <summary>
+    ''' Set from the Communication tab, the focus on its party mode choice as a click leaves it: the
+    ''' Read that follows rebuilds the pages and keeps that tab shown.
+    ''' </summary>
     <Fact>
     Public Sub PartyMode_PrefixesNewDriveName()
         Run(Sub()
+                Frm.tabMain.SelectedTab = Frm.tbgComm
                 Frm.txtDN.Text = "A"
                 Frm.radPYenb.Checked = True
+                Frm.radPYenb.Select()
                 Frm.nupdnHT.Value = 700
                 Frm.cmdSet.PerformClick()
             End Sub)
         Assert.Equal("10|A", iMsgTerm & "|" & strDN)
         Assert.Equal("MDM 1.07|700|Black", Recalled())
+        Assert.Same(Frm.tbgComm, Run(Function() Frm.tabMain.SelectedTab))
     End Sub
 
     <Fact>

@@ -7,7 +7,7 @@ Imports System.Threading
 ''' on the UI thread of tests/Common/UiThread.vb. Message boxes are answered with their first button
 ''' (Yes or OK) as they appear and their texts kept in Msgs. frmMain is never closed, so no settings
 ''' are saved. Run with the single argument -f, this assembly starts the program in factory mode
-''' and prints what Load showed.
+''' and prints what Load showed and what a Read left (see Main).
 ''' </summary>
 Public Module Ui
     Public Frm As frmMain
@@ -100,6 +100,11 @@ Public Module Ui
         End If
         drive = Spawn("mono '" & Path.Combine(BinDir, "Drive.exe") & "' /dev/ttyUSB" & If(blnCable, 23, 21))
         Thread.Sleep(1500)
+        ChoosePort()
+    End Sub
+
+    ''' <summary>Chooses /dev/ttyUSB20 in the refreshed port list, as a user does, and opens it.</summary>
+    Public Sub ChoosePort()
         Run(Sub()
                 Click(Frm.cboPort)
                 Frm.cboPort.SelectedItem = "/dev/ttyUSB20"
@@ -128,9 +133,15 @@ Public Module Ui
         End Try
     End Sub
 
-    ''' <summary>Factory-mode child: Load with the command line "-f", then what it showed.</summary>
+    ''' <summary>
+    ''' Factory-mode child: Load with the command line "-f", then what it showed; then a Read from
+    ''' the drive that the parent started, and whether the Factory tab is still there.
+    ''' </summary>
     Public Sub Main()
         Start()
         Console.WriteLine(Loaded)
+        ChoosePort()
+        Run(Sub() Frm.cmdRecall.PerformClick())
+        Console.WriteLine(Run(Function() Frm.fraMain.Text & "|" & Frm.tabMain.TabPages.Contains(Frm.tbgFactory)))
     End Sub
 End Module
