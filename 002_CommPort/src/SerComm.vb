@@ -94,7 +94,7 @@ Public Class SerComm
     Private strSettings As String = "9600,n,8,1"
     Private iComma(3) As Integer
     Private strVal As String
-    Private iTabSize As Integer
+    Private iTabSize As Integer = 2
     ' terminal settings
     Private SSP As CURPOS                                 ' starting cursor position
     Private SEP As CURPOS                                 ' ending cursor position
@@ -111,11 +111,26 @@ Public Class SerComm
     Private bFontBold As Boolean
     Private bFontItalic As Boolean
     Private bFontUnderLine As Boolean
-    Private SF As Font
+    Private SF As Font                                    ' font, fore and back colour set by ESC[..m
+    Private SFC As Color
+    Private SBC As Color
+    Private RF As Font                                    ' the last run written: its format, and its end where it is one character
+    Private RFC As Color
+    Private RBC As Color
+    Private iRunEnd As Integer = -1
     Private FS As FontStyle
     Private SFS As FontStyle
     Private iSelectedFontStyle = FontStyle.Regular
     Private iCursorType As Integer
+    Private Const BF As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+    ' Mono's document members that PaintBackColor uses, looked up once (Nothing on .NET Framework).
+    Private Shared ReadOnly fiDocument As Reflection.FieldInfo = GetType(TextBoxBase).GetField("document", BF)
+    Private Shared ReadOnly fiSelStart As Reflection.FieldInfo = fiDocument?.FieldType.GetField("selection_start", BF)
+    Private Shared ReadOnly fiSelEnd As Reflection.FieldInfo = fiDocument?.FieldType.GetField("selection_end", BF)
+    Private Shared ReadOnly fiLine As Reflection.FieldInfo = fiSelStart?.FieldType.GetField("line", BF)
+    Private Shared ReadOnly fiPos As Reflection.FieldInfo = fiSelStart?.FieldType.GetField("pos", BF)
+    Private Shared ReadOnly miFormatText As Reflection.MethodInfo = fiDocument?.FieldType.GetMethod("FormatText", BF)
+    Private Shared ReadOnly objBackColorOnly As Object = If(fiDocument Is Nothing, Nothing, [Enum].Parse(GetType(TextBoxBase).Assembly.GetType("System.Windows.Forms.FormatSpecified"), "BackColor"))
     Private Block As Size
     Private strDispMsg As String
     Public Declare Function CreateCaret Lib "user32" (ByVal hWnd As Integer, ByVal hBitmap As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer) As Integer
@@ -1293,6 +1308,39 @@ Public Class SerComm
         End With
 
     End Sub
+    ''' <summary>
+    ''' Gives a box's selected text its back colour (the screen's, and 005's editor's). Mono's
+    ''' RichTextBox keeps SelectionBackColor without giving it to the text, while its document
+    ''' paints each run's own back colour, so there the colour is given to the selected text in the
+    ''' document, as Mono's SelectionColor does with the fore colour.
+    ''' </summary>
+    Public Shared Sub PaintBackColor(ByVal rtf As RichTextBox, ByVal clrBack As Color)
+        rtf.SelectionBackColor = clrBack
+        ' .NET Framework gives SelectionBackColor to the text itself and has no such document.
+        If fiDocument Is Nothing Then Exit Sub
+        Dim doc As Object = fiDocument.GetValue(rtf)
+        Dim mkStart As Object = fiSelStart.GetValue(doc), mkEnd As Object = fiSelEnd.GetValue(doc)
+        miFormatText.Invoke(doc, {fiLine.GetValue(mkStart), CInt(fiPos.GetValue(mkStart)) + 1, fiLine.GetValue(mkEnd), CInt(fiPos.GetValue(mkEnd)) + 1,
+                                  Nothing, Color.Empty, clrBack, objBackColorOnly})
+        rtf.Invalidate()
+    End Sub
+    Private Sub FormatRun(ByVal clrFore As Color, ByVal clrBack As Color, ByVal fntRun As Font)
+
+        ' Gives the selected run a format that ESC[..m set; a part never set is left as it is.
+        If Not clrFore.IsEmpty Then rtfTerm.SelectionColor = clrFore
+        If Not clrBack.IsEmpty Then PaintBackColor(rtfTerm, clrBack)
+        If fntRun IsNot Nothing Then rtfTerm.SelectionFont = fntRun
+
+    End Sub
+    Private Function NextRowStart(ByVal iRow As Integer) As Integer
+
+        ' The first character of the row after iRow. The box gives -1 after the last row, which
+        ' ends at the text's end, so the next row would start one past it.
+        NextRowStart = rtfTerm.GetFirstCharIndexFromLine(iRow + 1)
+
+        If NextRowStart < 0 Then NextRowStart = rtfTerm.TextLength + 1
+
+    End Function
     Private Sub ShowNewCaret()
 
         ' user32's caret calls exist only on Windows; Mono's RichTextBox draws its own caret.
@@ -1398,19 +1446,28 @@ Public Class SerComm
 
                         Case BCKSPC
 
-                            .SelectionStart = .SelectionStart - 1
-                            .SelectionLength = 1
-                            .SelectedRtf = ""
+                            ' Takes back the character before the cursor: the last one waiting in
+                            ' strChars, else the one before the caret; at the screen's start none.
+                            If strChars.Length > 0 Then
+                                strChars = Mid(strChars, 1, Len(strChars) - 1)
+                            ElseIf .SelectionStart > 0 Then
+                                .SelectionStart = .SelectionStart - 1
+                                .SelectionLength = 1
+                                .SelectedText = ""
+                                TP.RowNo = .GetLineFromCharIndex(.SelectionStart)
+                                TP.ColNo = .SelectionStart - .GetFirstCharIndexFromLine(TP.RowNo)
+                            End If
                             strChar = ""
 
                         Case TABCHR
 
-                            ' Spaces pad to the next multiple of TabSize, counted from iEnd. With
-                            ' TabSize 4 and an offset of 6, 6 Mod 4 = 2 and 4 - 2 = 2 spaces go
-                            ' in. A TabSize of 0 makes Mod fail and jumps to L_ERR.
-                            iLCount = (.SelectionStart - iEnd) Mod iTabSize
+                            ' Spaces pad to the next multiple of TabSize, counted from the row's
+                            ' start with the text still waiting in strChars. With TabSize 4 and a
+                            ' column of 6, 6 Mod 4 = 2 and 4 - 2 = 2 spaces go in. A TabSize of 0
+                            ' makes Mod fail and jumps to L_ERR.
+                            iLCount = (.SelectionStart + Len(strChars) - .GetFirstCharIndexOfCurrentLine) Mod iTabSize
 
-                            .SelectedText = Space(iTabSize - iLCount)
+                            strChar = Space(iTabSize - iLCount)
 
                         ' Form feed has no action of its own; the character stays in strChar and
                         ' is written with the text.
@@ -1509,7 +1566,7 @@ Public Class SerComm
 
                                                 For iI = 1 To (TP.RowNo + iP1 - iEnd + 1)
 
-                                                    .SelectedText = vbCr
+                                                    .SelectedText = vbLf
 
                                                 Next
 
@@ -1520,13 +1577,13 @@ Public Class SerComm
                                         End If
 
 
-                                        iP2 = .GetFirstCharIndexFromLine(TP.RowNo + 1) - .GetFirstCharIndexFromLine(TP.RowNo)
+                                        iP2 = NextRowStart(TP.RowNo) - .GetFirstCharIndexFromLine(TP.RowNo) - 1 ' last char in row
 
                                         If TP.ColNo > iP2 Then
 
-                                            .SelectionStart = .GetFirstCharIndexFromLine(TP.RowNo)
+                                            .SelectionStart = NextRowStart(TP.RowNo) - 1  ' start of next row -1
                                             .SelectionLength = 0
-                                            .SelectedText = Space(TP.ColNo + iLCount - iP2)
+                                            .SelectedText = Space(TP.ColNo - iP2)
 
                                         End If
 
@@ -1542,7 +1599,7 @@ Public Class SerComm
 
                                         iLCount = Val(Mid(strESC_Cmd, 3, Len(strESC_Cmd) - (InStr(strESC_Cmd, strChar) - 1)))
 
-                                        iP2 = .GetFirstCharIndexFromLine(TP.RowNo + 1) - _
+                                        iP2 = NextRowStart(TP.RowNo) - _
                                             .GetFirstCharIndexFromLine(TP.RowNo) - 1
                                         ' last char in row
 
@@ -1550,7 +1607,7 @@ Public Class SerComm
 
                                             If (TP.ColNo + iLCount) > iP2 Then
 
-                                                .SelectionStart = .GetFirstCharIndexFromLine(TP.RowNo + 1) - 1  ' start of next row -1
+                                                .SelectionStart = NextRowStart(TP.RowNo) - 1  ' start of next row -1
                                                 .SelectionLength = 0
                                                 .SelectedText = Space(TP.ColNo + iLCount - iP2)
 
@@ -1605,7 +1662,7 @@ Public Class SerComm
 
                                                 For iI = 1 To iP1 - iEnd + 1
 
-                                                    .SelectedText = vbCr
+                                                    .SelectedText = vbLf
 
                                                 Next
 
@@ -1613,13 +1670,13 @@ Public Class SerComm
 
                                             TP.RowNo = iP1
 
-                                            iP2 = .GetFirstCharIndexFromLine(TP.RowNo + 1) - .GetFirstCharIndexFromLine(TP.RowNo) - 1 ' last char in row
+                                            iP2 = NextRowStart(TP.RowNo) - .GetFirstCharIndexFromLine(TP.RowNo) - 1 ' last char in row
 
-                                            If (TP.ColNo + iLCount) > iP2 Then
+                                            If iLCount > iP2 Then
 
-                                                .SelectionStart = .GetFirstCharIndexFromLine(TP.RowNo + 1) - 1  ' start of next row -1
+                                                .SelectionStart = NextRowStart(TP.RowNo) - 1  ' start of next row -1
                                                 .SelectionLength = 0
-                                                .SelectedText = Space(TP.ColNo + iLCount - iP2)
+                                                .SelectedText = Space(iLCount - iP2)
 
                                             End If
 
@@ -1636,16 +1693,16 @@ Public Class SerComm
 
                                             ' With no parameter, Mid returns the letter "J"
                                             ' itself, so ESC "[J" acts like ESC "[0J". Clearing
-                                            ' runs from the caret to the character at the box's
-                                            ' bottom-left corner, so text below the visible area
-                                            ' stays.
+                                            ' runs from the caret to the end of the row at the
+                                            ' box's bottom-left corner, so text below the visible
+                                            ' area stays.
                                             Case "J", "0"
                                                 Pos0.X = 0
                                                 Pos0.Y = .Height
-                                                iP2 = .GetCharIndexFromPosition(Pos0) - .SelectionStart
+                                                iP2 = NextRowStart(.GetLineFromCharIndex(.GetCharIndexFromPosition(Pos0))) - 1 - .SelectionStart
                                                 If iP2 > 0 Then
                                                     .SelectionLength = iP2
-                                                    .SelectedRtf = ""
+                                                    .SelectedText = ""
                                                 End If
 
                                             Case "1" ' from cursor to beginning of display
@@ -1654,11 +1711,11 @@ Public Class SerComm
                                                 iEnd = .SelectionStart
                                                 .SelectionStart = .GetCharIndexFromPosition(Pos0)
                                                 .SelectionLength = iEnd - .SelectionStart
-                                                .SelectedRtf = ""
+                                                .SelectedText = ""
 
-                                            ' Only the visible rows, from the top-left to the
-                                            ' bottom-left character, are removed; text scrolled
-                                            ' out of view remains.
+                                            ' Only the visible rows, from the top-left character
+                                            ' to the end of the bottom-left one's row, are
+                                            ' removed; text scrolled out of view remains.
                                             Case "2"
                                                 Pos0.X = 0
                                                 Pos0.Y = 0
@@ -1666,11 +1723,11 @@ Public Class SerComm
 
                                                 Pos0.X = 0
                                                 Pos0.Y = .Height
-                                                iP2 = .GetCharIndexFromPosition(Pos0)
+                                                iP2 = NextRowStart(.GetLineFromCharIndex(.GetCharIndexFromPosition(Pos0))) - 1
 
                                                 .SelectionStart = iP1
                                                 .SelectionLength = iP2 - iP1
-                                                .SelectedRtf = ""
+                                                .SelectedText = ""
 
                                         End Select
 
@@ -1780,20 +1837,19 @@ Public Class SerComm
 
                                                     Case 0      ' set to normal
 
-                                                        ' Reset copies the box's own ForeColor and BackColor
-                                                        ' onto the insertion point. With an empty selection,
-                                                        ' Selection* settings apply to text inserted next at
-                                                        ' the caret, which is how attributes reach the
-                                                        ' characters that follow.
-                                                        .SelectionColor = .ForeColor
+                                                        ' Reset takes the box's own ForeColor and BackColor.
+                                                        ' The format is kept in SF, SFC and SBC and given to
+                                                        ' the text inserted at the end of WriteDisp, which is
+                                                        ' how attributes reach the characters that follow.
+                                                        SFC = .ForeColor
 
-                                                        .SelectionBackColor = .BackColor
+                                                        SBC = .BackColor
 
                                                         iSelectedFontStyle = FontStyle.Regular
 
                                                         SFS = iSelectedFontStyle
 
-                                                        .SelectionFont = New Font(.Font, SFS)
+                                                        SF = New Font(.Font, SFS)
 
                                                     Case 1 ' set font to bold
 
@@ -1808,7 +1864,7 @@ Public Class SerComm
 
                                                         SFS = iSelectedFontStyle
 
-                                                        .SelectionFont = New Font(.Font, SFS)
+                                                        SF = New Font(.Font, SFS)
 
                                                     Case 4  ' set font to underline
 
@@ -1818,7 +1874,7 @@ Public Class SerComm
 
                                                         SFS = iSelectedFontStyle
 
-                                                        .SelectionFont = New Font(.Font, SFS)
+                                                        SF = New Font(.Font, SFS)
 
                                                     Case 5  ' set font to italic
 
@@ -1828,31 +1884,31 @@ Public Class SerComm
 
                                                         SFS = iSelectedFontStyle
 
-                                                        .SelectionFont = New Font(.Font, SFS)
+                                                        SF = New Font(.Font, SFS)
 
                                                     Case 7     ' reverse video
 
                                                         ' Reverse video swaps the control-wide colours, not
                                                         ' the current selection colours, so it ignores any
                                                         ' 30-47 colour set earlier in the text.
-                                                        .SelectionColor = .BackColor
+                                                        SFC = .BackColor
 
-                                                        .SelectionBackColor = .ForeColor
+                                                        SBC = .ForeColor
 
                                                     Case 8 ' hidden
 
-                                                        .SelectionColor = .BackColor   ' simulate by making foreground color same as background color
+                                                        SFC = .BackColor   ' simulate by making foreground color same as background color
 
 
                                                     Case 30 To 37, 40 To 47
 
                                                         If iP1 < 40 Then
 
-                                                            .SelectionColor = TermConvertColor(iP1)
+                                                            SFC = TermConvertColor(iP1)
 
                                                         Else
 
-                                                            .SelectionBackColor = TermConvertColor(iP1)
+                                                            SBC = TermConvertColor(iP1)
 
                                                         End If
 
@@ -1914,9 +1970,28 @@ Public Class SerComm
                 ' whole message has been scanned.
                 If strChars.Length And .SelectionLength = 0 Then
 
-                    .SelectedText = strChars
+                    ' A CR is a row break, as on Windows, where the box keeps each row break as one
+                    ' character; Mono's box breaks a row only at a line feed.
+                    iP1 = .SelectionStart
+                    .SelectedText = Replace(Replace(strChars, vbCrLf, vbLf), vbCr, vbLf)
+                    iP2 = .SelectionStart
 
-                    .SelectionStart = .TextLength - 1
+                    ' The run takes the format that ESC[..m set: Mono drops a format set on an empty
+                    ' selection once text stands before the caret. Mono also puts text written after
+                    ' a one-character run into the run before that one, so such a run takes its own
+                    ' format again.
+                    If iP1 = iRunEnd Then
+                        .Select(iP1 - 1, 1)
+                        FormatRun(RFC, RBC, RF)
+                    End If
+                    .Select(iP1, iP2 - iP1)
+                    FormatRun(SFC, SBC, SF)
+                    iRunEnd = If(iP2 - iP1 = 1, iP2, -1)
+                    RFC = SFC
+                    RBC = SBC
+                    RF = SF
+
+                    .Select(.TextLength - 1, 0)
 
                     .ScrollToCaret()
 

@@ -20,15 +20,6 @@ Public Class RichTextBoxEx
         Dim Font As Font
     End Structure
     Private ReadOnly lstRuns As New List(Of Run)
-    Private Const BF As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
-    Private Shared ReadOnly fiDocument As Reflection.FieldInfo = GetType(TextBoxBase).GetField("document", BF)
-    ' Mono's document members that PaintBackColor uses, looked up once (Nothing on .NET Framework).
-    Private Shared ReadOnly fiSelStart As Reflection.FieldInfo = fiDocument?.FieldType.GetField("selection_start", BF)
-    Private Shared ReadOnly fiSelEnd As Reflection.FieldInfo = fiDocument?.FieldType.GetField("selection_end", BF)
-    Private Shared ReadOnly fiLine As Reflection.FieldInfo = fiSelStart?.FieldType.GetField("line", BF)
-    Private Shared ReadOnly fiPos As Reflection.FieldInfo = fiSelStart?.FieldType.GetField("pos", BF)
-    Private Shared ReadOnly miFormatText As Reflection.MethodInfo = fiDocument?.FieldType.GetMethod("FormatText", BF)
-    Private Shared ReadOnly objBackColorOnly As Object = If(fiDocument Is Nothing, Nothing, [Enum].Parse(GetType(TextBoxBase).Assembly.GetType("System.Windows.Forms.FormatSpecified"), "BackColor"))
     Private iRunsEnd, iRunsAfter As Integer
 
     Public Shadows Property SelectionColor As Color
@@ -60,26 +51,10 @@ Public Class RichTextBoxEx
         Dim iStart As Integer = SelectionStart, iLength As Integer = MyBase.SelectedText.Length
         If MyBase.SelectedText.EndsWith(vbLf) Then [Select](iStart, iLength - 1)
         If clrFore.HasValue Then MyBase.SelectionColor = clrFore.Value
-        If clrBack.HasValue Then PaintBackColor(clrBack.Value)
+        If clrBack.HasValue Then CommPort.SerComm.PaintBackColor(Me, clrBack.Value)
         If bFont Then ApplyFontStyle()
         [Select](iStart, iLength)
         lstRuns.Clear()
-    End Sub
-
-    ''' <summary>
-    ''' Mono's RichTextBox keeps SelectionBackColor without giving it to the text, while its
-    ''' document paints each run's own back colour, so the colour is given to the selected text
-    ''' there, as Mono's SelectionColor does with the fore colour.
-    ''' </summary>
-    Private Sub PaintBackColor(ByVal clrBack As Color)
-        MyBase.SelectionBackColor = clrBack
-        ' .NET Framework gives SelectionBackColor to the text itself and has no such document.
-        If fiDocument Is Nothing Then Exit Sub
-        Dim doc As Object = fiDocument.GetValue(Me)
-        Dim mkStart As Object = fiSelStart.GetValue(doc), mkEnd As Object = fiSelEnd.GetValue(doc)
-        miFormatText.Invoke(doc, {fiLine.GetValue(mkStart), CInt(fiPos.GetValue(mkStart)) + 1, fiLine.GetValue(mkEnd), CInt(fiPos.GetValue(mkEnd)) + 1,
-                                  Nothing, Color.Empty, clrBack, objBackColorOnly})
-        Invalidate()
     End Sub
 
     Public Sub SetSelectionBold(ByVal bBold As Boolean)
@@ -120,7 +95,7 @@ Public Class RichTextBoxEx
             For Each r As Run In lstRuns
                 [Select](r.Start, r.Length)
                 If r.Fore.HasValue Then MyBase.SelectionColor = r.Fore.Value
-                If r.Back.HasValue Then PaintBackColor(r.Back.Value)
+                If r.Back.HasValue Then CommPort.SerComm.PaintBackColor(Me, r.Back.Value)
                 MyBase.SelectionFont = r.Font
             Next
             If value.Contains(vbLf) Then lstRuns.Clear()

@@ -20,6 +20,10 @@ Public Class SerCommTests
     Private ReadOnly socat As Process
     Private ReadOnly far As SerialPort
     Private ReadOnly frm As SerCommExample.frmExample
+    ' Mono's message boxes, which WriteDisp opens on an error: closed and kept, so that a test fails
+    ' on its checks instead of waiting.
+    Private ReadOnly boxes As New List(Of String)
+    Private WithEvents tmrBoxes As New Timer With {.Interval = 100, .Enabled = True}
 
     Public Sub New()
         Directory.CreateDirectory(work)
@@ -37,6 +41,7 @@ Public Class SerCommTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        tmrBoxes.Dispose()
         frm.scTerm.PortOpen = False
         frm.Close()
         far.Close()
@@ -49,6 +54,15 @@ Public Class SerCommTests
             Return CType(frm.scTerm.Controls(0), RichTextBox)
         End Get
     End Property
+
+    Private Sub tmrBoxes_Tick(sender As Object, e As EventArgs) Handles tmrBoxes.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
+            If f.GetType.Name = "MessageBoxForm" Then
+                boxes.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                f.Close()
+            End If
+        Next
+    End Sub
 
     Private Function WaitFor(cond As Func(Of Boolean)) As Boolean
         Dim t As DateTime = Now.AddSeconds(5)
@@ -90,6 +104,41 @@ Public Class SerCommTests
         Assert.Equal(Color.FromArgb(128, 0, 0).ToArgb(), rtf.SelectionColor.ToArgb())
         Assert.True(rtf.SelectionFont.Bold)
         Assert.EndsWith("N", rtf.Text)   ' a lone parameter (ESC[0m) once stopped here with an error box
+    End Sub
+
+    <Fact>
+    Public Sub ScreenBreaksRowsMovesOnTheLastRowClearsColoursTabsAndBacksUp()
+        Dim esc As String = Chr(27)
+        Dim rtf As RichTextBox = Screen
+        Dim show As Action(Of String) = Sub(s) frm.scTerm.WriteDisp(Encoding.ASCII.GetBytes(s))
+        show("abc" & vbCr & "def")
+        show(esc & "[3Cx")                                  ' right on the last row
+        Assert.Equal({"abc", "def   x"}, rtf.Lines)
+        show(esc & "[2J" & "ab" & vbTab & "c")              ' TabSize 2
+        Assert.Equal("ab  c", rtf.Text)
+        show(esc & "[1;1H" & vbBack & ">")                  ' home on a one-row screen, a backspace there takes nothing
+        Assert.Equal(">ab  c", rtf.Text)
+        show(esc & "[2Jline")
+        show("pqr" & vbBack & "s")
+        Assert.Equal("linepqs", rtf.Text)
+        show(esc & "[1;32;44mGRN")
+        show(esc & "[0mno")
+        rtf.Select(rtf.Text.IndexOf("G"), 1)
+        Assert.Equal(Color.FromArgb(0, 128, 0).ToArgb(), rtf.SelectionColor.ToArgb())
+        Assert.True(rtf.SelectionFont.Bold)
+        rtf.Select(rtf.TextLength - 1, 1)
+        Assert.Equal(rtf.ForeColor.ToArgb(), rtf.SelectionColor.ToArgb())
+        Assert.False(rtf.SelectionFont.Bold)
+        Assert.Empty(boxes)
+    End Sub
+
+    <Fact>
+    Public Sub TypingOnAPortThatDidNotOpenShowsTheError()
+        Dim closed As New SerCommExample.frmExample(9, "9600,n,8,1")    ' there is no ./Com9
+        closed.Show()
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(closed.scTerm.Controls(0), {New KeyPressEventArgs("a"c)})
+        Assert.Contains("COMM_ERROR", closed.scTerm.ctlText)
+        closed.Close()
     End Sub
 
     <Fact>
