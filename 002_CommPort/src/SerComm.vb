@@ -1752,7 +1752,7 @@ Public Class SerComm
 
                                                 ' cursor to end of line
 
-                                                iP2 = .GetFirstCharIndexFromLine(TP.RowNo + 1) - _
+                                                iP2 = NextRowStart(TP.RowNo) - _
                                                     .SelectionStart - 1
 
                                                 .SelectionLength = iP2

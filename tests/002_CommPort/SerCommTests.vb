@@ -114,6 +114,8 @@ Public Class SerCommTests
         show("abc" & vbCr & "def")
         show(esc & "[3Cx")                                  ' right on the last row
         Assert.Equal({"abc", "def   x"}, rtf.Lines)
+        show(esc & "[2;4H" & esc & "[K")                    ' clear to the end of the last row
+        Assert.Equal({"abc", "def"}, rtf.Lines)
         show(esc & "[2J" & "ab" & vbTab & "c")              ' TabSize 2
         Assert.Equal("ab  c", rtf.Text)
         show(esc & "[1;1H" & vbBack & ">")                  ' home on a one-row screen, a backspace there takes nothing
