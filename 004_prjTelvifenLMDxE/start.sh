@@ -42,11 +42,14 @@ XML
 fi
 
 # The stand-in module (stubs/004-module) on 127.0.0.1: each line appended to $power cycles its
-# power, which in upgrade mode makes it ask the program's TFTP server for its file.
+# power, which in upgrade mode makes it ask the program's TFTP server for its file. With -P (the
+# program's PROFINET tab) the module is a PROFINET one.
 dotnet build "$root/stubs/004-module/ModuleStandIn.vbproj" -nologo -v q
 power=${TMPDIR:-/tmp}/004-module.power
 : > "$power"
-tail -f --pid=$$ "$power" | mono "$root/stubs/004-module/bin/Debug/net48/ModuleStandIn.exe" 127.0.0.1 &
+profinet=
+if [ "$*" = -P ]; then profinet=-P; fi
+tail -f --pid=$$ "$power" | mono "$root/stubs/004-module/bin/Debug/net48/ModuleStandIn.exe" 127.0.0.1 $profinet &
 standin=$!
 trap 'kill $standin 2>/dev/null' EXIT
 echo "Module stand-in on 127.0.0.1; to cycle its power: echo >> $power"

@@ -19,6 +19,9 @@
  *     without halt (6040h bit 8), profile position mode (6060h = 1) moves 6064h towards 607Ah at
  *     PROFILE_VELOCITY after a rising edge of 6040h bit 4 (bit 6: relative); profile velocity mode
  *     (6060h = 3) runs at 60FFh. 606Ch, 5215h, 5216h, 2212h and 5246h follow the motion.
+ *   - A test plug on the I/O connector wires the outputs back to the inputs: bits 16-31 of 60FDh
+ *     (the drive's own inputs; bits 0-15, limit and home switches, stay 0) follow the same bits
+ *     of 60FEh.1, so that output n lights input n.
  *   - 1010h.1 = "save" keeps the stored parameters, 1011h.1 = "load" puts their defaults back;
  *     both take effect at the next power-up and live in memory for the process lifetime.
  *   - LSS on 7E5h, answered on 7E4h: switch state (04h), configure node id (11h) and bit timing
@@ -167,6 +170,7 @@ static void refresh(void)
     VAL(0x606C, 0) = (int32_t)lround(vel);
     VAL(0x5215, 0) = VAL(0x5216, 0) = (int32_t)lround(vel * INTERNAL_PER_STEP);
     VAL(0x5246, 0) = mode == 1 ? (moving ? 6 : 0) : mode == 3 ? (moving ? 31 : 16) : 0;
+    VAL(0x60FD, 0) = VAL(0x60FE, 1) & 0xFFFF0000; /* the test plug: output bit n to input bit n */
 }
 
 /* CiA 402 transitions on a controlword write; fault states are never entered here. */

@@ -3,7 +3,8 @@
 ' another 127.x.x.x) and answers the frames that the program's code sends, from state that earlier
 ' requests set:
 '   TCP 502  Modbus/TCP: function codes 1, 2, 3, 5, 16 and 0x2B/0x0E (read codes 1 and 2), from a
-'            register/coil store; any other function gets exception 1.
+'            register/coil store; any other function gets exception 1. A test plug wires each coil
+'            that code 5 writes back to the discrete input (code 2) of the same number.
 '   TCP 503  configuration frames, and an echo of everything else (the terminal).
 '   UDP 503  the discovery frame "SEMUSA6102" (answered to the sender), and the TCP 503 frames.
 '   TFTP     a client that asks the program's TFTP server (port 69 at the stored TFTP address, which
@@ -26,7 +27,7 @@
 ' The program's code names no command byte for the gateway, alternate-port and PROFINET-name writes:
 ' 81, 82 and 85 are this stand-in's choice (see the constants below).
 ' Build: dotnet build stubs/004-module/ModuleStandIn.vbproj
-' Start: mono stubs/004-module/bin/Debug/net48/ModuleStandIn.exe [127.0.0.1]   (ports below 1024: root)
+' Start: mono stubs/004-module/bin/Debug/net48/ModuleStandIn.exe [127.0.0.1 [-P]]   (-P: a PROFINET module; ports below 1024: root)
 ' In-process: Dim m As New ModuleStandIn.ModuleStandIn : m.Start("127.0.0.1") ... m.Stop()
 Imports System.Net
 Imports System.Net.Sockets
@@ -40,7 +41,7 @@ Public Class ModuleStandIn
     Private Shared ReadOnly Fields(,) As Integer = {{&H25, 1, 4}, {&H7B, 6, 4}, {CMD_ALTPORT, 13, 2},
         {CMD_GATEWAY, 16, 4}, {&H80, 21, 1}, {&H86, 23, 1}, {CMD_PNNAME, 25, 32}}
 
-    ''' <summary>Modbus holding registers, coils and discrete inputs (inputs are wired, not written).</summary>
+    ''' <summary>Modbus holding registers, coils and discrete inputs (inputs are wired from the coils).</summary>
     Public ReadOnly Registers(65535) As UShort, Coils(65535) As Boolean, Inputs(65535) As Boolean
     ''' <summary>The module variant and identity, which no frame writes.</summary>
     Public Profinet As Boolean, AppVersion As String = "2.7.0.1", SerialNumber As String = "0000001"
@@ -218,7 +219,7 @@ Public Class ModuleStandIn
                 Next
             Case 5
                 If c <> &HFF00 And c <> 0 Then Return Fault(fc, 3)
-                Coils(a) = (c = &HFF00)
+                Coils(a) = (c = &HFF00) : Inputs(a) = Coils(a)
                 pdu.AddRange(q.Skip(8).Take(4))
             Case 16
                 If c < 1 Or c > 123 Or q.Length < 13 + c * 2 OrElse q(12) <> c * 2 Then Return Fault(fc, 3)
@@ -386,9 +387,13 @@ Public Class ModuleStandIn
     End Function
 #End Region
 
-    ''' <summary>Starts the module at args(0) (127.0.0.1 by default); each line on standard input cycles its power.</summary>
+    ''' <summary>
+    ''' Starts the module at args(0) (127.0.0.1 by default), a PROFINET one when args(1) is -P; each
+    ''' line on standard input cycles its power.
+    ''' </summary>
     Public Shared Sub Main(ByVal args As String())
         Dim m As New ModuleStandIn
+        m.Profinet = args.Length > 1 AndAlso args(1) = "-P"
         m.Start(If(args.Length > 0, args(0), "127.0.0.1"))
         Console.WriteLine("Module stand-in on " & m.address.ToString & ": TCP 502, TCP 503, UDP 503. A line on standard input cycles its power.")
         Do

@@ -116,7 +116,8 @@ Public Class ProgramTests
     Public Sub LightPanelShowsTheNodeAndServesSetpointHaltAndOutputs()
         Run(Sub()
                 Light.ComboBox1_BaudSelect.SelectedIndex = 0
-                Light.CheckBox2.Checked = True
+                Light.CheckBox1.Checked = True
+                Light.CheckBox3.Checked = True
                 Light.Button_CanInit.PerformClick()
             End Sub)
         ' The vendor id is the last label of a pass.
@@ -126,6 +127,9 @@ Public Class ProgramTests
         Assert.Equal("V5.43", Run(Function() Light.Label_AppVersion.Text))
         Assert.Equal("1.0", Run(Function() Light.Label_HardwareVersion.Text))
         Assert.Equal("0640h = Switch on disabled", Run(Function() Light.TextBox_StatusWord.Text))
+        ' The node's inputs are wired back from its outputs: outputs 1 and 3 light squares 1 and 3.
+        Assert.True(WaitFor(Function() Light.RectangleShape1.FillColor = Drawing.Color.Black And Light.RectangleShape3.FillColor = Drawing.Color.Black))
+        Assert.Equal({Drawing.Color.White, Drawing.Color.White}, Run(Function() {Light.RectangleShape2.FillColor, Light.RectangleShape4.FillColor}))
         Run(Sub()
                 Light.TextBox_Set_Pos_Vel.Text = "7000"
                 Light.Button_Setpoint.PerformClick()
@@ -136,7 +140,7 @@ Public Class ProgramTests
         WaitFor(Function() Not glbBackgroundOn)
         Assert.Equal(7000, CInt(Run(Function() Read_Index(&H607A, 0, True))))
         Assert.Equal(&H100, CInt(Run(Function() Read_Index(&H6040, 0, True))) And &H100)
-        Assert.Equal(&H20000, CInt(Run(Function() Read_Index(&H60FE, 1, False))))
+        Assert.Equal(&H50000, CInt(Run(Function() Read_Index(&H60FE, 1, False))))
     End Sub
 
     <Fact>

@@ -226,19 +226,22 @@ Public Class HandlerTests
     <Fact>
     Public Sub InputsCoilsAndOutput_ThroughTheDriveModel()
         Use(2, 502)
-        Device.Inputs(0) = True : Device.Inputs(1) = False : Device.Inputs(2) = True
+        ' The module's discrete inputs are wired back from its coils: outputs 1 and 3 light inputs 1 and 3.
+        Run(Sub() Main.radCact.Checked = True)
+        For Each out In {Main.radOut1, Main.radOut3}
+            Run(Sub()
+                    out.Checked = True : Main.txtRcvFnc.Text = ""
+                End Sub)
+            Click(Main.cmdWriteCoil)
+            ' The reply is handled before the next click: a reply keyed by the next button is misread.
+            Assert.True(WaitFor(Function() Main.txtRcvFnc.Text = "0x5"))
+        Next
         Click(Main.cmdDiscInputs)
-        Assert.True(WaitFor(Function() Main.txtIN.Text = "5 dec."))
+        Assert.True(WaitFor(Function() Main.txtIN.Text = "5 dec."), Run(Function() Main.txtIN.Text))
         Assert.Equal({True, False, True}, Run(Function() {Main.chkIN1.Checked, Main.chkIN2.Checked, Main.chkIN3.Checked}))
-        Device.Coils(1) = False
-        Run(Sub()
-                Main.radOut2.Checked = True : Main.radCact.Checked = True
-            End Sub)
-        Click(Main.cmdWriteCoil)
-        Assert.True(WaitFor(Function() Device.Coils(1)))
         Run(Sub() Main.radMDrvAll.Checked = True)
         Click(Main.cmdReadCoils)
-        Assert.True(WaitFor(Function() Main.txtReadCoils.Text = "2 dec." AndAlso Main.chkC2.Checked))
+        Assert.True(WaitFor(Function() Main.txtReadCoils.Text = "5 dec." AndAlso Main.chkC3.Checked))
         Run(Sub() Main.radLEX23.Checked = True)
         Assert.False(Run(Function() Main.cmdReadCoils.Visible))
         Assert.Equal("", TakeMsgs())
