@@ -75,6 +75,8 @@ Public Class RichTextBoxEx
             Return MyBase.SelectedText
         End Get
         Set(ByVal value As String)
+            ' Windows' box starts a new line at a lone CR and Mono's does not, so a lone CR is given as a line break.
+            value = System.Text.RegularExpressions.Regex.Replace(value, "\r(?!\n)", vbLf)
             Dim iStart As Integer = SelectionStart
             ' The runs of this line hold while the text has changed only through this setter.
             If SelectionLength > 0 Or iStart <> iRunsEnd Or TextLength <> iRunsEnd + iRunsAfter Then lstRuns.Clear()

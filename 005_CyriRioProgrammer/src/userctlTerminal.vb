@@ -83,7 +83,8 @@ Public Class userctlTerminal
                 strSend = Mid(strData, iPtr, 1)
                 Try
                     If .TCPIPEnabled Then
-                        bData(0) = CByte(AscW(strSend) And &HFF)
+                        ' The byte that Asc gives, as SerComm.Output sends over serial.
+                        bData(0) = CByte(Asc(strSend))
                         tcpTerm.GetStream().Write(bData, 0, 1)
                     Else
                         vellenoComm.Output = strSend
@@ -240,6 +241,8 @@ Public Class userctlTerminal
             iFunc_Index = iKey
             iSelected_Func = (ANSI_Win(iComCt).FuncGrp - 1) * 5 + iKey
             frmFuncKeys.ShowDialog(Me.ParentForm)
+            ' Under Mono a dialog that disposes itself leaves its owner disabled.
+            Me.ParentForm.Enabled = True
         Else
             Play_Func_Key(iKey)
         End If
@@ -263,6 +266,8 @@ Public Class userctlTerminal
     ''' Sends key iKey of the current group, playing its macro codes (frmFuncKeys): ^C ^G ^I ^J ^M
     ''' ^[ send that control character, ^p and ^m pause 1000 and 50 ms, ^dN pauses N ms, ^rN plays
     ''' the key N times in all, ^c and ^o turn the capture on and off, ^fN plays key N of the group.
+    ''' ^t1 and ^t0 (timer) and ^v (variable) name actions that the code does not hold, so they send
+    ''' nothing.
     ''' </summary>
     Friend Sub Play_Func_Key(ByVal iKey As Integer)
         Dim strData As String
@@ -281,9 +286,9 @@ Public Class userctlTerminal
             If strChr = "^" And i < strData.Length Then
                 Dim strCode As String = Mid(strData, i + 1, 1)
                 i += 2
-                ' The digits after ^d, ^r and ^f give their number.
+                ' The digits after ^d, ^r, ^f and ^t give their number.
                 Dim strNum As String = ""
-                Do While i <= strData.Length AndAlso Char.IsDigit(strData(i - 1)) AndAlso "drf".Contains(strCode)
+                Do While i <= strData.Length AndAlso Char.IsDigit(strData(i - 1)) AndAlso "drft".Contains(strCode)
                     strNum &= Mid(strData, i, 1)
                     i += 1
                 Loop

@@ -7,7 +7,8 @@
 '  - TCP on 127.0.0.1:<port> (503), as the serial-to-Ethernet bridge in front of the controller:
 '    "}02:xx" (no terminator) sets the bridge's baud (48, 96, 19, 38, 11); everything else reaches
 '    the controller while that rate matches its own.
-' It echoes each character; ^C resets; "pr a," ",b" prints values and "pr al" every variable;
+' It echoes each character; ^C resets; a line ending in a checksum character (128 or more) runs
+' only when its checksum is right; "pr a," ",b" prints values and "pr al" every variable;
 ' "NAME = value" and "va NAME = value" write one; "pg n" ... "pg" store the lines between from
 ' address n; "l [n]" lists the program from address n; "ug 2956102" enters the boot loader, which
 ' answers ^C with "$", ":ZensaTec", "::V", "::s", "::e", "::E26,33" and S-records (ACK XON, or NAK
@@ -231,12 +232,15 @@ Public Class Controller
     End Sub
 
     Private Sub RunLine(ByVal lnk As Link, ByVal strLine As String)
-        ' "*" addresses the controller in party mode; a checksum character ends a checked line.
-        strLine = strLine.Trim().TrimStart("*"c)
-        Do While strLine.Length > 0 AndAlso AscW(strLine(strLine.Length - 1)) >= 128
+        ' A character of 128 or more ends a checked line: the program computes it to make the low
+        ' seven bits of the line's sum, "*" included, zero (frmFuncKeys' strCompute_CheckSum). A
+        ' line whose checksum is wrong gets no answer.
+        If strLine.Length > 0 AndAlso AscW(strLine(strLine.Length - 1)) >= 128 Then
+            If (strLine.Sum(Function(c) AscW(c)) And &H7F) <> 0 Then Exit Sub
             strLine = strLine.Substring(0, strLine.Length - 1)
-        Loop
-        strLine = strLine.Trim()
+        End If
+        ' "*" addresses the controller in party mode.
+        strLine = strLine.Trim().TrimStart("*"c).Trim()
         If strLine.Length = 0 OrElse strLine.StartsWith("'") Then Exit Sub
         Dim mWord As Match = Regex.Match(strLine, "^(\w+)\s*(.*)$")
         Dim strWord As String = mWord.Groups(1).Value.ToLower()

@@ -138,17 +138,26 @@ Public Class CommTests
                     fk.txtF1Caption.Text = "VI"
                     fk.txtF1Contents.Text = "pr vi"
                     fk.txtF1Contents.SelectionStart = 5
-                    GetType(frmFuncKeys).GetMethod("mnuContents_ItemClicked", NP).Invoke(fk, {fk.mnuContents, New ToolStripItemClickedEventArgs(fk.cksum)})
-                    cksum = fk.txtF1Contents.Text.Substring(5)
-                    fk.txtF1Contents.Text = "pr vi^M"
+                    ' Insert CheckSum, Timer ON and CR from the key editor's own menu, at the caret.
+                    For Each item As ToolStripItem In {fk.cksum, fk.tmron, fk.cr}
+                        GetType(frmFuncKeys).GetMethod("mnuContents_ItemClicked", NP).Invoke(fk, {fk.mnuContents, New ToolStripItemClickedEventArgs(item)})
+                    Next
+                    cksum = fk.txtF1Contents.Text.Substring(5, 1)
                     Click(f, "btnDone")
                 End Sub)
-        ' The checksum character makes the low seven bits of the sum zero and sets the high bit.
+        Assert.True(Run(Function() Frm.Enabled))
+        ' The checksum character makes the low seven bits of the sum zero and sets the high bit;
+        ' here it is 159, which Chr maps to a Unicode point above 255.
         Assert.Equal(Chr(((-"pr vi".Sum(Function(c) AscW(c))) And &H7F) + &H80), cksum)
+        Assert.Equal(159, Asc(cksum))
         Assert.Equal("VI", Run(Function() term.btnF1.Text))
-        Run(Sub() term.vellenoComm.ctlText = "")
-        Run(Sub() term.Play_Func_Key(1))
-        Assert.True(WaitFor(Function() term.vellenoComm.ctlText.Contains("1000"), 10000))
+        ' The controller answers only a line whose checksum is right, which ^t1 left no digit behind,
+        ' over serial and over TCP.
+        For Each tcp As Boolean In {False, True}
+            Terminal(tcp)
+            Run(Sub() term.Play_Func_Key(1))
+            Assert.True(WaitFor(Function() term.vellenoComm.ctlText.Contains("1000"), 10000))
+        Next
     End Sub
 
     <Fact>
@@ -239,6 +248,12 @@ Public Class CommTests
         Assert.Contains("PG 101", text, StringComparison.OrdinalIgnoreCase)
         Assert.DoesNotContain("AA", text)
         Assert.Contains("Mr 1000", text, StringComparison.OrdinalIgnoreCase)
+        ' One editor line per line uploaded: each variable, then the program.
+        Dim lns() As String = Lines(ed)
+        Dim iPg As Integer = Array.IndexOf(lns, "PG 101")
+        Assert.All(lns.Take(iPg), Sub(l) Assert.Matches("^\w+ = \S+$", l))
+        Assert.Equal({"MR 1000", "H", "E"}, lns.Skip(iPg + 1).Take(3).Select(Function(l) l.ToUpper))
+        Assert.Equal("PG", lns.Last)
     End Sub
 
     <Fact>
@@ -249,7 +264,7 @@ Public Class CommTests
         SelectTab(Run(Function() ANSI_Win(1).Tab - 1))
         Transfer(Frm.mnuDownload, Nothing, FileChosen(Frm.ofdEditor, file))
         Assert.Contains("40", Ask(term, "pr rc", "40"))
-        Assert.Contains("300 MR 7", Ask(term, "l 300", "MR 7"))
+        Assert.Contains("300 MR 7", Ask(term, "l 300", "300 MR 7"))
     End Sub
 
     <Fact>
@@ -258,7 +273,7 @@ Public Class CommTests
         Dim ed As userctlEditor = NewProgram()
         Run(Sub() ed.rtbEditor.Text = "'[PROGRAMS]" & vbLf & "PG 400" & vbLf & "MA 12" & vbLf & "PG" & vbLf & "'[END]")
         Transfer(Frm.mnuDownload, Nothing)
-        Assert.Contains("400 MA 12", Ask(term, "l 400", "MA 12"))
+        Assert.Contains("400 MA 12", Ask(term, "l 400", "400 MA 12"))
     End Sub
 
     ''' <summary>An S-record: type, address and data bytes in hex, and the checksum that makes them sum to FF.</summary>
