@@ -124,6 +124,9 @@ Public Class RichTextBoxEx
                                 ByVal charFrom As Integer, ByVal charTo As Integer) As Integer
         Dim rcArea As Rectangle = e.MarginBounds
         Dim sngTop As Single = rcArea.Top
+        ' Mono's printing takes a unit for a point, not for the hundredth of an inch that the
+        ' bounds are given in, so the page is scaled; fiDocument is found only under Mono.
+        If fiDocument IsNot Nothing Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         Dim iPos As Integer = charFrom
         Dim strText As String = Text
         Do While iPos < charTo
@@ -134,7 +137,7 @@ Public Class RichTextBoxEx
             ' A line taller than a whole page is still printed, so every page moves on.
             If sngTop + sngHeight > rcArea.Bottom And iPos > charFrom Then Exit Do
             If Not measureOnly Then
-                e.Graphics.DrawString(strLine, Font, Brushes.Black, New RectangleF(rcArea.Left, sngTop, rcArea.Width, sngHeight))
+                e.Graphics.DrawString(strLine, Font, Brushes.Black, rcArea.Left, sngTop)
             End If
             sngTop += sngHeight
             iPos = iEnd

@@ -10,7 +10,8 @@ Public Class FileTests
 
     ''' <summary>
     ''' File › Print sends the program page by page (FormatRange through PrintPage) to the
-    ''' stand-in printer (stubs/005-printer), whose queue writes the PostScript to a file.
+    ''' stand-in printer (stubs/005-printer), whose queue writes the PostScript to a file: every line
+    ''' is printed once, in order.
     ''' </summary>
     <Fact>
     Public Sub FilePrintPagesTheProgramToThePrinter()
@@ -24,6 +25,11 @@ Public Class FileTests
         Dialog(Sub() Frm.mnuPrint.PerformClick(), Sub(f) CType(f.AcceptButton, Button).PerformClick())
         WaitFor(Function() File.Exists(Printed) AndAlso File.ReadAllText(Printed).Contains("%%EOF"), 20000)
         Assert.InRange(File.ReadAllLines(Printed).Count(Function(l) l.StartsWith("%%Page: ")), 2, 19)
+        ' The pages hold the program: cairo shows each line as a TJ array of its pieces, e.g.
+        ' [(M)19(r)36( )37(1)]TJ.
+        Dim shown As String() = File.ReadAllLines(Printed).Where(Function(l) l.EndsWith("TJ") Or l.EndsWith("Tj")).
+            Select(Function(l) String.Concat(System.Text.RegularExpressions.Regex.Matches(l, "\(([^)]*)\)").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value))).ToArray
+        Assert.Equal(Enumerable.Range(1, 150).Select(Function(i) "Mr " & i), shown)
     End Sub
 
     <Fact>
