@@ -20,6 +20,9 @@ Public Class RichTextBoxEx
         Dim Font As Font
     End Structure
     Private ReadOnly lstRuns As New List(Of Run)
+    Private Const BF As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+    ' Mono's text document (Nothing on .NET Framework), whose members printing and Undo use.
+    Private Shared ReadOnly fiDocument As Reflection.FieldInfo = GetType(TextBoxBase).GetField("document", BF)
     Private iRunsEnd, iRunsAfter As Integer
 
     Public Shadows Property SelectionColor As Color
@@ -94,16 +97,20 @@ Public Class RichTextBoxEx
                 [Select](iStart, iLength)
                 lstRuns.Add(New Run With {.Start = iStart, .Length = iLength, .Fore = clrNextFore, .Back = clrNextBack, .Font = ApplyFontStyle()})
             End If
-            For Each r As Run In lstRuns
-                [Select](r.Start, r.Length)
-                If r.Fore.HasValue Then MyBase.SelectionColor = r.Fore.Value
-                If r.Back.HasValue Then CommPort.SerComm.PaintBackColor(Me, r.Back.Value)
-                MyBase.SelectionFont = r.Font
-            Next
+            ApplyRuns(lstRuns)
             If value.Contains(vbLf) Then lstRuns.Clear()
             [Select](iRunsEnd, 0)
         End Set
     End Property
+
+    Private Sub ApplyRuns(ByVal runs As List(Of Run))
+        For Each r As Run In runs
+            [Select](r.Start, r.Length)
+            If r.Fore.HasValue Then MyBase.SelectionColor = r.Fore.Value
+            If r.Back.HasValue Then CommPort.SerComm.PaintBackColor(Me, r.Back.Value)
+            MyBase.SelectionFont = r.Font
+        Next
+    End Sub
 
     Private Function ApplyFontStyle() As Font
         Dim fntSel As Font = If(MyBase.SelectionFont, Font)
@@ -149,6 +156,121 @@ Public Class RichTextBoxEx
     ''' FormatRange keeps no state between pages, so there is nothing to release.
     ''' </summary>
     Public Sub FormatRangeDone()
+    End Sub
+
+    ' Mono's UndoManager puts a cut run back short, and undoing an inserted string takes one
+    ' character too many and goes on through every insertion before it, leaving a document that
+    ' cannot be drawn. So under Mono Undo (and Redo, which Mono fills only from its own Undo) puts
+    ' back the lines that differ from a copy of the text and its runs: the copy taken before the
+    ' first change of each message (a key, a menu click) stands for that change.
+    Private Structure Copy
+        Dim Text As String
+        Dim Runs As List(Of Run)
+    End Structure
+    Private ReadOnly stkUndo As New Stack(Of Copy), stkRedo As New Stack(Of Copy)
+    ' The text as it stands between messages; its Runs are Nothing while a message changes it.
+    Private cpyNow As Copy
+    Private bUndoing As Boolean
+    ' Mono's document members that TakeCopy reads, looked up once.
+    Private Shared ReadOnly miGetLine As Reflection.MethodInfo = fiDocument?.FieldType.GetMethod("GetLine", BF)
+    Private Shared ReadOnly piLines As Reflection.PropertyInfo = fiDocument?.FieldType.GetProperty("Lines", BF)
+    Private Shared ReadOnly fiTags As Reflection.FieldInfo = miGetLine?.ReturnType.GetField("tags", BF)
+    Private Shared ReadOnly piStart As Reflection.PropertyInfo = fiTags?.FieldType.GetProperty("Start", BF)
+    Private Shared ReadOnly piLength As Reflection.PropertyInfo = fiTags?.FieldType.GetProperty("Length", BF)
+    Private Shared ReadOnly piColor As Reflection.PropertyInfo = fiTags?.FieldType.GetProperty("Color", BF)
+    Private Shared ReadOnly piBackColor As Reflection.PropertyInfo = fiTags?.FieldType.GetProperty("BackColor", BF)
+    Private Shared ReadOnly piFont As Reflection.PropertyInfo = fiTags?.FieldType.GetProperty("Font", BF)
+    Private Shared ReadOnly piNext As Reflection.PropertyInfo = fiTags?.FieldType.GetProperty("Next", BF)
+
+    Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+        MyBase.OnHandleCreated(e)
+        If fiDocument IsNot Nothing Then TakeCopy()
+    End Sub
+
+    Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+        If cpyNow.Runs IsNot Nothing And Not bUndoing Then
+            stkUndo.Push(cpyNow)
+            stkRedo.Clear()
+            cpyNow.Runs = Nothing
+            BeginInvoke(New MethodInvoker(AddressOf TakeCopy))
+        End If
+        MyBase.OnTextChanged(e)
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the text and its runs as Mono's document holds them: a run to each tag of a line,
+    ''' whose Start counts from 1.
+    ''' </summary>
+    Private Sub TakeCopy()
+        Dim doc As Object = fiDocument.GetValue(Me)
+        cpyNow = New Copy With {.Text = Text, .Runs = New List(Of Run)}
+        For iLine As Integer = 1 To CInt(piLines.GetValue(doc))
+            Dim iLineStart As Integer = GetFirstCharIndexFromLine(iLine - 1)
+            Dim tag As Object = fiTags.GetValue(miGetLine.Invoke(doc, {iLine}))
+            Do While tag IsNot Nothing
+                Dim clrBack As Color = CType(piBackColor.GetValue(tag), Color)
+                cpyNow.Runs.Add(New Run With {.Start = iLineStart + CInt(piStart.GetValue(tag)) - 1, .Length = CInt(piLength.GetValue(tag)),
+                                              .Fore = CType(piColor.GetValue(tag), Color), .Back = If(clrBack.IsEmpty, New Color?, clrBack),
+                                              .Font = CType(piFont.GetValue(tag), Font)})
+                tag = piNext.GetValue(tag)
+            Loop
+        Next
+    End Sub
+
+    Public Shadows ReadOnly Property CanUndo As Boolean
+        Get
+            Return If(fiDocument Is Nothing, MyBase.CanUndo, stkUndo.Count > 0)
+        End Get
+    End Property
+
+    Public Shadows ReadOnly Property CanRedo As Boolean
+        Get
+            Return If(fiDocument Is Nothing, MyBase.CanRedo, stkRedo.Count > 0)
+        End Get
+    End Property
+
+    Public Shadows Sub Undo()
+        If fiDocument Is Nothing Then MyBase.Undo() Else Restore(stkUndo, stkRedo)
+    End Sub
+
+    Public Shadows Sub Redo()
+        If fiDocument Is Nothing Then MyBase.Redo() Else Restore(stkRedo, stkUndo)
+    End Sub
+
+    ''' <summary>Puts back the copy on top of stkFrom; the text as it stands goes onto stkTo.</summary>
+    Private Sub Restore(ByVal stkFrom As Stack(Of Copy), ByVal stkTo As Stack(Of Copy))
+        If stkFrom.Count > 0 Then
+            If cpyNow.Runs Is Nothing Then TakeCopy()
+            stkTo.Push(cpyNow)
+            Dim cpy As Copy = stkFrom.Pop(), strNow As String = Text
+            Dim iStart, iTail As Integer, iBoth As Integer = Math.Min(strNow.Length, cpy.Text.Length)
+            Do While iStart < iBoth AndAlso strNow(iStart) = cpy.Text(iStart)
+                iStart += 1
+            Loop
+            Do While iTail < iBoth - iStart AndAlso strNow(strNow.Length - 1 - iTail) = cpy.Text(cpy.Text.Length - 1 - iTail)
+                iTail += 1
+            Loop
+            ' Whole lines, as a change may have coloured the rest of its line.
+            If iStart > 0 Then iStart = cpy.Text.LastIndexOf(vbLf, iStart - 1) + 1
+            Do While iTail > 0 AndAlso strNow(strNow.Length - iTail) <> vbLf
+                iTail -= 1
+            Loop
+            bUndoing = True
+            [Select](iStart, strNow.Length - iTail - iStart)
+            MyBase.SelectedText = cpy.Text.Substring(iStart, cpy.Text.Length - iTail - iStart)
+            bUndoing = False
+            ApplyRuns(cpy.Runs.FindAll(Function(r) r.Start + r.Length > iStart And r.Start < cpy.Text.Length - iTail))
+            lstRuns.Clear()
+            cpyNow = cpy
+            [Select](cpy.Text.Length - iTail, 0)
+            ScrollToCaret()
+        End If
+    End Sub
+
+    Public Shadows Sub ClearUndo()
+        MyBase.ClearUndo()
+        stkUndo.Clear()
+        stkRedo.Clear()
     End Sub
 
 End Class

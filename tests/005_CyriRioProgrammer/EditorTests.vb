@@ -60,6 +60,29 @@ Public Class EditorTests
         End Using
     End Function
 
+    ''' <summary>
+    ''' Edit › Undo after a Cut gives the cut number back in its colour, Redo cuts it again; the
+    ''' next Undos take the entered line back out, and the editor still draws itself and takes a line.
+    ''' </summary>
+    <Fact>
+    Public Sub UndoAfterCutGivesTheTextBack()
+        Dim ed As userctlEditor = ProgramOf("Ry = 13")
+        Run(Sub()
+                ed.rtbEditor.Select(5, 2)
+                Frm.cut.PerformClick()
+            End Sub)
+        Run(Sub() Frm.undo.PerformClick())
+        Assert.Equal({"Ry = 13"}, Lines(ed))
+        Assert.Equal(ed.DOCView.NumFGnd.ToArgb, Run(Function() ColourAt(ed, 5, 2).ToArgb))
+        Run(Sub() Frm.redo.PerformClick())
+        Assert.Equal({"Ry ="}, Lines(ed))
+        Run(Sub() Frm.undo.PerformClick())
+        Run(Sub() Frm.undo.PerformClick())
+        Run(Function() PixelsOnLine(ed, 0))
+        Run(Sub() MakeLoad_Cmd("Mr 5", "", True, False))
+        Assert.Equal({"Mr 5"}, Lines(ed))
+    End Sub
+
     <Fact>
     Public Sub EnterReentersTheTypedLineColoured()
         Dim ed As userctlEditor = NewProgram()
