@@ -273,4 +273,19 @@ Public Class RichTextBoxEx
         stkRedo.Clear()
     End Sub
 
+    ''' <summary>
+    ''' Finds str from start as RichTextBox.Find does, but a whole word is bounded by any
+    ''' character that is not a letter or digit, as on Windows: Mono's Find takes only spaces as
+    ''' its bounds, so it never finds Nq in "x=Nq+1".
+    ''' </summary>
+    Public Shadows Function Find(ByVal str As String, ByVal start As Integer, ByVal options As RichTextBoxFinds) As Integer
+        Dim strText As String = Text
+        Dim IsWordChar As Func(Of Integer, Boolean) = Function(i) i >= 0 AndAlso i < strText.Length AndAlso Char.IsLetterOrDigit(strText(i))
+        Dim iPos As Integer = MyBase.Find(str, start, options And Not RichTextBoxFinds.WholeWord)
+        Do While iPos >= 0 AndAlso (options And RichTextBoxFinds.WholeWord) <> 0 AndAlso (IsWordChar(iPos - 1) Or IsWordChar(iPos + str.Length))
+            iPos = MyBase.Find(str, iPos + 1, options And Not RichTextBoxFinds.WholeWord)
+        Loop
+        Return iPos
+    End Function
+
 End Class

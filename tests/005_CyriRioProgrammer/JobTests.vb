@@ -78,6 +78,22 @@ Public Class JobTests
         Assert.Equal("Replace All: Replaced 2 occurances of ""Mr"".", TakeMsgs())
     End Sub
 
+    ''' <summary>A whole word is bounded by any character that is not a letter or digit.</summary>
+    <Fact>
+    Public Sub FindWholeWordFindsANameNextToAnOperator()
+        Dim ed As userctlEditor = ProgramOf("Va Nqa = 1", "x=Nq+1")
+        Dim found As Integer = Run(Function()
+                                       ed.rtbEditor.Select(0, 0)
+                                       Frm.find.PerformClick()
+                                       Dim find As frmFind = Application.OpenForms.OfType(Of frmFind).First
+                                       find.cboFind.Text = "Nq"
+                                       find.btnFind.PerformClick()
+                                       find.btnCancel.PerformClick()
+                                       Return ed.rtbEditor.SelectionStart
+                                   End Function)
+        Assert.Equal(Run(Function() ed.rtbEditor.Text.IndexOf("=Nq+") + 1), found)
+    End Sub
+
     <Fact>
     Public Sub SaveWritesTheProgramAndKeepsABackup()
         Dim ed As userctlEditor = NewProgram()
