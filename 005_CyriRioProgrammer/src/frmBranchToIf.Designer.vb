@@ -153,6 +153,7 @@ Partial Class frmBranchToIf
         'txtIfChoice
         '
         Me.txtIfChoice.ContextMenuStrip = Me.mnuChoices
+        Me.txtIfChoice.ContextMenu = Nothing
         Me.txtIfChoice.Location = New System.Drawing.Point(12, 122)
         Me.txtIfChoice.Name = "txtIfChoice"
         Me.txtIfChoice.Size = New System.Drawing.Size(181, 20)
@@ -222,6 +223,7 @@ Partial Class frmBranchToIf
         'txtIsChoice
         '
         Me.txtIsChoice.ContextMenuStrip = Me.mnuIsChoices
+        Me.txtIsChoice.ContextMenu = Nothing
         Me.txtIsChoice.Location = New System.Drawing.Point(12, 171)
         Me.txtIsChoice.Name = "txtIsChoice"
         Me.txtIsChoice.Size = New System.Drawing.Size(181, 20)
@@ -246,6 +248,7 @@ Partial Class frmBranchToIf
         'txtValChoice
         '
         Me.txtValChoice.ContextMenuStrip = Me.mnuChoices
+        Me.txtValChoice.ContextMenu = Nothing
         Me.txtValChoice.Location = New System.Drawing.Point(12, 221)
         Me.txtValChoice.Name = "txtValChoice"
         Me.txtValChoice.Size = New System.Drawing.Size(181, 20)

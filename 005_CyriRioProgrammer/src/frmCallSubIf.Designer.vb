@@ -125,6 +125,7 @@ Partial Class frmCallSubIf
         'txtValChoice
         '
         Me.txtValChoice.ContextMenuStrip = Me.mnuChoices
+        Me.txtValChoice.ContextMenu = Nothing
         Me.txtValChoice.Location = New System.Drawing.Point(11, 214)
         Me.txtValChoice.Name = "txtValChoice"
         Me.txtValChoice.Size = New System.Drawing.Size(181, 20)
@@ -189,6 +190,7 @@ Partial Class frmCallSubIf
         'txtIsChoice
         '
         Me.txtIsChoice.ContextMenuStrip = Me.mnuIsChoices
+        Me.txtIsChoice.ContextMenu = Nothing
         Me.txtIsChoice.Location = New System.Drawing.Point(11, 169)
         Me.txtIsChoice.Name = "txtIsChoice"
         Me.txtIsChoice.Size = New System.Drawing.Size(181, 20)
@@ -209,6 +211,7 @@ Partial Class frmCallSubIf
         'txtIfChoice
         '
         Me.txtIfChoice.ContextMenuStrip = Me.mnuChoices
+        Me.txtIfChoice.ContextMenu = Nothing
         Me.txtIfChoice.Location = New System.Drawing.Point(11, 123)
         Me.txtIfChoice.Name = "txtIfChoice"
         Me.txtIfChoice.Size = New System.Drawing.Size(181, 20)

@@ -1016,6 +1016,7 @@ Partial Class frmCyriRioProgrammer
         'txtVelocity
         '
         Me.txtVelocity.ContextMenuStrip = Me.mnuVelocity
+        Me.txtVelocity.ContextMenu = Nothing
         Me.txtVelocity.Location = New System.Drawing.Point(211, 4)
         Me.txtVelocity.Name = "txtVelocity"
         Me.txtVelocity.Size = New System.Drawing.Size(75, 20)
@@ -1055,6 +1056,7 @@ Partial Class frmCyriRioProgrammer
         'txtPosition
         '
         Me.txtPosition.ContextMenuStrip = Me.mnuPosition
+        Me.txtPosition.ContextMenu = Nothing
         Me.txtPosition.Location = New System.Drawing.Point(292, 4)
         Me.txtPosition.Name = "txtPosition"
         Me.txtPosition.Size = New System.Drawing.Size(75, 20)
@@ -1119,6 +1121,7 @@ Partial Class frmCyriRioProgrammer
         'txtPrintConsole
         '
         Me.txtPrintConsole.ContextMenuStrip = Me.mnuPrtConsole
+        Me.txtPrintConsole.ContextMenu = Nothing
         Me.txtPrintConsole.Location = New System.Drawing.Point(6, 16)
         Me.txtPrintConsole.Multiline = True
         Me.txtPrintConsole.Name = "txtPrintConsole"

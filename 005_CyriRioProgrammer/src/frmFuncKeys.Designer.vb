@@ -124,6 +124,7 @@ Partial Class frmFuncKeys
         'txtF5Caption
         '
         Me.txtF5Caption.ContextMenuStrip = Me.mnuCaption
+        Me.txtF5Caption.ContextMenu = Nothing
         Me.txtF5Caption.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtF5Caption.Location = New System.Drawing.Point(6, 133)
         Me.txtF5Caption.Name = "txtF5Caption"
@@ -240,6 +241,7 @@ Partial Class frmFuncKeys
         'txtF4Caption
         '
         Me.txtF4Caption.ContextMenuStrip = Me.mnuCaption
+        Me.txtF4Caption.ContextMenu = Nothing
         Me.txtF4Caption.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtF4Caption.Location = New System.Drawing.Point(6, 105)
         Me.txtF4Caption.Name = "txtF4Caption"
@@ -250,6 +252,7 @@ Partial Class frmFuncKeys
         'txtF3Caption
         '
         Me.txtF3Caption.ContextMenuStrip = Me.mnuCaption
+        Me.txtF3Caption.ContextMenu = Nothing
         Me.txtF3Caption.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtF3Caption.Location = New System.Drawing.Point(6, 77)
         Me.txtF3Caption.Name = "txtF3Caption"
@@ -260,6 +263,7 @@ Partial Class frmFuncKeys
         'txtF2Caption
         '
         Me.txtF2Caption.ContextMenuStrip = Me.mnuCaption
+        Me.txtF2Caption.ContextMenu = Nothing
         Me.txtF2Caption.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtF2Caption.Location = New System.Drawing.Point(6, 49)
         Me.txtF2Caption.Name = "txtF2Caption"
@@ -270,6 +274,7 @@ Partial Class frmFuncKeys
         'txtF1Caption
         '
         Me.txtF1Caption.ContextMenuStrip = Me.mnuCaption
+        Me.txtF1Caption.ContextMenu = Nothing
         Me.txtF1Caption.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtF1Caption.Location = New System.Drawing.Point(6, 21)
         Me.txtF1Caption.Name = "txtF1Caption"
@@ -335,6 +340,7 @@ Partial Class frmFuncKeys
         'txtF5Contents
         '
         Me.txtF5Contents.ContextMenuStrip = Me.mnuContents
+        Me.txtF5Contents.ContextMenu = Nothing
         Me.txtF5Contents.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtF5Contents.Location = New System.Drawing.Point(6, 133)
         Me.txtF5Contents.Name = "txtF5Contents"
@@ -459,6 +465,7 @@ Partial Class frmFuncKeys
         'txtF4Contents
         '
         Me.txtF4Contents.ContextMenuStrip = Me.mnuContents
+        Me.txtF4Contents.ContextMenu = Nothing
         Me.txtF4Contents.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtF4Contents.Location = New System.Drawing.Point(6, 105)
         Me.txtF4Contents.Name = "txtF4Contents"
@@ -469,6 +476,7 @@ Partial Class frmFuncKeys
         'txtF3Contents
         '
         Me.txtF3Contents.ContextMenuStrip = Me.mnuContents
+        Me.txtF3Contents.ContextMenu = Nothing
         Me.txtF3Contents.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtF3Contents.Location = New System.Drawing.Point(6, 77)
         Me.txtF3Contents.Name = "txtF3Contents"
@@ -479,6 +487,7 @@ Partial Class frmFuncKeys
         'txtF2Contents
         '
         Me.txtF2Contents.ContextMenuStrip = Me.mnuContents
+        Me.txtF2Contents.ContextMenu = Nothing
         Me.txtF2Contents.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtF2Contents.Location = New System.Drawing.Point(6, 49)
         Me.txtF2Contents.Name = "txtF2Contents"
@@ -489,6 +498,7 @@ Partial Class frmFuncKeys
         'txtF1Contents
         '
         Me.txtF1Contents.ContextMenuStrip = Me.mnuContents
+        Me.txtF1Contents.ContextMenu = Nothing
         Me.txtF1Contents.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtF1Contents.Location = New System.Drawing.Point(6, 21)
         Me.txtF1Contents.Name = "txtF1Contents"

@@ -75,6 +75,7 @@ Partial Class frmMoveTo
         'txtPos_Dist
         '
         Me.txtPos_Dist.ContextMenuStrip = Me.mnuChoices
+        Me.txtPos_Dist.ContextMenu = Nothing
         Me.txtPos_Dist.Location = New System.Drawing.Point(15, 75)
         Me.txtPos_Dist.Name = "txtPos_Dist"
         Me.txtPos_Dist.Size = New System.Drawing.Size(87, 20)

@@ -92,6 +92,7 @@ Partial Class frmPrint
         'txtPrint
         '
         Me.txtPrint.ContextMenuStrip = Me.mnuChoices
+        Me.txtPrint.ContextMenu = Nothing
         Me.txtPrint.Location = New System.Drawing.Point(12, 71)
         Me.txtPrint.Name = "txtPrint"
         Me.txtPrint.Size = New System.Drawing.Size(208, 20)

@@ -206,6 +206,7 @@ Partial Class frmSlewAt
         'txtSlewVel
         '
         Me.txtSlewVel.ContextMenuStrip = Me.mnuChoices
+        Me.txtSlewVel.ContextMenu = Nothing
         Me.txtSlewVel.Location = New System.Drawing.Point(15, 74)
         Me.txtSlewVel.Name = "txtSlewVel"
         Me.txtSlewVel.Size = New System.Drawing.Size(87, 20)

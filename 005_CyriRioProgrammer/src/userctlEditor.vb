@@ -104,7 +104,7 @@ Public Class userctlEditor
     ''' <summary>
     ''' While a program runs or steps, every key is swallowed. Otherwise any execution highlight is
     ''' cleared first. Highlight_Line moves the selection, so the caret position is saved and
-    ''' restored around it.
+    ''' restored around it; without a highlight the selection stays as it is, with its length.
     ''' </summary>
     Private Sub rtbEditor_KeyDown(ByVal sender As Object, _
                                   ByVal e As System.Windows.Forms.KeyEventArgs) _
@@ -121,8 +121,8 @@ Public Class userctlEditor
                 iHold = .SelectionStart
                 If iHighlightedLine <> 0 Then
                     Highlight_Line(iHighlightedLine, False)
+                    .SelectionStart = iHold
                 End If
-                .SelectionStart = iHold
 
                 Select Case iKeyCode
                     ' 20 and 144 are the values of Keys.CapsLock and Keys.NumLock.

@@ -72,4 +72,20 @@ Public Class DialogTests
         Assert.Equal(DialogResult.Cancel, result)
         Assert.Equal("Invalid Unlock Code!", status)
     End Sub
+
+    <Fact>
+    Public Sub RightClickOnABoxOpensItsOwnMenu()
+        NewProgram()
+        Dim opened As New List(Of Boolean)
+        Dialog(Sub() Frm.btnMovToPos.PerformClick(),
+               Sub(f)
+                   opened.Add(RightClickOpens(CType(f, frmMoveTo).txtPos_Dist, CType(f, frmMoveTo).mnuChoices))
+               End Sub)
+        Dim term As userctlTerminal = Run(Function() CTLt(1))
+        Dialog(Sub() GetType(userctlTerminal).GetMethod("btnF_MouseUp", NP).Invoke(term, {term.btnF1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)}),
+               Sub(f)
+                   opened.Add(RightClickOpens(CType(f, frmFuncKeys).txtF1Contents, CType(f, frmFuncKeys).mnuContents))
+               End Sub)
+        Assert.Equal({True, True}, opened)
+    End Sub
 End Class

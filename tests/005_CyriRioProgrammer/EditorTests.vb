@@ -107,4 +107,18 @@ Public Class EditorTests
         Assert.True(ed.DOCView.AIndnt)
         Assert.Equal({"PG 100", Space(tab) & "Ma 5", "PG", ""}, Run(Function() ed.rtbEditor.Lines.Select(Function(x) x.TrimEnd).ToArray))
     End Sub
+
+    <Fact>
+    Public Sub ShiftArrowsSelectFromTheCaretAsTyped()
+        Dim ed As userctlEditor = ProgramOf("PR Nq")
+        ' A click into the line puts the caret there, as a user does.
+        Dim p As Point = Run(Function() ed.rtbEditor.PointToScreen(ed.rtbEditor.GetPositionFromCharIndex(2) + New Size(1, 5)))
+        XInput(p, 1, False)
+        XInput(p, 0, False, XK_Home)
+        XInput(p, 0, True, XK_Right, XK_Right, XK_Right, XK_Right)
+        Assert.True(WaitFor(Function() ed.rtbEditor.SelectedText = "Pr N", 3000), Run(Function() ed.rtbEditor.SelectedText))
+        XInput(p, 0, False, XK_End)
+        XInput(p, 0, True, XK_Left, XK_Left, XK_Left)
+        Assert.True(WaitFor(Function() ed.rtbEditor.SelectedText = " Nq", 3000), Run(Function() ed.rtbEditor.SelectedText))
+    End Sub
 End Class

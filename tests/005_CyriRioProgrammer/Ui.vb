@@ -62,6 +62,65 @@ Public Module Ui
         Return Run(Function() ed.rtbEditor.Lines.Select(Function(l) l.Split("'"c)(0).Trim).Where(Function(l) l <> "").ToArray)
     End Function
 
+    ' XTest: the tests press keys and buttons through the X server, as a user's input reaches the program.
+    Private Declare Function XOpenDisplay Lib "libX11.so.6" (name As IntPtr) As IntPtr
+    Private Declare Function XFlush Lib "libX11.so.6" (dpy As IntPtr) As Integer
+    Private Declare Function XKeysymToKeycode Lib "libX11.so.6" (dpy As IntPtr, keysym As IntPtr) As Byte
+    Private Declare Function XTestFakeKeyEvent Lib "libXtst.so.6" (dpy As IntPtr, keycode As UInteger, press As Boolean, delay As IntPtr) As Integer
+    Private Declare Function XTestFakeButtonEvent Lib "libXtst.so.6" (dpy As IntPtr, button As UInteger, press As Boolean, delay As IntPtr) As Integer
+    Private Declare Function XTestFakeMotionEvent Lib "libXtst.so.6" (dpy As IntPtr, screen As Integer, x As Integer, y As Integer, delay As IntPtr) As Integer
+    Private display As IntPtr
+    Public Const XK_Home As Integer = &HFF50, XK_Left As Integer = &HFF51, XK_Right As Integer = &HFF53, XK_End As Integer = &HFF57
+
+    ''' <summary>
+    ''' Moves the pointer onto the point of the screen (with no window manager, keys go to the
+    ''' window under it), then clicks the button (1 left, 3 right), or where button is 0 presses
+    ''' and releases each key, with Shift held where shift is set.
+    ''' </summary>
+    Public Sub XInput(p As Point, button As UInteger, shift As Boolean, ParamArray keysyms() As Integer)
+        If display = IntPtr.Zero Then display = XOpenDisplay(IntPtr.Zero)
+        XTestFakeMotionEvent(display, -1, p.X, p.Y, IntPtr.Zero)
+        Dim press = Sub(k As Integer, down As Boolean) XTestFakeKeyEvent(display, XKeysymToKeycode(display, New IntPtr(k)), down, IntPtr.Zero)
+        If shift Then press(&HFFE1, True)
+        If button <> 0 Then
+            XTestFakeButtonEvent(display, button, True, IntPtr.Zero)
+            XTestFakeButtonEvent(display, button, False, IntPtr.Zero)
+        End If
+        For Each k As Integer In keysyms
+            press(k, True)
+            press(k, False)
+        Next
+        If shift Then press(&HFFE1, False)
+        XFlush(display)
+    End Sub
+
+    ''' <summary>
+    ''' On the UI thread, right-clicks the box c of an open dialog as a user does and tells whether
+    ''' menu opened. A left click on the dialog's corner then closes the menu that did open (Escape
+    ''' would also press the dialog's CancelButton where Mono's own menu is open). The clicks are
+    ''' sent from another thread while this one pumps the dialog's messages.
+    ''' </summary>
+    Public Function RightClickOpens(c As Control, menu As ContextMenuStrip) As Boolean
+        Dim p As Point = c.PointToScreen(New Point(5, 5))
+        Dim q As Point = c.FindForm.PointToScreen(New Point(1, 1))
+        Dim opened As Boolean
+        Dim clicker As New Threading.Thread(Sub()
+                                                 XInput(p, 3, False)
+                                                 Dim sw = Stopwatch.StartNew
+                                                 Do Until menu.Visible OrElse sw.ElapsedMilliseconds > 3000
+                                                     Threading.Thread.Sleep(50)
+                                                 Loop
+                                                 opened = menu.Visible
+                                                 XInput(q, 1, False)
+                                             End Sub)
+        clicker.Start()
+        Do While clicker.IsAlive
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return opened
+    End Function
+
     ''' <summary>A new, empty program tab, made active, as File › New Program does.</summary>
     Public Function NewProgram() As userctlEditor
         Dialog(Sub() Frm.mnuNewEditTab.PerformClick(),
