@@ -70,6 +70,13 @@ Public Module Ui
         End If
         ' What closing the old connection said is not the next job's.
         Dim closing = TakeMsgs()
+        ' Nor is the traffic log of earlier jobs: the program sets the log's whole Text once for
+        ' each byte it logs, and Mono lays the whole text out again on each set, so a log carried
+        ' over from earlier jobs slows each later one until its waits run out.
+        Run(Sub()
+                Forms.frmTraffic.txtTx.Text = ""
+                Forms.frmTraffic.txtRx.Text = ""
+            End Sub)
         Run(Sub()
                 Main.radProtoTCP.Checked = True
                 Main.cboIPAddy.Text = "127.0.0.1"
