@@ -76,8 +76,6 @@ Public Module Ui
         Run(Sub()
                 Forms.frmTraffic.txtTx.Text = ""
                 Forms.frmTraffic.txtRx.Text = ""
-            End Sub)
-        Run(Sub()
                 Main.radProtoTCP.Checked = True
                 Main.cboIPAddy.Text = "127.0.0.1"
                 Main.txtPortNo.Text = port.ToString

@@ -98,7 +98,8 @@ Public Module Ui
     ''' On the UI thread, right-clicks the box c of an open dialog as a user does and tells whether
     ''' menu opened. A left click on the dialog's corner then closes the menu that did open (Escape
     ''' would also press the dialog's CancelButton where Mono's own menu is open). The clicks are
-    ''' sent from another thread while this one pumps the dialog's messages.
+    ''' sent from another thread while this one pumps the dialog's messages; that thread reads
+    ''' menu.Visible itself, as Ui.WaitFor's Invoke would wait behind a menu that Mono holds open.
     ''' </summary>
     Public Function RightClickOpens(c As Control, menu As ContextMenuStrip) As Boolean
         Dim p As Point = c.PointToScreen(New Point(5, 5))
