@@ -131,6 +131,7 @@ Partial Public Class frmMain
 
     Private Sub cmdProfiDn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProfiDn.Click
         fraIPaddy.ForeColor = Color.Blue
+        fraIPaddy.Text = "IP Address /Subnet Mask/Alt.SEM Port"
         ' The name fills 32 characters, as the Read All record holds it in bytes 25-56. The
         ' command byte 0x85 is inferred, the byte that precedes the name in that record.
         SendCfgWrite(&H85, System.Text.Encoding.ASCII.GetBytes(txtPNIOdn.Text.PadRight(32)))

@@ -541,6 +541,8 @@ Module modEthernet
         ''' Shared completion callback for the TCP, broadcast and connectionless receives. When a
         ''' broadcast or UDP socket exists, a completion whose result is not currentAynchResult is
         ''' dropped without raising anything, and that includes a TCP completion.
+        ''' currentAynchResult is never a TCP receive's, so a completion that carries it is not
+        ''' ended on the TCP socket.
         ''' </summary>
         Private Sub AxWinsock1_DataArrival(ByVal arResult As IAsyncResult)
             ' While an upgrade is in progress the received data is thrown away and no new receive
@@ -557,7 +559,7 @@ Module modEthernet
 
             Try
                 If (Sock1 Is Nothing) Then
-                Else
+                ElseIf arResult IsNot currentAynchResult Then
                     Try
                         bRec = Sock1.EndReceive(arResult)
                     Catch ex As Exception
@@ -621,8 +623,8 @@ Module modEthernet
                     End If
                 End If
                 ' A zero-byte completion on a broadcast or UDP socket ends here without posting
-                ' another receive.
-                If isBroadcast Or isConnectionless Then
+                ' another receive, as does the last receive of one that Connect has closed.
+                If isBroadcast Or isConnectionless Or arResult Is currentAynchResult Then
                     Exit Sub
                 End If
 

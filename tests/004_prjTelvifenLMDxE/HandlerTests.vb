@@ -103,6 +103,8 @@ Public Class HandlerTests
         Try
             Assert.True(ReadAll())
             Assert.True(Run(Function() Main.cmdProfiDn.Visible))
+            ' The ack of an earlier write, as it stays in the frame's title.
+            Run(Sub() Main.fraIPaddy.Text = "IP Address /Subnet Mask/Alt.SEM Port: !OK")
             Run(Sub() Main.txtPNIOdn.Text = "line-4")
             Click(Main.cmdProfiDn)
             Assert.True(WaitFor(Function() Main.fraIPaddy.Text.EndsWith("!OK")))

@@ -53,14 +53,24 @@ Public Class JobTests
         Assert.Equal("", TakeMsgs())
     End Sub
 
+    ''' <summary>
+    ''' Read All by UDP, then back to TCP and Connect, in five rounds: the last receive of the UDP
+    ''' socket that Connect closes must neither show the new connection lost nor be taken for the
+    ''' TCP socket's (the next round's Use then sees its two lost reports).
+    ''' </summary>
     <Fact>
     Public Sub UdpMode_ReadAllByDatagram()
-        Use(3, 503, connect:=False)
-        Run(Sub() Main.radProtoUDP.Checked = True)
-        Run(Sub() Main.txtIPaddy3.Text = "")
-        Click(Main.cmdIPaddyread)
-        Assert.True(WaitFor(Function() Main.txtIPaddy3.Text = "127"))
-        Assert.Equal("", TakeMsgs())
+        For round = 1 To 5
+            Use(3, 503, connect:=False)
+            Run(Sub() Main.radProtoUDP.Checked = True)
+            Run(Sub() Main.txtIPaddy3.Text = "")
+            Click(Main.cmdIPaddyread)
+            Assert.True(WaitFor(Function() Main.txtIPaddy3.Text = "127"))
+            Assert.Equal("", TakeMsgs())
+            Use(3, 503)
+            Pump(300)
+            Assert.EndsWith("127.0.0.1:503", Run(Function() Main.txtConnectBox.Text))
+        Next
     End Sub
 
     <Fact>
@@ -177,8 +187,9 @@ Public Class JobTests
     <Fact>
     Public Sub ProfinetIoMap_GetDefaultsAndAdd()
         Use(5, 503)
+        ' The frame keeps "Rcv." from an earlier get, so it is cleared with the labels.
         Run(Sub()
-                Main.lblI1.Text = "" : Main.lblO1.Text = ""
+                Main.lblI1.Text = "" : Main.lblO1.Text = "" : Main.fraPNIOdata.Text = ""
             End Sub)
         Click(Main.cmdPNIOget)
         Assert.True(WaitFor(Function() Main.fraPNIOdata.Text = "IO Data : Rcv."))
