@@ -157,6 +157,14 @@ Public Class frmBranchToIf
     End Sub
 
 
+    ''' <summary>
+    ''' After a pick from the dropped list, the list takes the focus back, so that the Enter that
+    ''' its KeyUp waits for reaches it (under Mono the pick leaves the focus elsewhere).
+    ''' </summary>
+    Private Sub tscboList_DropDownClosed(sender As Object, e As EventArgs) Handles tscboUserVar.DropDownClosed
+        CType(sender, ToolStripComboBox).Focus()
+    End Sub
+
     Private Sub tscboUserVar_KeyUp(sender As Object, e As KeyEventArgs) Handles tscboUserVar.KeyUp
         If e.KeyCode = Keys.Enter Then
             AddToDest(tscboUserVar.Text)

@@ -155,6 +155,14 @@ Public Class frmCallSubIf
     Private Sub txtValChoice_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValChoice.GotFocus
         iMenuDestination = 3
     End Sub
+    ''' <summary>
+    ''' After a pick from the dropped list, the list takes the focus back, so that the Enter that
+    ''' its KeyUp waits for reaches it (under Mono the pick leaves the focus elsewhere).
+    ''' </summary>
+    Private Sub tscboList_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles tscboSymbol.DropDownClosed, tscboUserVar.DropDownClosed, tscboIsChoices.DropDownClosed
+        CType(sender, ToolStripComboBox).Focus()
+    End Sub
+
     Private Sub tscboSymbol_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tscboSymbol.KeyUp
 
         If (e.KeyCode = Keys.Enter) Then

@@ -424,6 +424,14 @@ Public Class frmMoveTo
         End If
     End Sub
 
+    ''' <summary>
+    ''' After a pick from the dropped list, the list takes the focus back, so that the Enter that
+    ''' its KeyUp waits for reaches it (under Mono the pick leaves the focus elsewhere).
+    ''' </summary>
+    Private Sub tscboList_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles tscboVariable.DropDownClosed, tscboUserVar.DropDownClosed
+        CType(sender, ToolStripComboBox).Focus()
+    End Sub
+
     Private Sub tscboVariable_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tscboVariable.KeyUp
         If e.KeyCode = Keys.Enter Then
             txtPos_Dist.Text = tscboVariable.Text

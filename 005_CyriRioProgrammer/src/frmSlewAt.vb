@@ -434,6 +434,14 @@ Public Class frmSlewAt
         txt = Nothing
     End Sub
 
+    ''' <summary>
+    ''' After a pick from the dropped list, the list takes the focus back, so that the Enter that
+    ''' its KeyUp waits for reaches it (under Mono the pick leaves the focus elsewhere).
+    ''' </summary>
+    Private Sub tscboList_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles tscboVariable.DropDownClosed, tscboUserVar.DropDownClosed
+        CType(sender, ToolStripComboBox).Focus()
+    End Sub
+
     Private Sub tscboUserVar_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tscboUserVar.KeyUp
         If e.KeyCode = Keys.Return Then
             txtSlewVel.Text = tscboUserVar.Text

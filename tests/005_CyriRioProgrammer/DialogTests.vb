@@ -88,4 +88,34 @@ Public Class DialogTests
                End Sub)
         Assert.Equal({True, True}, opened)
     End Sub
+
+    <Fact>
+    Public Sub AVariablePickedFromTheMenuListFillsTheBoxOnEnter()
+        NewProgram()
+        Dim picked As String = Nothing, box As String = Nothing
+        Dialog(Sub() Frm.btnMovToPos.PerformClick(),
+               Sub(f)
+                   Dim dlg = CType(f, frmMoveTo), variable = dlg.VariableToolStripMenuItem, list = dlg.tscboVariable.ComboBox
+                   Dim p As Point = dlg.txtPos_Dist.PointToScreen(New Point(5, 5))
+                   picked = list.Items(2).ToString
+                   ' Right-click the box, point at Variable, click the list's arrow and its third item, then Enter.
+                   UserInput(Sub()
+                                 XInput(p, 3, False)
+                                 Until(Function() dlg.mnuChoices.Visible)
+                                 Dim m = dlg.mnuChoices.Bounds, v = variable.Bounds
+                                 XInput(New Point(m.X + v.X + 10, m.Y + v.Y + v.Height \ 2), 0, False)
+                                 Until(Function() variable.DropDown.Visible)
+                                 Dim d = variable.DropDown.Bounds, c = list.Bounds
+                                 XInput(New Point(d.X + c.Right - 8, d.Y + c.Y + c.Height \ 2), 1, False)
+                                 Until(Function() list.DroppedDown)
+                                 Dim item As New Point(d.X + c.X + 10, d.Y + c.Bottom + list.ItemHeight * 5 \ 2)
+                                 XInput(item, 1, False)
+                                 Until(Function() Not list.DroppedDown)
+                                 XInput(item, 0, False, XK_Return)
+                                 Until(Function() Not dlg.mnuChoices.Visible)
+                             End Sub)
+                   box = dlg.txtPos_Dist.Text
+               End Sub)
+        Assert.Equal(picked, box)
+    End Sub
 End Class

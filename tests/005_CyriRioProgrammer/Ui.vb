@@ -70,7 +70,7 @@ Public Module Ui
     Private Declare Function XTestFakeButtonEvent Lib "libXtst.so.6" (dpy As IntPtr, button As UInteger, press As Boolean, delay As IntPtr) As Integer
     Private Declare Function XTestFakeMotionEvent Lib "libXtst.so.6" (dpy As IntPtr, screen As Integer, x As Integer, y As Integer, delay As IntPtr) As Integer
     Private display As IntPtr
-    Public Const XK_Home As Integer = &HFF50, XK_Left As Integer = &HFF51, XK_Right As Integer = &HFF53, XK_End As Integer = &HFF57
+    Public Const XK_Home As Integer = &HFF50, XK_Left As Integer = &HFF51, XK_Right As Integer = &HFF53, XK_End As Integer = &HFF57, XK_Return As Integer = &HFF0D, XK_Escape As Integer = &HFF1B
 
     ''' <summary>
     ''' Moves the pointer onto the point of the screen (with no window manager, keys go to the
@@ -95,30 +95,43 @@ Public Module Ui
     End Sub
 
     ''' <summary>
+    ''' Runs a user's input (XInput, with waits between) on another thread while this, the UI
+    ''' thread, pumps the open dialog's messages. The input reads what it waits for itself (Until),
+    ''' as Ui.WaitFor's Invoke would wait behind a menu that Mono holds open.
+    ''' </summary>
+    Public Sub UserInput(input As Action)
+        Dim inputs As New Threading.Thread(Sub() input())
+        inputs.Start()
+        Do While inputs.IsAlive
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>Within UserInput, waits up to 3 s for a condition and tells whether it came.</summary>
+    Public Function Until(cond As Func(Of Boolean)) As Boolean
+        Dim sw = Stopwatch.StartNew
+        Do Until cond() OrElse sw.ElapsedMilliseconds > 3000
+            Threading.Thread.Sleep(50)
+        Loop
+        Return cond()
+    End Function
+
+    ''' <summary>
     ''' On the UI thread, right-clicks the box c of an open dialog as a user does and tells whether
-    ''' menu opened. A left click on the dialog's corner then closes the menu that did open (Escape
-    ''' would also press the dialog's CancelButton where Mono's own menu is open). The clicks are
-    ''' sent from another thread while this one pumps the dialog's messages; that thread reads
-    ''' menu.Visible itself, as Ui.WaitFor's Invoke would wait behind a menu that Mono holds open.
+    ''' menu opened. Escape then closes it: a menu closed by a click outside it leaves Mono's next
+    ''' right-click without a menu. Mono's own menu, where it opened instead, is closed by a left
+    ''' click on the dialog's corner, as Escape would also press the dialog's CancelButton.
     ''' </summary>
     Public Function RightClickOpens(c As Control, menu As ContextMenuStrip) As Boolean
         Dim p As Point = c.PointToScreen(New Point(5, 5))
         Dim q As Point = c.FindForm.PointToScreen(New Point(1, 1))
         Dim opened As Boolean
-        Dim clicker As New Threading.Thread(Sub()
-                                                 XInput(p, 3, False)
-                                                 Dim sw = Stopwatch.StartNew
-                                                 Do Until menu.Visible OrElse sw.ElapsedMilliseconds > 3000
-                                                     Threading.Thread.Sleep(50)
-                                                 Loop
-                                                 opened = menu.Visible
-                                                 XInput(q, 1, False)
-                                             End Sub)
-        clicker.Start()
-        Do While clicker.IsAlive
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
+        UserInput(Sub()
+                      XInput(p, 3, False)
+                      opened = Until(Function() menu.Visible)
+                      If opened Then XInput(p, 0, False, XK_Escape) Else XInput(q, 1, False)
+                  End Sub)
         Return opened
     End Function
 
