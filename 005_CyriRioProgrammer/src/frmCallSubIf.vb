@@ -243,7 +243,20 @@ Public Class frmCallSubIf
         End With
     End Sub
 
-    Private Sub tscboIsChoices_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tscboIsChoices.KeyUp
+    ''' <summary>
+    ''' Under Mono, a click into the list's text leaves the focus on the text box inside it, whose keys
+    ''' (Enter among them) never reach the list. Once typing starts there, the list takes the focus
+    ''' back, and the caret keeps its place.
+    ''' </summary>
+    Private Sub tscboIsChoices_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles tscboIsChoices.TextUpdate
+        Dim iCaret As Integer = tscboIsChoices.SelectionStart
+        tscboIsChoices.Focus()
+        tscboIsChoices.SelectionStart = iCaret
+    End Sub
+
+    ' Enter is taken as it goes down: under Mono, while mnuIsChoices (the menu itself, not a submenu)
+    ' holds the keyboard, a key's release never reaches the list.
+    Private Sub tscboIsChoices_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tscboIsChoices.KeyDown
         If (e.KeyCode = Keys.Enter) Then
             Call AddToDest(tscboIsChoices.Text)
             mnuIsChoices.Hide()

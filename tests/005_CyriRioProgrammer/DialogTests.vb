@@ -93,29 +93,63 @@ Public Class DialogTests
     Public Sub AVariablePickedFromTheMenuListFillsTheBoxOnEnter()
         NewProgram()
         Dim picked As String = Nothing, box As String = Nothing
-        Dialog(Sub() Frm.btnMovToPos.PerformClick(),
-               Sub(f)
-                   Dim dlg = CType(f, frmMoveTo), variable = dlg.VariableToolStripMenuItem, list = dlg.tscboVariable.ComboBox
-                   Dim p As Point = dlg.txtPos_Dist.PointToScreen(New Point(5, 5))
-                   picked = list.Items(2).ToString
-                   ' Right-click the box, point at Variable, click the list's arrow and its third item, then Enter.
-                   UserInput(Sub()
-                                 XInput(p, 3, False)
-                                 Until(Function() dlg.mnuChoices.Visible)
-                                 Dim m = dlg.mnuChoices.Bounds, v = variable.Bounds
-                                 XInput(New Point(m.X + v.X + 10, m.Y + v.Y + v.Height \ 2), 0, False)
-                                 Until(Function() variable.DropDown.Visible)
-                                 Dim d = variable.DropDown.Bounds, c = list.Bounds
-                                 XInput(New Point(d.X + c.Right - 8, d.Y + c.Y + c.Height \ 2), 1, False)
-                                 Until(Function() list.DroppedDown)
-                                 Dim item As New Point(d.X + c.X + 10, d.Y + c.Bottom + list.ItemHeight * 5 \ 2)
-                                 XInput(item, 1, False)
-                                 Until(Function() Not list.DroppedDown)
-                                 XInput(item, 0, False, XK_Return)
-                                 Until(Function() Not dlg.mnuChoices.Visible)
-                             End Sub)
-                   box = dlg.txtPos_Dist.Text
-               End Sub)
+        DialogByUser(Sub() Frm.btnMovToPos.PerformClick(),
+                     Sub(f)
+                         Dim dlg = CType(f, frmMoveTo), variable = dlg.VariableToolStripMenuItem, list = dlg.tscboVariable.ComboBox
+                         Dim p As Point = Run(Function() dlg.txtPos_Dist.PointToScreen(New Point(5, 5)))
+                         picked = list.Items(2).ToString
+                         ' Right-click the box, point at Variable, click the list's arrow and its third item, then Enter.
+                         XInput(p, 3, False)
+                         Until(Function() dlg.mnuChoices.Visible)
+                         Dim m = dlg.mnuChoices.Bounds, v = variable.Bounds
+                         XInput(New Point(m.X + v.X + 10, m.Y + v.Y + v.Height \ 2), 0, False)
+                         Until(Function() variable.DropDown.Visible)
+                         PickTheThirdAndEnter(variable.DropDown, list)
+                         If Not Until(Function() Not dlg.mnuChoices.Visible) Then XInput(p, 0, False, XK_Escape)
+                     End Sub,
+                     Sub(f) box = CType(f, frmMoveTo).txtPos_Dist.Text)
         Assert.Equal(picked, box)
+    End Sub
+
+    <Fact>
+    Public Sub AnIsChoicePickedOrTypedInItsMenuFillsTheBoxOnEnter()
+        NewProgram()
+        Dim picked As String = Nothing, box As String = Nothing
+        DialogByUser(Sub() Frm.btnCallIf.PerformClick(),
+                     Sub(f)
+                         Dim dlg = CType(f, frmCallSubIf), list = dlg.tscboIsChoices.ComboBox
+                         Dim p As Point = Run(Function() dlg.txtIsChoice.PointToScreen(New Point(5, 5)))
+                         picked = list.Items(2).ToString
+                         ' Click the Is box, right-click it, click the list's arrow and its third item, then Enter.
+                         XInput(p, 1, False)
+                         Until(Function() dlg.txtIsChoice.Focused)
+                         XInput(p, 3, False)
+                         Until(Function() dlg.mnuIsChoices.Visible)
+                         PickTheThirdAndEnter(dlg.mnuIsChoices, list)
+                         Until(Function() Not dlg.mnuIsChoices.Visible)
+                         ' Then right-click it again, click into the list's text, type = in place of it, then Enter.
+                         XInput(p, 3, False)
+                         Until(Function() dlg.mnuIsChoices.Visible)
+                         Dim m = dlg.mnuIsChoices.Bounds, c = list.Bounds
+                         XInput(New Point(m.X + c.X + 10, m.Y + c.Y + c.Height \ 2), 1, False, XK_End, XK_BackSpace, AscW("="c))
+                         XInput(p, 0, False, XK_Return)
+                         If Not Until(Function() Not dlg.mnuIsChoices.Visible) Then XInput(p, 0, False, XK_Escape)
+                     End Sub,
+                     Sub(f) box = CType(f, frmCallSubIf).txtIsChoice.Text)
+        Assert.Equal(picked & " = ", box)
+    End Sub
+
+    ''' <summary>
+    ''' Within a user's input: clicks the arrow of a list that stands in the menu, then the list's
+    ''' third item, then presses Enter.
+    ''' </summary>
+    Private Shared Sub PickTheThirdAndEnter(menu As ToolStripDropDown, list As ComboBox)
+        Dim m = menu.Bounds, c = list.Bounds
+        XInput(New Point(m.X + c.Right - 8, m.Y + c.Y + c.Height \ 2), 1, False)
+        Until(Function() list.DroppedDown)
+        Dim item As New Point(m.X + c.X + 10, m.Y + c.Bottom + list.ItemHeight * 5 \ 2)
+        XInput(item, 1, False)
+        Until(Function() Not list.DroppedDown)
+        XInput(item, 0, False, XK_Return)
     End Sub
 End Class

@@ -31,15 +31,17 @@ Public Module Ui
             ' Posted, so that a message box the step opens is answered by the next tick. A
             ' step that fails, or leaves its dialog open, has the dialog closed (a failure is
             ' kept in Msgs), so the test fails on its checks instead of waiting.
-            f.BeginInvoke(New Action(Sub()
-                                         Try
-                                             act(f)
-                                         Catch ex As Exception
-                                             KeepMsg("Exception: " & ex.Message)
-                                         End Try
-                                         If Not f.IsDisposed AndAlso f.Visible Then f.Close()
-                                     End Sub))
+            f.BeginInvoke(New Action(Sub() Finish(f, act)))
         End If
+    End Sub
+
+    Private Sub Finish(f As Form, act As Action(Of Form))
+        Try
+            act(f)
+        Catch ex As Exception
+            KeepMsg("Exception: " & ex.Message)
+        End Try
+        If Not inputPending AndAlso Not f.IsDisposed AndAlso f.Visible Then f.Close()
     End Sub
 
     ''' <summary>
@@ -50,6 +52,30 @@ Public Module Ui
         onDialog = fill
         Run(open)
         onDialog = Nothing
+    End Sub
+
+    Private inputPending As Boolean
+
+    ''' <summary>
+    ''' Runs a step that opens a modal dialog, and hands the dialog to input (XInput, with waits
+    ''' between) on another thread, while the dialog's own modal loop takes that input as it takes a
+    ''' user's (UserInput pumps with DoEvents, which passes by that loop's routing of keys to an open
+    ''' menu); then to check, on the UI thread, before it is closed.
+    ''' </summary>
+    Public Sub DialogByUser(open As Action, input As Action(Of Form), check As Action(Of Form))
+        Dialog(open, Sub(f)
+                         inputPending = True
+                         Dim inputs As New Threading.Thread(Sub()
+                                                                Try
+                                                                    input(f)
+                                                                Catch ex As Exception
+                                                                    KeepMsg("Exception: " & ex.Message)
+                                                                End Try
+                                                                inputPending = False
+                                                                f.BeginInvoke(New Action(Sub() Finish(f, check)))
+                                                            End Sub)
+                         inputs.Start()
+                     End Sub)
     End Sub
 
     ''' <summary>Clicks a control of the dialog as the user does.</summary>
@@ -70,7 +96,7 @@ Public Module Ui
     Private Declare Function XTestFakeButtonEvent Lib "libXtst.so.6" (dpy As IntPtr, button As UInteger, press As Boolean, delay As IntPtr) As Integer
     Private Declare Function XTestFakeMotionEvent Lib "libXtst.so.6" (dpy As IntPtr, screen As Integer, x As Integer, y As Integer, delay As IntPtr) As Integer
     Private display As IntPtr
-    Public Const XK_Home As Integer = &HFF50, XK_Left As Integer = &HFF51, XK_Right As Integer = &HFF53, XK_End As Integer = &HFF57, XK_Return As Integer = &HFF0D, XK_Escape As Integer = &HFF1B
+    Public Const XK_Home As Integer = &HFF50, XK_Left As Integer = &HFF51, XK_Right As Integer = &HFF53, XK_End As Integer = &HFF57, XK_Return As Integer = &HFF0D, XK_BackSpace As Integer = &HFF08, XK_Escape As Integer = &HFF1B
 
     ''' <summary>
     ''' Moves the pointer onto the point of the screen (with no window manager, keys go to the
