@@ -77,15 +77,13 @@ Public Class DialogTests
     Public Sub RightClickOnABoxOpensItsOwnMenu()
         NewProgram()
         Dim opened As New List(Of Boolean)
-        Dialog(Sub() Frm.btnMovToPos.PerformClick(),
-               Sub(f)
-                   opened.Add(RightClickOpens(CType(f, frmMoveTo).txtPos_Dist, CType(f, frmMoveTo).mnuChoices))
-               End Sub)
+        DialogByUser(Sub() Frm.btnMovToPos.PerformClick(),
+                     Sub(f) opened.Add(RightClickOpens(CType(f, frmMoveTo).txtPos_Dist, CType(f, frmMoveTo).mnuChoices)),
+                     Sub(f) Return)
         Dim term As userctlTerminal = Run(Function() CTLt(1))
-        Dialog(Sub() GetType(userctlTerminal).GetMethod("btnF_MouseUp", NP).Invoke(term, {term.btnF1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)}),
-               Sub(f)
-                   opened.Add(RightClickOpens(CType(f, frmFuncKeys).txtF1Contents, CType(f, frmFuncKeys).mnuContents))
-               End Sub)
+        DialogByUser(Sub() GetType(userctlTerminal).GetMethod("btnF_MouseUp", NP).Invoke(term, {term.btnF1, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)}),
+                     Sub(f) opened.Add(RightClickOpens(CType(f, frmFuncKeys).txtF1Contents, CType(f, frmFuncKeys).mnuContents)),
+                     Sub(f) Return)
         Assert.Equal({True, True}, opened)
     End Sub
 

@@ -59,7 +59,7 @@ Public Module Ui
     ''' <summary>
     ''' Runs a step that opens a modal dialog, and hands the dialog to input (XInput, with waits
     ''' between) on another thread, while the dialog's own modal loop takes that input as it takes a
-    ''' user's (UserInput pumps with DoEvents, which passes by that loop's routing of keys to an open
+    ''' user's (a loop of Application.DoEvents would pass by that loop's routing of keys to an open
     ''' menu); then to check, on the UI thread, before it is closed.
     ''' </summary>
     Public Sub DialogByUser(open As Action, input As Action(Of Form), check As Action(Of Form))
@@ -121,20 +121,10 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Runs a user's input (XInput, with waits between) on another thread while this, the UI
-    ''' thread, pumps the open dialog's messages. The input reads what it waits for itself (Until),
-    ''' as Ui.WaitFor's Invoke would wait behind a menu that Mono holds open.
+    ''' Within DialogByUser's input, waits up to 3 s for a condition and tells whether it came. The
+    ''' input reads what it waits for itself, as Ui.WaitFor's Invoke would wait behind a menu that
+    ''' Mono holds open.
     ''' </summary>
-    Public Sub UserInput(input As Action)
-        Dim inputs As New Threading.Thread(Sub() input())
-        inputs.Start()
-        Do While inputs.IsAlive
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    ''' <summary>Within UserInput, waits up to 3 s for a condition and tells whether it came.</summary>
     Public Function Until(cond As Func(Of Boolean)) As Boolean
         Dim sw = Stopwatch.StartNew
         Do Until cond() OrElse sw.ElapsedMilliseconds > 3000
@@ -144,20 +134,17 @@ Public Module Ui
     End Function
 
     ''' <summary>
-    ''' On the UI thread, right-clicks the box c of an open dialog as a user does and tells whether
-    ''' menu opened. Escape then closes it: a menu closed by a click outside it leaves Mono's next
-    ''' right-click without a menu. Mono's own menu, where it opened instead, is closed by a left
-    ''' click on the dialog's corner, as Escape would also press the dialog's CancelButton.
+    ''' Within DialogByUser's input, right-clicks the box c of the open dialog as a user does and
+    ''' tells whether menu opened. Escape then closes it: a menu closed by a click outside it leaves
+    ''' Mono's next right-click without a menu. Mono's own menu, where it opened instead, is closed by
+    ''' a left click on the dialog's corner, as Escape would also press the dialog's CancelButton.
     ''' </summary>
     Public Function RightClickOpens(c As Control, menu As ContextMenuStrip) As Boolean
-        Dim p As Point = c.PointToScreen(New Point(5, 5))
-        Dim q As Point = c.FindForm.PointToScreen(New Point(1, 1))
-        Dim opened As Boolean
-        UserInput(Sub()
-                      XInput(p, 3, False)
-                      opened = Until(Function() menu.Visible)
-                      If opened Then XInput(p, 0, False, XK_Escape) Else XInput(q, 1, False)
-                  End Sub)
+        Dim p As Point = Run(Function() c.PointToScreen(New Point(5, 5)))
+        Dim q As Point = Run(Function() c.FindForm.PointToScreen(New Point(1, 1)))
+        XInput(p, 3, False)
+        Dim opened As Boolean = Until(Function() menu.Visible)
+        If opened Then XInput(p, 0, False, XK_Escape) Else XInput(q, 1, False)
         Return opened
     End Function
 
