@@ -278,7 +278,9 @@ Module modEthernet
                 Sock_Broadcast.SendTo(mycmd_UDP, SocketFlags.None, r_EP)
 
                 Dim Sock_data(MAX_RECVBUF - 1) As Byte
-                currentAynchResult = Sock_Broadcast.BeginReceive(Sock_data, 0, Sock_data.Length, SocketFlags.None, New AsyncCallback(AddressOf AxWinsock1_DataArrival), Sock_data)    '<====
+                SyncLock _socketSyncObj
+                    currentAynchResult = Sock_Broadcast.BeginReceive(Sock_data, 0, Sock_data.Length, SocketFlags.None, New AsyncCallback(AddressOf AxWinsock1_DataArrival), Sock_data)    '<====
+                End SyncLock
             Catch ex As Exception
                 MsgBox(ex.ToString)
             End Try
@@ -332,9 +334,9 @@ Module modEthernet
 
                 SyncLock _socketSyncObj
                     Sock_UDP.SendTo(data, SocketFlags.None, r_EP)  ' GOES OUT
-                End SyncLock
 
-                currentAynchResult = Sock_UDP.BeginReceive(Sock_data, 0, Sock_data.Length, SocketFlags.None, New AsyncCallback(AddressOf AxWinsock1_DataArrival), Sock_data)    '<====
+                    currentAynchResult = Sock_UDP.BeginReceive(Sock_data, 0, Sock_data.Length, SocketFlags.None, New AsyncCallback(AddressOf AxWinsock1_DataArrival), Sock_data)    '<====
+                End SyncLock
 
             Catch ex As Exception
                 MsgBox(ex.ToString)
@@ -558,6 +560,10 @@ Module modEthernet
             Dim isConnectionless As Boolean = False
 
             Try
+                ' A reply already waiting completes at once, so this waits until the receive's
+                ' poster, which holds the lock, has recorded it in currentAynchResult.
+                SyncLock _socketSyncObj
+                End SyncLock
                 If (Sock1 Is Nothing) Then
                 ElseIf arResult IsNot currentAynchResult Then
                     Try
@@ -618,7 +624,9 @@ Module modEthernet
                         ' matches currentAynchResult.
                         isConnectionless = False
                         data = New Byte(MAX_RECVBUF - 1) {}
-                        currentAynchResult = Sock_UDP.BeginReceive(data, 0, data.Length, SocketFlags.None, New AsyncCallback(AddressOf AxWinsock1_DataArrival), data)
+                        SyncLock _socketSyncObj
+                            currentAynchResult = Sock_UDP.BeginReceive(data, 0, data.Length, SocketFlags.None, New AsyncCallback(AddressOf AxWinsock1_DataArrival), data)
+                        End SyncLock
                         Exit Sub
                     End If
                 End If
