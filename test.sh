@@ -15,7 +15,7 @@ for proj in tests/*/*.vbproj; do
     case "$proj" in *"${1:-}"*) ;; *) continue ;; esac
     name=$(basename "$(dirname "$proj")")
     # Each test project gets its own Xvfb: -displayfd has it pick a free display and write its number once it takes clients;
-    # -noreset keeps it from resetting when its first client leaves, a reset that refused the test host's display under load.
+    # -noreset keeps it from resetting whenever its last client leaves, a reset that refused the test host's display under load.
     Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp -noreset 3> "$log/$name.display" 2> "$log/$name.xvfb.txt" &
     xvfb=$!
     for i in $(seq 300); do [ -s "$log/$name.display" ] || ! kill -0 $xvfb 2>/dev/null && break; sleep 0.1; done
