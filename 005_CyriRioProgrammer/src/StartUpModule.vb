@@ -2108,6 +2108,20 @@ L0:
         If tscboUV.Items.Count > 0 Then tscboUV.SelectedIndex = 0
     End Sub
     ''' <summary>
+    ''' For a menu list's TextUpdate. Under Mono, a click into the list's text leaves the focus on the
+    ''' text box inside it, whose keys (Enter among them) never reach the list. Once typing starts
+    ''' there, the list takes the focus back, and the caret keeps its place. A list in a submenu is
+    ''' also selected as its item, which the focus does on the list's first use but not once a pick
+    ''' has closed the menus: while the item is not selected, the menu keeps Enter's release from the
+    ''' list's KeyUp.
+    ''' </summary>
+    Friend Sub FocusMenuList(ByVal tscboList As ToolStripComboBox)
+        Dim iCaret As Integer = tscboList.SelectionStart
+        tscboList.Focus()
+        If tscboList.OwnerItem IsNot Nothing Then tscboList.Select()
+        tscboList.SelectionStart = iCaret
+    End Sub
+    ''' <summary>
     ''' Text, style and title are handed over in module fields rather than parameters, so they are
     ''' set before the dialog is shown. The DialogResult converts to MsgBoxResult because both enums
     ''' use the same numbers; Yes is 6 in each.

@@ -165,6 +165,11 @@ Public Class frmBranchToIf
         CType(sender, ToolStripComboBox).Focus()
     End Sub
 
+    ''' <summary>Once typing starts in a list's text, the list takes the focus back (see FocusMenuList).</summary>
+    Private Sub tscboList_TextUpdate(sender As Object, e As EventArgs) Handles tscboVariable.TextUpdate, tscboUserVar.TextUpdate, tscboSymbol.TextUpdate
+        FocusMenuList(CType(sender, ToolStripComboBox))
+    End Sub
+
     Private Sub tscboUserVar_KeyUp(sender As Object, e As KeyEventArgs) Handles tscboUserVar.KeyUp
         If e.KeyCode = Keys.Enter Then
             AddToDest(tscboUserVar.Text)

@@ -243,15 +243,9 @@ Public Class frmCallSubIf
         End With
     End Sub
 
-    ''' <summary>
-    ''' Under Mono, a click into the list's text leaves the focus on the text box inside it, whose keys
-    ''' (Enter among them) never reach the list. Once typing starts there, the list takes the focus
-    ''' back, and the caret keeps its place.
-    ''' </summary>
-    Private Sub tscboIsChoices_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles tscboIsChoices.TextUpdate
-        Dim iCaret As Integer = tscboIsChoices.SelectionStart
-        tscboIsChoices.Focus()
-        tscboIsChoices.SelectionStart = iCaret
+    ''' <summary>Once typing starts in a list's text, the list takes the focus back (see FocusMenuList).</summary>
+    Private Sub tscboList_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles tscboVariable.TextUpdate, tscboUserVar.TextUpdate, tscboSymbol.TextUpdate, tscboIsChoices.TextUpdate
+        FocusMenuList(CType(sender, ToolStripComboBox))
     End Sub
 
     ' Enter is taken as it goes down: under Mono, while mnuIsChoices (the menu itself, not a submenu)

@@ -432,6 +432,11 @@ Public Class frmMoveTo
         CType(sender, ToolStripComboBox).Focus()
     End Sub
 
+    ''' <summary>Once typing starts in a list's text, the list takes the focus back (see FocusMenuList).</summary>
+    Private Sub tscboList_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles tscboVariable.TextUpdate, tscboUserVar.TextUpdate
+        FocusMenuList(CType(sender, ToolStripComboBox))
+    End Sub
+
     Private Sub tscboVariable_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tscboVariable.KeyUp
         If e.KeyCode = Keys.Enter Then
             txtPos_Dist.Text = tscboVariable.Text

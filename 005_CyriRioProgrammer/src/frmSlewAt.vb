@@ -442,6 +442,11 @@ Public Class frmSlewAt
         CType(sender, ToolStripComboBox).Focus()
     End Sub
 
+    ''' <summary>Once typing starts in a list's text, the list takes the focus back (see FocusMenuList).</summary>
+    Private Sub tscboList_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles tscboVariable.TextUpdate, tscboUserVar.TextUpdate
+        FocusMenuList(CType(sender, ToolStripComboBox))
+    End Sub
+
     Private Sub tscboUserVar_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tscboUserVar.KeyUp
         If e.KeyCode = Keys.Return Then
             txtSlewVel.Text = tscboUserVar.Text

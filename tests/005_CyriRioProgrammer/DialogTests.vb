@@ -88,25 +88,40 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub AVariablePickedFromTheMenuListFillsTheBoxOnEnter()
+    Public Sub AVariablePickedOrTypedInTheMenuListFillsTheBoxOnEnter()
         NewProgram()
-        Dim picked As String = Nothing, box As String = Nothing
+        Dim picked As String = Nothing, first As String = Nothing, box As String = Nothing
         DialogByUser(Sub() Frm.btnMovToPos.PerformClick(),
                      Sub(f)
                          Dim dlg = CType(f, frmMoveTo), variable = dlg.VariableToolStripMenuItem, list = dlg.tscboVariable.ComboBox
                          Dim p As Point = Run(Function() dlg.txtPos_Dist.PointToScreen(New Point(5, 5)))
                          picked = list.Items(2).ToString
-                         ' Right-click the box, point at Variable, click the list's arrow and its third item, then Enter.
-                         XInput(p, 3, False)
-                         Until(Function() dlg.mnuChoices.Visible)
-                         Dim m = dlg.mnuChoices.Bounds, v = variable.Bounds
-                         XInput(New Point(m.X + v.X + 10, m.Y + v.Y + v.Height \ 2), 0, False)
-                         Until(Function() variable.DropDown.Visible)
-                         PickTheThirdAndEnter(variable.DropDown, list)
-                         If Not Until(Function() Not dlg.mnuChoices.Visible) Then XInput(p, 0, False, XK_Escape)
+                         ' Right-click the box, point at Variable, then (1) click the list's arrow and its
+                         ' third item, then Enter; (2) click into the list's text, select it, type qa, then Enter.
+                         For Each typed As Boolean In {False, True}
+                             XInput(p, 3, False)
+                             Until(Function() dlg.mnuChoices.Visible)
+                             Dim m = dlg.mnuChoices.Bounds, v = variable.Bounds
+                             XInput(New Point(m.X + v.X + 10, m.Y + v.Y + v.Height \ 2), 0, False)
+                             Until(Function() variable.DropDown.Visible)
+                             If typed Then
+                                 Dim d = variable.DropDown.Bounds, c = list.Bounds, t As New Point(d.X + c.X + 10, d.Y + c.Y + c.Height \ 2)
+                                 XInput(t, 1, False)
+                                 Until(Function() Not list.Focused)
+                                 XInput(t, 0, False, XK_Home)
+                                 XInput(t, 0, True, XK_End)
+                                 XInput(t, 0, False, AscW("q"c), AscW("a"c))
+                                 Until(Function() list.Text = "qa")
+                                 XInput(t, 0, False, XK_Return)
+                             Else
+                                 PickTheThirdAndEnter(variable.DropDown, list)
+                             End If
+                             If Not Until(Function() Not dlg.mnuChoices.Visible) Then XInput(p, 0, False, XK_Escape)
+                             If first Is Nothing Then first = Run(Function() dlg.txtPos_Dist.Text)
+                         Next
                      End Sub,
                      Sub(f) box = CType(f, frmMoveTo).txtPos_Dist.Text)
-        Assert.Equal(picked, box)
+        Assert.Equal({picked, "qa"}, {first, box})
     End Sub
 
     <Fact>
