@@ -117,7 +117,7 @@ Public Class DialogTests
                                  PickTheThirdAndEnter(variable.DropDown, list)
                              End If
                              If Not Until(Function() Not dlg.mnuChoices.Visible) Then XInput(p, 0, False, XK_Escape)
-                             If first Is Nothing Then first = Run(Function() dlg.txtPos_Dist.Text)
+                             If Not typed Then first = Run(Function() dlg.txtPos_Dist.Text)
                          Next
                      End Sub,
                      Sub(f) box = CType(f, frmMoveTo).txtPos_Dist.Text)
