@@ -101,10 +101,12 @@ Public Class DialogTests
                          For Each typed As Boolean In {False, True}
                              XInput(p, 3, False)
                              Until(Function() dlg.mnuChoices.Visible)
-                             Dim m = dlg.mnuChoices.Bounds, v = variable.Bounds
-                             XInput(New Point(m.X + v.X + 10, m.Y + v.Y + v.Height \ 2), 0, False)
+                             Dim m = dlg.mnuChoices.Bounds, v = variable.Bounds, h As New Point(m.X + v.X + 10, m.Y + v.Y + v.Height \ 2)
+                             Until(Function() WindowAt(h) = dlg.mnuChoices.Handle)
+                             XInput(h, 0, False)
                              Until(Function() variable.DropDown.Visible)
                              If typed Then
+                                 ShownArrow(variable.DropDown, list)
                                  Dim d = variable.DropDown.Bounds, c = list.Bounds, t As New Point(d.X + c.X + 10, d.Y + c.Y + c.Height \ 2)
                                  XInput(t, 1, False)
                                  Until(Function() Not list.Focused)
@@ -144,6 +146,7 @@ Public Class DialogTests
                          XInput(p, 3, False)
                          Until(Function() dlg.mnuIsChoices.Visible)
                          Dim m = dlg.mnuIsChoices.Bounds, c = list.Bounds
+                         ShownArrow(dlg.mnuIsChoices, list)
                          XInput(New Point(m.X + c.X + 10, m.Y + c.Y + c.Height \ 2), 1, False, XK_End, XK_BackSpace, AscW("="c))
                          XInput(p, 0, False, XK_Return)
                          If Not Until(Function() Not dlg.mnuIsChoices.Visible) Then XInput(p, 0, False, XK_Escape)
@@ -153,16 +156,26 @@ Public Class DialogTests
     End Sub
 
     ''' <summary>
-    ''' Within a user's input: clicks the arrow of a list that stands in the menu, then the list's
-    ''' third item, then presses Enter.
+    ''' Within a user's input: clicks the arrow of a list that stands in the menu, then, once the
+    ''' dropped list is on the screen, its third item, then presses Enter.
     ''' </summary>
     Private Shared Sub PickTheThirdAndEnter(menu As ToolStripDropDown, list As ComboBox)
-        Dim m = menu.Bounds, c = list.Bounds
-        XInput(New Point(m.X + c.Right - 8, m.Y + c.Y + c.Height \ 2), 1, False)
-        Until(Function() list.DroppedDown)
-        Dim item As New Point(m.X + c.X + 10, m.Y + c.Bottom + list.ItemHeight * 5 \ 2)
+        Dim m = menu.Bounds, c = list.Bounds, arrow = ShownArrow(menu, list)
+        Dim item As New Point(m.X + c.X + 10, m.Y + c.Bottom + list.ItemHeight * 5 \ 2), under = WindowAt(item)
+        XInput(arrow, 1, False)
+        Until(Function() list.DroppedDown AndAlso WindowAt(item) <> under)
         XInput(item, 1, False)
         Until(Function() Not list.DroppedDown)
         XInput(item, 0, False, XK_Return)
     End Sub
+
+    ''' <summary>
+    ''' Within a user's input: the point of the arrow of a list that stands in the menu, once the
+    ''' list is on the screen there, as a user sees it before a click.
+    ''' </summary>
+    Private Shared Function ShownArrow(menu As ToolStripDropDown, list As ComboBox) As Point
+        Dim m = menu.Bounds, c = list.Bounds, arrow As New Point(m.X + c.Right - 8, m.Y + c.Y + c.Height \ 2)
+        Until(Function() WindowAt(arrow) = list.Handle)
+        Return arrow
+    End Function
 End Class

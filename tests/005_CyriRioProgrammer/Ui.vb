@@ -55,6 +55,8 @@ Public Module Ui
     End Sub
 
     Private inputPending As Boolean
+    ''' <summary>The dialog that DialogByUser's input is for, while it runs.</summary>
+    Private userDialog As Form
 
     ''' <summary>
     ''' Runs a step that opens a modal dialog, and hands the dialog to input (XInput, with waits
@@ -65,6 +67,7 @@ Public Module Ui
     Public Sub DialogByUser(open As Action, input As Action(Of Form), check As Action(Of Form))
         Dialog(open, Sub(f)
                          inputPending = True
+                         userDialog = f
                          Dim inputs As New Threading.Thread(Sub()
                                                                 Try
                                                                     input(f)
@@ -72,7 +75,8 @@ Public Module Ui
                                                                     KeepMsg("Exception: " & ex.Message)
                                                                 End Try
                                                                 inputPending = False
-                                                                f.BeginInvoke(New Action(Sub() Finish(f, check)))
+                                                                userDialog = Nothing
+                                                                If f.Visible Then f.BeginInvoke(New Action(Sub() Finish(f, check)))
                                                             End Sub)
                          inputs.Start()
                      End Sub)
@@ -95,6 +99,8 @@ Public Module Ui
     Private Declare Function XTestFakeKeyEvent Lib "libXtst.so.6" (dpy As IntPtr, keycode As UInteger, press As Boolean, delay As IntPtr) As Integer
     Private Declare Function XTestFakeButtonEvent Lib "libXtst.so.6" (dpy As IntPtr, button As UInteger, press As Boolean, delay As IntPtr) As Integer
     Private Declare Function XTestFakeMotionEvent Lib "libXtst.so.6" (dpy As IntPtr, screen As Integer, x As Integer, y As Integer, delay As IntPtr) As Integer
+    Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (dpy As IntPtr) As IntPtr
+    Private Declare Function XTranslateCoordinates Lib "libX11.so.6" (dpy As IntPtr, src As IntPtr, dest As IntPtr, x As Integer, y As Integer, ByRef destX As Integer, ByRef destY As Integer, ByRef child As IntPtr) As Integer
     Private display As IntPtr
     Public Const XK_Home As Integer = &HFF50, XK_Left As Integer = &HFF51, XK_Right As Integer = &HFF53, XK_End As Integer = &HFF57, XK_Return As Integer = &HFF0D, XK_BackSpace As Integer = &HFF08, XK_Escape As Integer = &HFF1B
 
@@ -104,6 +110,9 @@ Public Module Ui
     ''' and releases each key, with Shift held where shift is set.
     ''' </summary>
     Public Sub XInput(p As Point, button As UInteger, shift As Boolean, ParamArray keysyms() As Integer)
+        ' Once a failed step has closed DialogByUser's dialog, the rest of its input would reach the
+        ' main window and could open a dialog that no step answers.
+        If userDialog IsNot Nothing AndAlso Not userDialog.Visible Then Return
         If display = IntPtr.Zero Then display = XOpenDisplay(IntPtr.Zero)
         XTestFakeMotionEvent(display, -1, p.X, p.Y, IntPtr.Zero)
         Dim press = Sub(k As Integer, down As Boolean) XTestFakeKeyEvent(display, XKeysymToKeycode(display, New IntPtr(k)), down, IntPtr.Zero)
@@ -121,13 +130,28 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Within DialogByUser's input, waits up to 3 s for a condition and tells whether it came. The
+    ''' The innermost window at the point of the screen as the X server has it: a window that the
+    ''' program shows is there only once the server has mapped it, and a click before then reaches
+    ''' the window below, as a user's would that came before the window was seen.
+    ''' </summary>
+    Public Function WindowAt(p As Point) As IntPtr
+        If display = IntPtr.Zero Then display = XOpenDisplay(IntPtr.Zero)
+        Dim root = XDefaultRootWindow(display), w = root, child As IntPtr
+        Do
+            XTranslateCoordinates(display, root, w, p.X, p.Y, 0, 0, child)
+            If child = IntPtr.Zero Then Return w
+            w = child
+        Loop
+    End Function
+
+    ''' <summary>
+    ''' Within DialogByUser's input, waits up to 10 s for a condition and tells whether it came. The
     ''' input reads what it waits for itself, as Ui.WaitFor's Invoke would wait behind a menu that
     ''' Mono holds open.
     ''' </summary>
     Public Function Until(cond As Func(Of Boolean)) As Boolean
         Dim sw = Stopwatch.StartNew
-        Do Until cond() OrElse sw.ElapsedMilliseconds > 3000
+        Do Until cond() OrElse sw.ElapsedMilliseconds > 10000
             Threading.Thread.Sleep(50)
         Loop
         Return cond()
