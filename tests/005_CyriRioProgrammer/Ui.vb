@@ -55,8 +55,8 @@ Public Module Ui
     End Sub
 
     Private inputPending As Boolean
-    ''' <summary>The dialog that DialogByUser's input is for, while it runs.</summary>
-    Private userDialog As Form
+    ''' <summary>On DialogByUser's input thread, the dialog that its input is for.</summary>
+    <ThreadStatic> Private userDialog As Form
 
     ''' <summary>
     ''' Runs a step that opens a modal dialog, and hands the dialog to input (XInput, with waits
@@ -67,15 +67,14 @@ Public Module Ui
     Public Sub DialogByUser(open As Action, input As Action(Of Form), check As Action(Of Form))
         Dialog(open, Sub(f)
                          inputPending = True
-                         userDialog = f
                          Dim inputs As New Threading.Thread(Sub()
+                                                                userDialog = f
                                                                 Try
                                                                     input(f)
                                                                 Catch ex As Exception
                                                                     KeepMsg("Exception: " & ex.Message)
                                                                 End Try
                                                                 inputPending = False
-                                                                userDialog = Nothing
                                                                 If f.Visible Then f.BeginInvoke(New Action(Sub() Finish(f, check)))
                                                             End Sub)
                          inputs.Start()
