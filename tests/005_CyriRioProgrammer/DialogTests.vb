@@ -106,8 +106,7 @@ Public Class DialogTests
                              XInput(h, 0, False)
                              Until(Function() variable.DropDown.Visible)
                              If typed Then
-                                 ShownArrow(variable.DropDown, list)
-                                 Dim d = variable.DropDown.Bounds, c = list.Bounds, t As New Point(d.X + c.X + 10, d.Y + c.Y + c.Height \ 2)
+                                 Dim r = ShownList(variable.DropDown, list), t As New Point(r.X + 10, r.Y + r.Height \ 2)
                                  XInput(t, 1, False)
                                  Until(Function() Not list.Focused)
                                  XInput(t, 0, False, XK_Home)
@@ -145,9 +144,8 @@ Public Class DialogTests
                          ' Then right-click it again, click into the list's text, type = in place of it, then Enter.
                          XInput(p, 3, False)
                          Until(Function() dlg.mnuIsChoices.Visible)
-                         Dim m = dlg.mnuIsChoices.Bounds, c = list.Bounds
-                         ShownArrow(dlg.mnuIsChoices, list)
-                         XInput(New Point(m.X + c.X + 10, m.Y + c.Y + c.Height \ 2), 1, False, XK_End, XK_BackSpace, AscW("="c))
+                         Dim r = ShownList(dlg.mnuIsChoices, list)
+                         XInput(New Point(r.X + 10, r.Y + r.Height \ 2), 1, False, XK_End, XK_BackSpace, AscW("="c))
                          XInput(p, 0, False, XK_Return)
                          If Not Until(Function() Not dlg.mnuIsChoices.Visible) Then XInput(p, 0, False, XK_Escape)
                      End Sub,
@@ -160,9 +158,9 @@ Public Class DialogTests
     ''' dropped list is on the screen, its third item, then presses Enter.
     ''' </summary>
     Private Shared Sub PickTheThirdAndEnter(menu As ToolStripDropDown, list As ComboBox)
-        Dim m = menu.Bounds, c = list.Bounds, arrow = ShownArrow(menu, list)
-        Dim item As New Point(m.X + c.X + 10, m.Y + c.Bottom + list.ItemHeight * 5 \ 2), under = WindowAt(item)
-        XInput(arrow, 1, False)
+        Dim r = ShownList(menu, list)
+        Dim item As New Point(r.X + 10, r.Bottom + list.ItemHeight * 5 \ 2), under = WindowAt(item)
+        XInput(New Point(r.Right - 8, r.Y + r.Height \ 2), 1, False)
         Until(Function() list.DroppedDown AndAlso WindowAt(item) <> under)
         XInput(item, 1, False)
         Until(Function() Not list.DroppedDown)
@@ -170,12 +168,12 @@ Public Class DialogTests
     End Sub
 
     ''' <summary>
-    ''' Within a user's input: the point of the arrow of a list that stands in the menu, once the
-    ''' list is on the screen there, as a user sees it before a click.
+    ''' Within a user's input: where a list that stands in the menu is on the screen, once it is
+    ''' there (its window at its arrow), as a user sees it before a click.
     ''' </summary>
-    Private Shared Function ShownArrow(menu As ToolStripDropDown, list As ComboBox) As Point
-        Dim m = menu.Bounds, c = list.Bounds, arrow As New Point(m.X + c.Right - 8, m.Y + c.Y + c.Height \ 2)
-        Until(Function() WindowAt(arrow) = list.Handle)
-        Return arrow
+    Private Shared Function ShownList(menu As ToolStripDropDown, list As ComboBox) As Rectangle
+        Dim m = menu.Bounds, c = list.Bounds, r As New Rectangle(m.X + c.X, m.Y + c.Y, c.Width, c.Height)
+        Until(Function() WindowAt(New Point(r.Right - 8, r.Y + r.Height \ 2)) = list.Handle)
+        Return r
     End Function
 End Class

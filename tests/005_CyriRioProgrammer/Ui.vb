@@ -145,8 +145,7 @@ Public Module Ui
 
     ''' <summary>
     ''' Within DialogByUser's input, waits up to 10 s for a condition and tells whether it came. The
-    ''' input reads what it waits for itself, as Ui.WaitFor's Invoke would wait behind a menu that
-    ''' Mono holds open.
+    ''' input reads what it waits for itself, on its own thread.
     ''' </summary>
     Public Function Until(cond As Func(Of Boolean)) As Boolean
         Dim sw = Stopwatch.StartNew
