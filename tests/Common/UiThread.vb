@@ -28,6 +28,11 @@ Partial Module Ui
     Private Function StartUi(open As Func(Of Form), Optional runProgram As Action = Nothing) As Form
         Dim ready As New ManualResetEvent(False)
         uiThread = New Thread(Sub()
+                                  ' Mono's NativeWindow.WndProc hands an exception raised in a dispatched message, and
+                                  ' so this thread's abort when the tests' AppDomain unloads, to Application.ThreadException;
+                                  ' with no handler it calls Application.Exit, whose closing of the program can open what
+                                  ' no step answers (005: its Save dialog), and the abort then waits for ever.
+                                  AddHandler Application.ThreadException, Sub(s, e) KeepMsg("Exception: " & e.Exception.Message)
                                   uiForm = open()
                                   watcher = New System.Windows.Forms.Timer With {.Interval = 100}
                                   AddHandler watcher.Tick, AddressOf Watch
