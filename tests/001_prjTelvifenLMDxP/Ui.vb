@@ -88,7 +88,7 @@ Public Module Ui
         PtyPair(20)
         If blnCable Then
             PtyPair(22)
-            ' Reads blocked in the cable would keep the test domain from unloading.
+            ' The relays end once the cable is closed, which the test domain's unload waits for.
             If cable Is Nothing Then AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Array.ForEach(cable, Sub(p) p.Close())
             cable = {New SerialPort("/dev/ttyUSB21", 9600), New SerialPort("/dev/ttyUSB22", 9600)}
             Array.ForEach(cable, Sub(p) p.Open())
@@ -114,13 +114,17 @@ Public Module Ui
 
     ''' <summary>
     ''' Passes bytes on until the cable is closed: the program's lines whole (see Spoil and
-    ''' CableLines), the drive's as they come.
+    ''' CableLines), the drive's as they come. It reads only what has come: a Read blocked in
+    ''' Mono's poll does not end when the port is closed, and once a signal breaks the poll, it polls
+    ''' the port's file number again, which by then may be another file's (seen: a pipe's writing
+    ''' end, for ever), and the test domain never unloads.
     ''' </summary>
     Private Sub Relay(source As SerialPort, target As SerialPort, blnLines As Boolean)
         Dim bIn(255) As Byte
         Dim bLine As New List(Of Byte)
         Try
             Do
+                If source.BytesToRead = 0 Then Thread.Sleep(20) : Continue Do
                 bLine.AddRange(bIn.Take(source.Read(bIn, 0, If(blnLines, 1, bIn.Length))))
                 If blnLines And bLine.Last <> 13 And bLine.Last <> 10 Then Continue Do
                 Dim strLine As String = New String(bLine.Select(Function(b) ChrW(b)).ToArray)
