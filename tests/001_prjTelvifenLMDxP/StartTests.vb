@@ -21,10 +21,8 @@ Public Class StartTests
         Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(BinDir, "prjTelvifenLMDxP.Tests.exe") & """ -f") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim strOut() As String = p.StandardOutput.ReadToEnd().Trim().Split(vbLf)
         p.WaitForExit()
-        ' The child's two lines come first: once its Main returns, Mono aborts the UI thread,
-        ' which may still be painting, and may print that abort after them.
         ' the title is the product name of the running exe, here this test assembly
-        Assert.EndsWith("|FACTORY MODE|True|False|True|", strOut(0))
-        Assert.Equal("MDM 1.07|True", strOut(1))
+        Assert.EndsWith("|FACTORY MODE|True|False|True|", strOut(strOut.Length - 2))
+        Assert.Equal("MDM 1.07|True", strOut.Last)
     End Sub
 End Class
