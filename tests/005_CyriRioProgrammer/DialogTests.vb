@@ -118,6 +118,8 @@ Public Class DialogTests
                                  PickTheThirdAndEnter(variable.DropDown, list)
                              End If
                              If Not Until(Function() Not dlg.mnuChoices.Visible) Then XInput(p, 0, False, XK_Escape)
+                             ' Enter's press closes the menus; its release, which fills the box, comes after.
+                             Until(Function() dlg.txtPos_Dist.Text = If(typed, "qa", picked))
                              If Not typed Then first = Run(Function() dlg.txtPos_Dist.Text)
                          Next
                      End Sub,
@@ -148,6 +150,7 @@ Public Class DialogTests
                          XInput(New Point(r.X + 10, r.Y + r.Height \ 2), 1, False, XK_End, XK_BackSpace, AscW("="c))
                          XInput(p, 0, False, XK_Return)
                          If Not Until(Function() Not dlg.mnuIsChoices.Visible) Then XInput(p, 0, False, XK_Escape)
+                         Until(Function() dlg.txtIsChoice.Text = picked & " = ")
                      End Sub,
                      Sub(f) box = CType(f, frmCallSubIf).txtIsChoice.Text)
         Assert.Equal(picked & " = ", box)
