@@ -140,16 +140,16 @@ Partial Public Class frmMain
 
     Private Sub txtMSKft_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCTLft.KeyPress, txtCTLft.TextChanged, txtFRQft.KeyPress, txtFRQft.TextChanged, txtPERft.KeyPress, txtPERft.TextChanged, txtMSKft.KeyPress, txtMSKft.TextChanged
         fraPWMft.ForeColor = Color.Blue
-        ' Or does not short-circuit, so every term is evaluated; Val gives 0 for text that does
+        ' OrElse stops at the first true term, so the bit tests only see values from 0 to 255; Val gives 0 for text that does
         ' not start with a number, and 0 fails the bit test for 2, 4 or 8. A valid value is 0 to
         ' 255, has at least one of bits 2, 4 or 8 set, and has bits 1 and 64 clear. For example, 6
         ' passes, 3 fails on bit 1, 16 fails because none of 2, 4 or 8 is set, and 72 fails on bit
         ' 64.
-        If Val(txtCTLft.Text) < 0 Or Val(txtCTLft.Text) > 255 _
-            Or (CLng(Val(txtCTLft.Text)) And 2) = 0 And (CLng(Val(txtCTLft.Text)) And 4) = 0 And (CLng(Val(txtCTLft.Text)) And 8) = 0 _
-            Or Not IsNumeric(txtCTLft.Text) _
-            Or (CLng(Val(txtCTLft.Text)) And 1) = 1 _
-            Or (CLng(Val(txtCTLft.Text)) And 64) <> 0 Then
+        If Val(txtCTLft.Text) < 0 OrElse Val(txtCTLft.Text) > 255 _
+            OrElse (CLng(Val(txtCTLft.Text)) And 2) = 0 And (CLng(Val(txtCTLft.Text)) And 4) = 0 And (CLng(Val(txtCTLft.Text)) And 8) = 0 _
+            OrElse Not IsNumeric(txtCTLft.Text) _
+            OrElse (CLng(Val(txtCTLft.Text)) And 1) = 1 _
+            OrElse (CLng(Val(txtCTLft.Text)) And 64) <> 0 Then
             fraPWMft.ForeColor = Color.Red
             txtCTLft.ForeColor = Color.Red
         Else : txtCTLft.ForeColor = Color.Black
