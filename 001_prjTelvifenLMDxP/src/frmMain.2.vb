@@ -18,15 +18,15 @@ Partial Public Class frmMain
         ' error number 8000 (no available serial ports)
         '
         Try
-            ' Any exception in this block is reported as missing ports. That includes a saved
-            ' CommPortIndex past the end of the port list, since setting SelectedIndex out of
-            ' range throws.
+            ' Any exception in this block is reported as missing ports. A saved CommPortIndex
+            ' past the end of a port list that holds ports is not applied; with no ports at all,
+            ' setting SelectedIndex out of range throws and is reported.
             strInstDir = Application.StartupPath
             ' perform our initial port setup
             SyncPorts()
             ' the combo, cboPort, picks up the CommPortIndex setting
             ' from the project settings
-            cboPort.SelectedIndex = My.Settings.CommPortIndex
+            If cboPort.Items.Count = 0 OrElse My.Settings.CommPortIndex < cboPort.Items.Count Then cboPort.SelectedIndex = My.Settings.CommPortIndex
             ' remember, cboPort.Text is ONLY used by the scanner function!!!
             SetComDefaults()
             ' set the VAR defaults
@@ -63,10 +63,9 @@ Partial Public Class frmMain
             stpStopBits = My.Settings.StopBits
 
 
-            ' This runs before the "-f" check below. The saved application index is used only when
-            ' blnFactory was already True on entering Load, so a "-f" start alone leaves the index
-            ' at 0.
-            If blnFactory Then
+            ' This runs before the "-f" check below. The saved application index is used when
+            ' blnFactory was already True on entering Load or the command line is "-f".
+            If blnFactory OrElse Command$() = "-f" Then
                 iApplicationIndex = My.Settings.Application
             Else
                 iApplicationIndex = 0
