@@ -600,18 +600,15 @@ Partial Public Class frmMain
 
             iDE = CInt(SendToScript((serRead), "PR DE", False, False))
 
-            ' Hex then CLng reads the hex digits back as a decimal number, so the masks test bits
-            ' of that number, not of iDE. Example: iDE = 17 gives "11", then 11; 11 And 1 and 11
-            ' And 2 are both nonzero, so both show enabled. iDE = 33 gives 21, which passes the
-            ' first mask and fails the second. A value whose hex form has a letter, such as 10
-            ' ("A"), makes CLng throw and ends the read in the Catch.
-            If (CLng(Hex(iDE))) And &H1 Then
+            ' The masks test bits of iDE itself. Example: iDE = 17 and iDE = 33 both pass the
+            ' first mask and fail the second.
+            If (iDE And &H1) <> 0 Then
                 radDEenb.Checked = True
             Else
                 radDEdis.Checked = True
             End If
 
-            If (CLng(Hex(iDE))) And &H2 Then
+            If (iDE And &H2) <> 0 Then
                 txtDE.Text = "Enabled"
             Else
                 txtDE.Text = "Disabled"
