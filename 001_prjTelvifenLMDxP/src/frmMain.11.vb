@@ -165,10 +165,14 @@ Partial Public Class frmMain
     ''' drive does the checking; the box shows its answer in the colours VerifyWrite gives.
     ''' </summary>
     Private Sub cmdUnLock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUnLock.Click
-        Garbage = serRead()
-        serWrite("FT=" & txtUnlock.Text & Chr(iMsgTerm))
-        msDelay(150)
-        txtUnlock.ForeColor = VerifyWrite("FT=")
+        Try
+            Garbage = serRead()
+            serWrite("FT=" & txtUnlock.Text & Chr(iMsgTerm))
+            msDelay(150)
+            txtUnlock.ForeColor = VerifyWrite("FT=")
+        Catch ex As Exception
+            MsgBox("Check port number and port enabled!", MsgBoxStyle.Critical, "Communication Error")
+        End Try
     End Sub
 
     Private Sub cmdSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSet.Click
@@ -197,8 +201,12 @@ Partial Public Class frmMain
         ' The save to EEPROM is skipped while mnuSVdisable is checked. The 1000 ms wait gives the
         ' drive time to finish saving.
         If Not mnuSVdisable.Checked Then
-            serWrite("S" & Chr(iMsgTerm)) 'Save to EEPROM
-            msDelay(1000)
+            Try
+                serWrite("S" & Chr(iMsgTerm)) 'Save to EEPROM
+                msDelay(1000)
+            Catch ex As Exception
+                MsgBox("Check port number and port enabled!", MsgBoxStyle.Critical, "Communication Error")
+            End Try
         End If
 
         radRestoPrev.Enabled = True         'Enable restore previous button
@@ -483,8 +491,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cmdCF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCF.Click
-        serWrite("CF=1" & Chr(iMsgTerm))        'Set Configuration Switches "ON"
-        msDelay(150)
+        Try
+            serWrite("CF=1" & Chr(iMsgTerm))        'Set Configuration Switches "ON"
+            msDelay(150)
+        Catch ex As Exception
+            MsgBox("Check port number and port enabled!", MsgBoxStyle.Critical, "Communication Error")
+        End Try
     End Sub
 
     ''' <summary>

@@ -81,12 +81,16 @@ Partial Public Class frmMain
 #Region "Drive commands"
 
     Private Sub cmdERreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdERreset.Click
-        serWrite("ER=0" & Chr(iMsgTerm))
-        msDelay(150)
-        Garbage = serRead()
-        serWrite("PR ER" & Chr(iMsgTerm))
-        msDelay(150)
-        txtER.Text = SendToScript(serRead, "PR ER", False, False)
+        Try
+            serWrite("ER=0" & Chr(iMsgTerm))
+            msDelay(150)
+            Garbage = serRead()
+            serWrite("PR ER" & Chr(iMsgTerm))
+            msDelay(150)
+            txtER.Text = SendToScript(serRead, "PR ER", False, False)
+        Catch ex As Exception
+            MsgBox("Check port number and port enabled!", MsgBoxStyle.Critical, "Communication Error")
+        End Try
     End Sub
 
     ''' <summary>
@@ -94,10 +98,14 @@ Partial Public Class frmMain
     ''' it again.
     ''' </summary>
     Private Sub cmdSL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSL.Click
-        serWrite("SL " & Format(intSLnew) & Chr(iMsgTerm))
-        msDelay(150)
-        Garbage = serRead()
-        txtSL.ForeColor = Color.Black
+        Try
+            serWrite("SL " & Format(intSLnew) & Chr(iMsgTerm))
+            msDelay(150)
+            Garbage = serRead()
+            txtSL.ForeColor = Color.Black
+        Catch ex As Exception
+            MsgBox("Check port number and port enabled!", MsgBoxStyle.Critical, "Communication Error")
+        End Try
     End Sub
 
 #End Region

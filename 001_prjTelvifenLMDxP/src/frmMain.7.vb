@@ -102,7 +102,10 @@ Partial Public Class frmMain
                     ' spaces also blanks the character ahead of it. If the prefix is not found
                     ' this gives -1, which is clamped to 0 so nothing is blanked.
                     iLoc = InStr(Msg, strPrStam) - 1
-                    If iLoc < 0 Then
+                    If iLoc = 0 Then
+                        ' The prefix starts at the first character, so only the prefix is blanked.
+                        Mid(Msg, 1, Msg.Length) = Space(Len(strPrStam))
+                    ElseIf iLoc < 0 Then
                         iLoc = 0
                     End If
                 Else
@@ -184,7 +187,7 @@ Partial Public Class frmMain
         ' Cleared first so a failed write leaves no checksum from an earlier command.
         strCkSumVal = ""
 
-        ' Every error, including a closed port, is swallowed, so the caller is not told that
+        ' Every error, including a closed port, is passed on to the caller, so it is told that
         ' nothing was sent.
         Try
 
@@ -228,7 +231,7 @@ Partial Public Class frmMain
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
