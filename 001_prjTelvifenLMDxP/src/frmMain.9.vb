@@ -17,6 +17,7 @@ Partial Public Class frmMain
     ''' </summary>
     Sub WriteSettings()
         Dim blnHeader As Boolean = True
+        Dim blnWriteFailed As Boolean = False
         Try
             ' Drain whatever is waiting on the port so the PR ER reply is not mixed with earlier
             ' bytes.
@@ -627,12 +628,20 @@ Partial Public Class frmMain
             ' block.
             tooltip1.SetToolTip(txtER, strErrCodearray(CInt(val(txtER.Text))))
         Catch ex As Exception
+            blnWriteFailed = True
+            MsgBox("Write mnemonic error. The settings after the failing one were not written." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Error")
         End Try
 
 
-        ' Runs even when an exception stopped the writes, so the bar always ends at 100 in green.
+        ' Runs even when an exception stopped the writes. The bar ends at 100, in red if the
+        ' writes were stopped and in green otherwise.
         ssbProgBar.Value = 100
-        ssbProgBar.ForeColor = Color.Green
+        If blnWriteFailed Then
+            ssbProgBar.ForeColor = Color.Red
+            lblDLstatus.Text = "Status: Write incomplete"
+        Else
+            ssbProgBar.ForeColor = Color.Green
+        End If
         ' With blnRecallOnSet on, the bar is left showing and no timer is started here.
         If Not blnRecallOnSet Then
             blnHideProgBar = True
