@@ -96,7 +96,7 @@ Partial Friend Class Form1
         Do
             ElapsedTime = DateAndTime.Timer - StartTime
             If ElapsedTime >= 0.311 Then System.Windows.Forms.Application.DoEvents()
-        Loop Until ((Not glbBackgroundOn) Or (ElapsedTime >= 0.311))
+        Loop Until ((Not glbBackgroundOn) Or (ElapsedTime >= 0.311) Or (ElapsedTime < 0))
 
         '   Releases the PCan Channel
         CANclose()
@@ -104,7 +104,7 @@ Partial Friend Class Form1
 
     Sub CANclose()
         Dim RetVal As Object
-        Dim StartTime As Object = DateAndTime.Timer * 1000
+        Dim StartTime As System.Diagnostics.Stopwatch = System.Diagnostics.Stopwatch.StartNew()
         ' Close is called only when Label2 begins with "Initted", mirroring CANinit, so a second
         ' close just reports the status.
         If Strings.Left(Label2.Text, 7) = "Initted" Then
@@ -117,7 +117,7 @@ Partial Friend Class Form1
         frmCyriRioCANopenIntLIGHT.lblLabel2.Text = Label2.Text
         ' Waits a full 1000 ms after closing while still pumping window messages, so the UI keeps
         ' repainting.
-        Do While ((DateAndTime.Timer * 1000) - StartTime) <= 1000
+        Do While StartTime.ElapsedMilliseconds <= 1000
             System.Windows.Forms.Application.DoEvents()
         Loop
         LabelCanStatus.Text = ""
