@@ -11,10 +11,12 @@ Friend Class Form2
 		
 		Dim Cancel As Boolean = eventArgs.Cancel
 		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
-		' 1 converts to True; cancelling the close keeps the form and its charts alive for
+		' 1 converts to True; cancelling a user close keeps the form and its charts alive for
 		' reshowing.
-		Cancel = 1
-		Me.Hide()
+		If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
+			Cancel = 1
+			Me.Hide()
+		End If
 		
 		eventArgs.Cancel = Cancel
 	End Sub
