@@ -147,7 +147,7 @@ Partial Module Module1
         Dim i, j, k, n, NumRead, Result, StatusWord, Index, BtnTag, DataType, IdxVal
         Dim DataStr, MotorState, Value, Temp
         ' Samples are taken at most once every 100 ms, however often this routine is called.
-        If (Timer * 1000 - glbPTimeMs) >= 100 Then            'bypass timer everesting
+        If (Timer * 1000 - glbPTimeMs) >= 100 Or (Timer * 1000 - glbPTimeMs) < 0 Then            'bypass timer everesting
             glbPTimeMs = Timer * 1000  'ms
             ' The countdown makes the graphs redraw on every fourth sample, which is about every
             ' 400 ms.
