@@ -194,15 +194,18 @@ ErrHandler:
     p_Upr = 300
     Do Until bFound Or p_Lwr = p Or p_Upr = p
       If Index > tGlbObjDict(p).indexx100 Then
+        p_Lwr = p
         p = Fix((p + p_Upr + 1) / 2)
       End If
       If Index < tGlbObjDict(p).indexx100 Then
+        p_Upr = p
         p = Fix((p + p_Lwr) / 2)
       End If
       If Index = tGlbObjDict(p).indexx100 Then
         bFound = True
       End If
     Loop
+    Read_tGlbObjDict = bFound
   End Function
 
   ''' <summary>
