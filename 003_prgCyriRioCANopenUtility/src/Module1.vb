@@ -104,6 +104,7 @@ Partial Module Module1
         For ix = 0 To pMsg.Len - 1
             s = s & " x" & Right("0" & Hex(pMsg.DATA(ix)), 2)
         Next ix
+        Display_Line(s)
     End Sub
 
     Public Sub Display_Line(ByRef sTitle)
