@@ -82,7 +82,7 @@ Module Module2
     If RetCode = False Then
       If bScript Then Script_Check_And_Display(1, "<< ", Msg, Timer)
       ' 1408 is 580h, the base COB-ID for SDO replies.
-      RetCode = Extract_Value_From_Msg_If_Match_CobId_Idx_SubIdx(Msg, 1408 + glbNodeId, Index, SubIndex, NumSigned, vValue)
+      RetCode = Extract_Value_From_Msg_If_Match_CobId_Idx_SubIdx(Msg, 1408 + NodeId, Index, SubIndex, NumSigned, vValue)
     End If
     Read_Index_Direct = RetCode
   End Function
@@ -94,7 +94,9 @@ Module Module2
     RetCode = CAN_Read_Msg_Or_Timeout(TimeoutMs, Msg)
     If RetCode = 0 Then
       If bScript Then Script_Check_And_Display(1, "<< ", Msg, Timer)
+      If Msg.DATA(0) = &H80 Then RetCode = 4
     End If
+    Write_Index_Direct = RetCode
   End Function
 
   Public Function ExpectVsActual(ByRef ln, ByRef expect, ByRef actual, ByRef desc) As Object
