@@ -115,7 +115,9 @@ Partial Public Class frmMain
                 l_LocEPxfer = l_LocalEP ' the TFTP server sends its data from this address
                 csSock.Bind(l_LocalEP)
             Catch exNetSock As System.Exception
-                MsgBox(exNetSock.ToString & vbCrLf & "addys(0) = " & addys(0).ToString & vbCrLf, MsgBoxStyle.Critical, "NIC Bind Error")
+                Dim strAddy As String = ""
+                If addys IsNot Nothing AndAlso addys.Length > 0 Then strAddy = addys(0).ToString
+                MsgBox(exNetSock.ToString & vbCrLf & "addys(0) = " & strAddy & vbCrLf, MsgBoxStyle.Critical, "NIC Bind Error")
             End Try
 
             cboApp.Items.Add("MODBUS/TCP")
@@ -373,6 +375,12 @@ Partial Public Class frmMain
 
             End If
         Catch ex As System.Exception
+            If Not csSock.IsConnected Then
+                cmdConnect.Text = "Connect"
+                cmdConnect.ForeColor = Color.Black
+                txtConnectBox.Text = ""
+                cmdUDP_Brdcst.Enabled = True
+            End If
             MsgBox(ex.ToString)
         End Try
 
