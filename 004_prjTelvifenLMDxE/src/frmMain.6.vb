@@ -256,7 +256,7 @@ Partial Public Class frmMain
                     .WriteLine("<Member Name=""" & cboAOins100_2.Text.Trim(" ") & """" & strT2Odata8)
                     .WriteLine("<Member Name=""" & cboAOins100_5.Text.Trim(" ") & """" & strT2Odata7)
                     .WriteLine("<Member Name=""" & cboAOins100_6.Text.Trim(" ") & """" & strT2Odata7)
-                    .WriteLine("<Member Name=""" & cboAOins100_7.Text.Trim(" ") & """" & strO2Tdata7)
+                    .WriteLine("<Member Name=""" & cboAOins100_7.Text.Trim(" ") & """" & strT2Odata7)
                     .WriteLine("</Members>")
                     .WriteLine("</DataType>")
                     .WriteLine("</DataTypes>")
@@ -361,6 +361,8 @@ Partial Public Class frmMain
         Catch ex As Exception
             MsgBox(ex.ToString)
             Call msDelay(500)
+        Finally
+            If intFlNo > 0 Then FileClose(intFlNo)
         End Try
     End Sub
     ''' <summary>
