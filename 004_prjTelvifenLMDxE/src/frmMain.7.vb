@@ -84,12 +84,13 @@ Partial Public Class frmMain
 
         ' iTik is ByRef, so a caller's variable holding 0 or less is changed to 1.
         If iTik <= 0 Then iTik = 1          'just incase pass in value is 0 or less
+        Dim swWait As Stopwatch = Stopwatch.StartNew()
         tDelay.Interval = iTik         'set the interval to what ever was passed to this sub
         tDelay.Enabled = True          'turn on tmrDelay, it starts running
 
         Do
             Application.DoEvents()
-        Loop Until iTimed_Out     'enters into this loop. It will stay in it until timer sets iTimed_Out as true
+        Loop Until iTimed_Out OrElse (Not tDelay.Enabled AndAlso swWait.ElapsedMilliseconds >= iTik)     'enters into this loop. It will stay in it until timer sets iTimed_Out as true, or a nested call stopped the timer and the interval has passed
         tDelay.Enabled = False         'turn of timer. not needed it should already be off
         iTimed_Out = 0                 'clear any timer out
     End Sub
@@ -166,6 +167,7 @@ Partial Public Class frmMain
             msDelay(1)
             txtTest.Text = txtTest.Text + txtRcvData.Text + vbCrLf
             Do While blnTimedOut = False
+                ucRespData(10) = CByte("1")
 
                 SetMBpacket(ulngTestLoop, 0, 6, 1, 3, 0, &H4A, 0, 1)
                 cmdSend1_Click(0, e)
@@ -471,15 +473,16 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Sends every key press at once as one byte, including Enter and Backspace, whether or not
+    ''' Sends every key press with a code up to 255 at once as one byte, including Enter and Backspace, whether or not
     ''' local echo is on.
     ''' </summary>
     Private Sub txtLineCmd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLineCmd.KeyPress
         Dim ucChars(0) As Byte
+        If AscW(e.KeyChar) > 255 Then Exit Sub
 
         If chkLocalEcho.Checked = True Then rtxtComWin.Text = rtxtComWin.Text + e.KeyChar
         rtxtComWin.SelectionStart = rtxtComWin.Text.Length
-        ' A character code above 255 does not fit the Byte and this conversion throws.
+        ' Character codes above 255 returned above, so this code fits the Byte.
         ucChars(0) = AscW(e.KeyChar)
         send_socket(ucChars, 1)
         ' KeyPress runs before the key is added, so the count excludes the current character.
