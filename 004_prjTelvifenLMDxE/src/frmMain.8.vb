@@ -487,7 +487,7 @@ Partial Public Class frmMain
         End If
 
         ' must be disconnected before switching to UDP
-        If cmdConnect.Text = "Disconnect" Then
+        If radProtoUDP.Checked And cmdConnect.Text = "Disconnect" Then
             MsgBox("Disconnect TCP before switching to UDP protocol.", MsgBoxStyle.Critical, "Connected to TCP")
             radProtoTCP.Checked = True
         Else
