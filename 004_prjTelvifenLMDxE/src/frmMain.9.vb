@@ -103,7 +103,7 @@ Partial Public Class frmMain
         Dim strGuardM2 As String = "2956102"
         Dim strGuard As String
         Try
-            ofdOpenUpgrade.InitialDirectory = strUpgrd_SafeFile
+            If Not String.IsNullOrEmpty(strUpgd_File) Then ofdOpenUpgrade.InitialDirectory = System.IO.Path.GetDirectoryName(strUpgd_File)
             ofdOpenUpgrade.FileName = "*.SEM"
             ofdOpenUpgrade.Filter = "SEM Files(*.SEM)|*.SEM|mot Files(*.mot)|*.mot"
             If ofdOpenUpgrade.ShowDialog() = DialogResult.OK Then
