@@ -136,7 +136,7 @@ Module modEthernet
             "DE", "EE", "FC", "FM", "HC", "HI", "HM", "JE", "LM", "O1", "O2", "O3", "OT", _
             "PM", "RC", "SM", "ST", "TD", "TE", "TQ", "WT"}
     Public strU32ilst() As String = {" A", "AO", " D", "LD", "LG", "LT", "MF", "MU", "TS", "VI", "VM"}
-    Public strI32ilst() As String = {"C1", "C2", "LL", " P", "PC", "R1", "R2", "R3", "R4", "V"}
+    Public strI32ilst() As String = {"C1", "C2", "LL", " P", "PC", "R1", "R2", "R3", "R4", " V"}
     Public strU16ilst() As String = {"AF", "D5", "DB", "EL", "ER", "HT", "I5", "MS", "MT", "SF", "VF"}
     Public strU8ilst() As String = {"null", "AS", "CB", "CW", "D1", "D2", "D3", "D4", "DE", "EE", "FC", _
             "FM", "HC", "I1", "I2", "I3", "I4", "I6", "IN", "JE", "LM", "LR", "MP", "MV", _
@@ -271,6 +271,11 @@ Module modEthernet
 
                 mycmd_UDP = Ucoder.GetBytes(strdiscov)
 
+                If Sock_Broadcast IsNot Nothing Then
+                    Sock_Broadcast.Close()
+                    Sock_Broadcast = Nothing
+                End If
+
                 Sock_Broadcast = New Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp)
                 Sock_Broadcast.EnableBroadcast = True
                 Sock_Broadcast.Bind(l_LocalEP)
@@ -320,6 +325,8 @@ Module modEthernet
             Try
                 If Sock_UDP Is Nothing Then
                 Else
+                    Sock_UDP.Close()
+                    Sock_UDP = Nothing
                 End If
 
                 If Sock_Broadcast Is Nothing Then
@@ -391,6 +398,7 @@ Module modEthernet
         Private Sub Receive_UDP()
             Dim LocalPort As Integer
             Dim Sock_data() As Byte
+            Dim rxClosed As UdpClient = Nothing
 
             Try
 
@@ -399,6 +407,8 @@ Module modEthernet
                     Sock_data = udpRx.Receive(r_SenderEP)
                     blnPort69waiting = False
                     udpRx.Close()
+                    ' udpRX2 can't receive yet; only a Send_UDP reply gives a fresh one.
+                    rxClosed = udpRX2
                 Else
                     If Not blnDynamicLocalPort Then
                         LocalPort = TFTP_DATA_PORT
@@ -412,6 +422,7 @@ Module modEthernet
 
                     Sock_data = udpRX2.Receive(locIP)
                     udpRX2.Close()        ' try this
+                    rxClosed = udpRX2
 
                     LocalPort = 0
                 End If
@@ -437,7 +448,9 @@ Module modEthernet
 
             End Try
 
-            ' A new receive thread is started after each datagram and after each error.
+            ' A new receive thread is started after each datagram and after each error, unless
+            ' udpRX2 is still the client this pass began with and no fresh one came from Send_UDP.
+            If rxClosed IsNot Nothing AndAlso rxClosed Is udpRX2 Then Exit Sub
             Try
                 'reset receive thread
                 ThreadReceive = New System.Threading.Thread(AddressOf Receive_UDP)
@@ -590,6 +603,12 @@ Module modEthernet
                     If arResult Is currentAynchResult Then
                         Try
                             bRec = Sock_UDP.EndReceive(arResult)
+                        Catch ex As SocketException
+                            data = New Byte(MAX_RECVBUF - 1) {}
+                            SyncLock _socketSyncObj
+                                currentAynchResult = Sock_UDP.BeginReceive(data, 0, data.Length, SocketFlags.None, New AsyncCallback(AddressOf AxWinsock1_DataArrival), data)
+                            End SyncLock
+                            Exit Sub
                         Catch ex As Exception
                         End Try
                         isConnectionless = True
