@@ -186,7 +186,7 @@ Public Class frmAttenOut
     Private Sub txtAttenOut_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtAttenOut.KeyPress
         ' Enter re-syncs the checks from a typed value. bFill stops the resulting ItemCheck events
         ' from changing the text back.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(13) AndAlso IsNumeric(txtAttenOut.Text) Then
             bFill = True
             FillAttenChks()
             bFill = False
@@ -212,7 +212,7 @@ Public Class frmAttenOut
     End Sub
 
     Private Sub cklbAttenOut_ItemCheck(sender As System.Object, e As System.Windows.Forms.ItemCheckEventArgs) Handles cklbAttenOut.ItemCheck
-        If bFill = False Then
+        If bFill = False AndAlso IsNumeric(txtAttenOut.Text) Then
             If e.NewValue = CheckState.Unchecked Then
                 ' NewValue is the state after the click, so the bit value is added or removed. For
                 ' example, "5" plus a check on index 1 gives "7".
