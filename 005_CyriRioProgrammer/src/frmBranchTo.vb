@@ -80,7 +80,7 @@ Public Class frmBranchTo
                 iChanged = iChanged And 254
             Else
                 PgmUV.UV_Name = txtLabel.Text
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
                 iValid = iValid Or 1
                 txtLabel.ForeColor = Color.Blue
