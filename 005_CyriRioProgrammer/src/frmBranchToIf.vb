@@ -104,7 +104,7 @@ Public Class frmBranchToIf
                 iChanged = iChanged And &HFE      'Changes To This Controls Value do not affect any other Controls Value
             Else
                 PgmUV.UV_Name = txtLabel.Text
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
                 iValid = iValid Or &H1              'Lbl Good
                 txtLabel.ForeColor = Drawing.Color.Blue
