@@ -17,9 +17,10 @@ Public Class frmCallSub
 
         End If
 
-        ' Assigned last, so the dialog opens with both bits set whatever events earlier in Load
-        ' changed.
-        iValid = &H3
+        ' Assigned last, so the dialog opens with only the label bit set whatever events earlier
+        ' in Load changed; the destination bit then follows what the combo shows.
+        iValid = &H1
+        cboDestinationLbl_TextChanged(cboDestinationLbl, EventArgs.Empty)
     End Sub
 
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
@@ -54,8 +55,8 @@ Public Class frmCallSub
         With cboDestinationLbl
             sDestination = .Text.ToUpper
 
-            ' A destination must be a valid label name and differ from the label being added here.
-            If bTestLabel(sDestination) And sDestination <> txtLabel.Text Then
+            ' A destination must be a non-empty valid label name and differ from the label being added here.
+            If sDestination.Length > 0 AndAlso bTestLabel(sDestination) And sDestination <> txtLabel.Text Then
                 wSearchResult = wFindLabel(sDestination, True, DummyUV, ANSI_Win(iActiveCom).Device)
                 ' An undefined destination is still accepted and shown blue; table 3 is accepted
                 ' in black, and any other table is refused in red.
@@ -108,7 +109,7 @@ Public Class frmCallSub
                 iChanged = iChanged And &HFE
             Else
                 PgmUV.UV_Name = txtLabel.Text
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
                 iValid = iValid Or &H1
                 txtLabel.ForeColor = Color.Blue
@@ -120,6 +121,7 @@ Public Class frmCallSub
             iValid = iValid Or &H1
             iChanged = iChanged And &HFE
         End If
+        cboDestinationLbl_TextChanged(cboDestinationLbl, EventArgs.Empty)
 
     End Sub
 
