@@ -78,12 +78,12 @@ Public Class frmCallSubIf
                     .ForeColor = Color.Black
 
                 Else
-                    ' And 1 keeps only the new-label bit, clearing bits 2 and 4.
-                    iValid = iValid And 1
+                    ' And 5 clears only the destination-label bit 2.
+                    iValid = iValid And 5
                     .ForeColor = Color.Red
                 End If
             Else
-                iValid = iValid And 1
+                iValid = iValid And 5
                 .ForeColor = Color.Red
             End If
         End With
@@ -111,9 +111,8 @@ Public Class frmCallSubIf
                 iChanged = iChanged And 2
             Else
                 PgmUV.UV_Name = txtLabel.Text
-                ' Changing the label clears the stored comment. The comment is restored only when
-                ' txtPgmComment changes again.
-                PgmUV.UV_Comment = ""
+                ' Changing the label keeps the comment currently shown in txtPgmComment.
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
                 iValid = iValid Or 1
                 txtLabel.ForeColor = Color.Blue
