@@ -93,9 +93,8 @@ Public Class frmConfigAnalog
                 iValid = iValid Or 2
                 txtLabel.ForeColor = Color.Blue
                 PgmUV.UV_Name = txtLabel.Text
-                ' Each accepted label edit blanks the program comment, so it is kept only if
-                ' txtPgmComment is edited after the label.
-                PgmUV.UV_Comment = ""
+                ' Each accepted label edit takes the program comment from txtPgmComment.
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
             End If
         Else : iValid = iValid Or 2 'valid
