@@ -336,7 +336,7 @@ Partial Public Class frmCyriRioProgrammer
                 ' The "if" flag is cleared before the typed value is written to the waiting
                 ' variable.
                 CTLe(iActiveDoc).strReadSet_Var(False, "if", "0", True)
-                CTLe(iActiveDoc).strReadSet_Var(False, strInputVar, CInt(strInputResponse).ToString, True)
+                CTLe(iActiveDoc).strReadSet_Var(False, strInputVar, CInt(Val(strInputResponse)).ToString, True)
             Else
                 If IsNumeric(e.KeyChar) Then
                     strInputResponse &= e.KeyChar
@@ -360,17 +360,17 @@ Partial Public Class frmCyriRioProgrammer
         If lblAnalog.Text = "Analog" Or lblAnalog.Text = "Volts In" Or lblAnalog.Text = "mA In" Then          ' Set to digital, need to convert to digital values
             InData = CSng(nudAnalogIn.Value)
             If Port = 9 Then                                                    ' Analog-9 Input?
-                ' 4096 counts span the full scale. For example, 2.5 with a maximum of 5 gives 2.5
-                ' / 5 * 4096 = 2048.
-                iCount = Math.Round(InData / CSng(nudAnalogIn.Maximum) * 4096)
+                ' 4095 counts span the full scale. For example, 2.5 with a maximum of 5 gives 2.5
+                ' / 5 * 4095 = 2047.5, rounded to 2048.
+                iCount = Math.Round(InData / CSng(nudAnalogIn.Maximum) * 4095)
             Else
-                ' The mA span is Maximum minus Minimum. For 12 mA on 4 to 20, that is 12 / 16 *
-                ' 4096 = 3072, plus 205 for the 4 mA offset gives 3277.
-                iCount = Math.Round(InData / CSng((nudAnalogIn.Maximum - nudAnalogIn.Minimum)) * 4096)
+                ' The mA span is Maximum minus Minimum. 4 to 20 mA maps onto counts 205 to 4095
+                ' (205 for the 4 mA offset): 12 mA gives (12 - 4) / 16 * 3890 + 205 = 2150.
                 If nudAnalogIn.Minimum = 4 Then                                 ' if mA
-                    iCount += 205
+                    iCount = Math.Round((InData - 4) / CSng((nudAnalogIn.Maximum - nudAnalogIn.Minimum)) * (4095 - 205)) + 205
                     nudAnalogIn.Minimum = 205
                 Else                                                            ' Volts
+                    iCount = Math.Round(InData / CSng((nudAnalogIn.Maximum - nudAnalogIn.Minimum)) * 4095)
                     nudAnalogIn.Minimum = 0
                 End If
             End If
@@ -404,9 +404,9 @@ Partial Public Class frmCyriRioProgrammer
                     nudAnalogIn.Maximum = 20
                     nudAnalogIn.Minimum = 0
                 Else
-                    ' The 205-count offset is added back before scaling, and the floor becomes 4
-                    ' mA.
-                    InData = ((iCount + 205) / System.Convert.ToSingle(nudAnalogIn.Maximum) * 20.0)
+                    ' The 205-count offset is removed before scaling onto 4 to 20 mA, and the floor
+                    ' becomes 4 mA.
+                    InData = ((iCount - 205) / (System.Convert.ToSingle(nudAnalogIn.Maximum) - 205) * 16.0 + 4.0)
                     nudAnalogIn.Maximum = 20
                     nudAnalogIn.Minimum = 4
                 End If
