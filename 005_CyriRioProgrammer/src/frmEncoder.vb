@@ -172,7 +172,7 @@ Public Class frmEncoder
         If iValid = &H3 Then
 
             ' The label command is sent before any setting command.
-            If (iChanges And &H20) Then MakeLoad_Cmd("Lb " & PgmUV.UV_Name, PgmUV.UV_Comment, True, False)
+            If (iChanges And &H20) Then MakeLoad_Cmd("Lb " & PgmUV.UV_Name, txtPgmComment.Text, True, False)
 
             ' And binds tighter than Or, so every setting is sent when bSetAll is True, whatever
             ' iChanges holds.
