@@ -337,6 +337,7 @@ Public Class frmFindCommSetting
                         SetBaudSettings(lBDRT)
                         If Err.Number > 0 Then
                             MDMsgBox("Comm Error: " & Format(Err.Number, "") & " : " & Err.Description, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Comm Error")
+                            Err.Clear()
                             GoTo NEXT_BDRT
                         End If
                         ' Odd passes send tails 1 and 3, which end in CR; even passes send tails 2
@@ -401,6 +402,7 @@ Public Class frmFindCommSetting
                             Else
                                 If InStr(1, strCache, "<FF>") > 0 Then
                                     bChkSum = False
+                                    bRsp = False
                                     GoTo NEXT_STR_SEND
                                 End If
                                 ' strFirstBaud is the first two digits of the tried rate plus a
@@ -609,7 +611,7 @@ NEXT_BDRT:
     End Sub
 
     ''' <summary>
-    ''' Only event 0 is acted on. Its bytes are decoded as UTF-8 and appended to strComm, which the
+    ''' Only event 0 is acted on. Its bytes are decoded one byte per character and appended to strComm, which the
     ''' search loops read after their waits.
     ''' </summary>
     Private Sub scFindComm_OnComm(ByVal iEvent As Integer, ByVal iEventType As Integer) Handles scFindComm.OnComm
@@ -619,7 +621,7 @@ NEXT_BDRT:
                 tsslRx.Text = "•"
                 ReDim Ary(scFindComm.InBufferCount)
                 Ary = scFindComm.Input
-                strComm = strComm & System.Text.Encoding.UTF8.GetString(Ary)
+                strComm = strComm & System.Text.Encoding.GetEncoding(28591).GetString(Ary)
                 iCommCt = strComm.Length
             Case 2
             Case 3
