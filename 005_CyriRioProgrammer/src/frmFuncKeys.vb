@@ -294,6 +294,11 @@ Public Class frmFuncKeys
         Return (Chr((-iSum And &H7F) + &H80))
 
     End Function
+    Private Function strKeyText(nodGroup As TreeNode, strCKey As String, strSuffix As String) As String
+        Dim nodKey As TreeNode = nodGroup.Nodes(strCKey)
+        If nodKey Is Nothing OrElse nodKey.Nodes(strCKey & strSuffix) Is Nothing Then Return ""
+        Return nodKey.Nodes(strCKey & strSuffix).Text
+    End Function
     Private Sub cpycnt_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles cpygrp.MouseUp, cpyfunckey.MouseUp, cpycptn.MouseUp, cpycnt.MouseUp
 
         Dim strItem As String = sender.name
@@ -334,27 +339,27 @@ Public Class frmFuncKeys
 
                 Select Case strItem
                     Case "cpygrp"
-                        ' A nonzero length counts as True here. The group must hold all five key
-                        ' nodes, each with C and D children.
+                        ' A nonzero length counts as True here. A key node missing from the group
+                        ' gives empty text.
                         If iFunc_Index >= 0 And Len(strFKey) Then
                             ' Setting Text raises the TextChanged handlers, so copied values reach
                             ' strFunc and mark the form changed.
                             Me.txtGroupName.Text = .Nodes(strKey).Nodes(strFKey).Text
                             strCKey = strFKey & "F1"
-                            Me.txtF1Caption.Text = .Nodes(strKey).Nodes(strFKey).Nodes(strCKey).Nodes(strCKey & "C").Text
-                            Me.txtF1Contents.Text = .Nodes(strKey).Nodes(strFKey).Nodes(strCKey).Nodes(strCKey & "D").Text
+                            Me.txtF1Caption.Text = strKeyText(.Nodes(strKey).Nodes(strFKey), strCKey, "C")
+                            Me.txtF1Contents.Text = strKeyText(.Nodes(strKey).Nodes(strFKey), strCKey, "D")
                             strCKey = strFKey & "F2"
-                            Me.txtF2Caption.Text = .Nodes(strKey).Nodes(strFKey).Nodes(strCKey).Nodes(strCKey & "C").Text
-                            Me.txtF2Contents.Text = .Nodes(strKey).Nodes(strFKey).Nodes(strCKey).Nodes(strCKey & "D").Text
+                            Me.txtF2Caption.Text = strKeyText(.Nodes(strKey).Nodes(strFKey), strCKey, "C")
+                            Me.txtF2Contents.Text = strKeyText(.Nodes(strKey).Nodes(strFKey), strCKey, "D")
                             strCKey = strFKey & "F3"
-                            Me.txtF3Caption.Text = .Nodes(strKey).Nodes(strFKey).Nodes(strCKey).Nodes(strCKey & "C").Text
-                            Me.txtF3Contents.Text = .Nodes(strKey).Nodes(strFKey).Nodes(strCKey).Nodes(strCKey & "D").Text
+                            Me.txtF3Caption.Text = strKeyText(.Nodes(strKey).Nodes(strFKey), strCKey, "C")
+                            Me.txtF3Contents.Text = strKeyText(.Nodes(strKey).Nodes(strFKey), strCKey, "D")
                             strCKey = strFKey & "F4"
-                            Me.txtF4Caption.Text = .Nodes(strKey).Nodes(strFKey).Nodes(strCKey).Nodes(strCKey & "C").Text
-                            Me.txtF4Contents.Text = .Nodes(strKey).Nodes(strFKey).Nodes(strCKey).Nodes(strCKey & "D").Text
+                            Me.txtF4Caption.Text = strKeyText(.Nodes(strKey).Nodes(strFKey), strCKey, "C")
+                            Me.txtF4Contents.Text = strKeyText(.Nodes(strKey).Nodes(strFKey), strCKey, "D")
                             strCKey = strFKey & "F5"
-                            Me.txtF5Caption.Text = .Nodes(strKey).Nodes(strFKey).Nodes(strCKey).Nodes(strCKey & "C").Text
-                            Me.txtF5Contents.Text = .Nodes(strKey).Nodes(strFKey).Nodes(strCKey).Nodes(strCKey & "D").Text
+                            Me.txtF5Caption.Text = strKeyText(.Nodes(strKey).Nodes(strFKey), strCKey, "C")
+                            Me.txtF5Contents.Text = strKeyText(.Nodes(strKey).Nodes(strFKey), strCKey, "D")
                         Else
                             MDMsgBox("No Group Selected", MsgBoxStyle.Information, "Function Key Setup")
                         End If
