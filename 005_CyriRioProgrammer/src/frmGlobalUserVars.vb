@@ -29,6 +29,11 @@ Public Class frmGlobalUserVars
             btnNew.Text = "Save"
         Else
 
+            If txtValue.Text.Length > 0 AndAlso Not IsNumeric(txtValue.Text) Then
+                msg = MDMsgBox("Value must be numeric.", vbExclamation, "Global Label")
+                txtValue.Focus()
+                Exit Sub
+            End If
             tblfnd = wFindLabel(txtName.Text, True, LclUV, ANSI_Win(iActiveCom).Device)
 
             If tblfnd.TblLoc = 0 Then
@@ -56,7 +61,7 @@ Public Class frmGlobalUserVars
                 ' (RSRVD_WD) may not.
                 If tblfnd.Table < TBLTYPE.RSRVD_WD Then
                     '-----HAS A TASK LABEL
-                    msg = MDMsgBox("Label already exists. Overwrite?", vbCritical + vbYesNo + vbQuestion, "Global Label")
+                    msg = MDMsgBox("Label already exists. Overwrite?", vbYesNo + vbQuestion, "Global Label")
                     If msg = vbYes Then
                         ' Looks the name up again to get its position within LclUV.
                         tblfnd.TblLoc = wFindLabel(txtName.Text, False, LclUV, ANSI_Win(iActiveCom).Device).TblLoc
@@ -65,7 +70,7 @@ Public Class frmGlobalUserVars
                         item.SubItems(0).Text = txtName.Text
                         LclUV(tblfnd.TblLoc).UV_Name = txtName.Text
                         item.SubItems(1).Text = txtValue.Text
-                        LclUV(tblfnd.TblLoc).UV_Value = CLng(txtValue.Text)
+                        LclUV(tblfnd.TblLoc).UV_Value = If(txtValue.Text.Length > 0, CLng(txtValue.Text), 0)
                         item.SubItems(2).Text = txtComment.Text
                         LclUV(tblfnd.TblLoc).UV_Comment = txtComment.Text
                         item = Nothing
@@ -86,9 +91,9 @@ Public Class frmGlobalUserVars
         txtValue.Text = "0"
         txtComment.Text = ""
         If Not IsNothing(CTLe(iActiveDoc).GlobalUV) Then
-            ' Arrays are references, so edits to existing entries write straight into the
-            ' document's array.
-            LclUV = CTLe(iActiveDoc).GlobalUV
+            ' Copies the document's array, so edits to existing entries do not write straight
+            ' into it.
+            LclUV = CType(CTLe(iActiveDoc).GlobalUV.Clone(), USER_VAR())
             iLabelCT = UBound(CTLe(iActiveDoc).GlobalUV)
             ReDim Preserve iChanges(iLabelCT)
             With lvGlobalUV
@@ -161,6 +166,13 @@ Public Class frmGlobalUserVars
     End Sub
 
     Private Sub btnSet_Click(sender As System.Object, e As System.EventArgs) Handles btnSet.Click
+        ' Overwrites of existing entries reach the document only here; new names are added by
+        ' MakeLoad_Cmd from the VA lines below.
+        If Not IsNothing(LclUV) AndAlso Not IsNothing(CTLe(iActiveDoc).GlobalUV) Then
+            For ii As Integer = 1 To Math.Min(UBound(CTLe(iActiveDoc).GlobalUV), iLabelCT)
+                CTLe(iActiveDoc).GlobalUV(ii) = LclUV(ii)
+            Next
+        End If
         If Not IsNothing(LclUV) Then
             For ii As Integer = 1 To iLabelCT
                 If (ckbSetChangesOnly.Checked And iChanges(ii) <> 0) Or Not ckbSetChangesOnly.Checked Then
