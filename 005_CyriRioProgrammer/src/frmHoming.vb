@@ -116,7 +116,7 @@ Public Class frmHoming
 
     Private Sub txtAccel_TextChanged(sender As Object, e As System.EventArgs) Handles txtAccel.TextChanged
         With txtAccel
-            If IsNumeric(.Text) Then
+            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
                 ' IsNumeric also accepts decimals, and CLng rounds them. "2.5" becomes 2, and
                 ' "0.4" becomes 0, which fails the check below.
                 If CLng(.Text) > 0 Then
@@ -144,7 +144,7 @@ Public Class frmHoming
 
     Private Sub txtDecel_TextChanged(sender As Object, e As System.EventArgs) Handles txtDecel.TextChanged
         With txtDecel
-            If IsNumeric(.Text) Then
+            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
                 If CLng(.Text) > 0 Then
                     iValid = iValid Or &H4
                     LocalDecel.MO_Value = CLng(.Text)
@@ -170,7 +170,7 @@ Public Class frmHoming
 
     Private Sub txtVI_TextChanged(sender As Object, e As System.EventArgs) Handles txtVI.TextChanged
         With txtVI
-            If IsNumeric(.Text) Then
+            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
                 If CLng(.Text) > 0 Then
                     iValid = iValid Or &H8
                     LocalVI.MO_Value = CLng(.Text)
@@ -196,7 +196,7 @@ Public Class frmHoming
 
     Private Sub txtVM_TextChanged(sender As Object, e As System.EventArgs) Handles txtVM.TextChanged
         With txtVM
-            If IsNumeric(.Text) Then
+            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
                 If CLng(.Text) > 0 Then
                     iValid = iValid Or &H10
                     LocalVM.MO_Value = CLng(.Text)
@@ -271,9 +271,9 @@ Public Class frmHoming
                 Exit Sub
             End If
         Else
-            ' The disabled motion boxes keep their last validity bits. Invalid text typed before
-            ' the box was rechecked still blocks Set here.
-            If iValid = &H3F Then
+            ' The disabled motion boxes keep their last validity bits, so only the label bit is
+            ' checked here.
+            If (iValid And &H1) = &H1 Then
                 If (iChanged And &H1) = &H1 Then
                     MakeLoad_Cmd("Lb " & PgmUV.UV_Name, PgmUV.UV_Comment, True, False)
                 End If
@@ -320,7 +320,7 @@ Public Class frmHoming
                 iChanged = iChanged And &HFE
             Else
                 PgmUV.UV_Name = txtLabel.Text
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = CStr(0)
                 iValid = iValid Or &H1
                 txtLabel.ForeColor = Color.Blue
