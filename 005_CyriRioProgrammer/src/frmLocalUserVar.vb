@@ -74,8 +74,10 @@ Public Class frmLocalUserVar
             End If
             If bBadVar Then
                 .ForeColor = Color.Red
+                iValid = iValid And 1
             Else
                 .ForeColor = Color.Black
+                iValid = iValid Or 2
             End If
         End With
     End Sub
@@ -89,8 +91,7 @@ Public Class frmLocalUserVar
                 MakeLoad_Cmd(s, txtPgmComment.Text, True, False)
             End If
             If txtUsrVar.Text.Length > 0 Then
-                ' The name is tested again here because txtUsrVar_TextChanged only recolours the
-                ' box and leaves iValid alone.
+                ' The name syntax is tested again here before the command is built.
                 If bTestLabel(txtUsrVar.Text.ToUpper) Then
                     s = "va " & txtUsrVar.Text
                     ' A non-numeric value drops the assignment, giving "va ABC" instead of "va ABC
