@@ -59,9 +59,10 @@ Public Class frmMoveTo
         FillUserVarsT(tscboUserVar)
 
         ' Filling the controls above can raise their change handlers. Resetting here makes the
-        ' dialog start with everything valid and nothing marked changed.
+        ' dialog start with everything valid except an empty position, and nothing marked changed.
         iValid = &H3F
         iChanged = &H0
+        If txtPos_Dist.Text.Trim().Length = 0 Then iValid = iValid And &HDF
         If ckbUseCurrentSettings.CheckState = Windows.Forms.CheckState.Checked Then
             EnableControls(False)
         Else
@@ -244,10 +245,15 @@ Public Class frmMoveTo
 
     Private Sub txtPos_Dist_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPos_Dist.TextChanged
         With txtPos_Dist
-            ' Any text here, including empty, is marked valid. It goes into the move command
+            ' Any non-blank text here is marked valid. It goes into the move command
             ' exactly as typed.
-            iValid = iValid Or &H20
-            .ForeColor = Color.Blue
+            If .Text.Trim().Length > 0 Then
+                iValid = iValid Or &H20
+                .ForeColor = Color.Blue
+            Else
+                iValid = iValid And &HDF
+                .ForeColor = Color.Red
+            End If
         End With
     End Sub
 
