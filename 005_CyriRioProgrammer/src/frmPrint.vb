@@ -67,7 +67,7 @@ Public Class frmPrint
                 iChanged = iChanged And &HFE
             Else
                 PgmUV.UV_Name = txtLabel.Text
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
                 iValid = iValid Or &H1
                 txtLabel.ForeColor = Color.Blue
@@ -115,16 +115,15 @@ Public Class frmPrint
 
     Private Sub tscboVariable_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles tscboVariable.KeyUp
         If e.KeyCode = Keys.Enter Then
-            ' On LMD_Device 0 or 3, choosing i1, o1 or o2 clears bit 0x4 and shows red. Whichever
-            ' variable was chosen last decides the bit.
+            ' On LMD_Device 0 or 3, choosing i1, o1 or o2 clears bit 0x4 and shows red. A later
+            ' choice of another variable leaves the bit cleared.
             If Doc_Win(iActiveDoc).LMD_Device = 0 Or Doc_Win(iActiveDoc).LMD_Device = 3 Then
                 Select Case tscboVariable.Text.ToLower
                     Case "i1", "o1", "o2"
                         iValid = iValid And &HFB&
                         txtPrint.ForeColor = Color.Red
                     Case Else
-                        iValid = iValid Or &H4
-                        txtPrint.ForeColor = Color.Black
+                        If (iValid And &H4) <> 0 Then txtPrint.ForeColor = Color.Black
                 End Select
             Else
                 iValid = iValid Or &H4
@@ -213,8 +212,7 @@ Public Class frmPrint
                         iValid = iValid And &HFB&
                         txtPrint.ForeColor = Color.Red
                     Case Else
-                        iValid = iValid Or &H4
-                        txtPrint.ForeColor = Color.Black
+                        If (iValid And &H4) <> 0 Then txtPrint.ForeColor = Color.Black
                 End Select
             Else
                 iValid = iValid Or &H4
