@@ -14,6 +14,10 @@ Public Class frmSetPosition
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
         Dim lPos As Long
 
+        If txtPosition.Text.Length > 0 AndAlso Not (IsNumeric(txtPosition.Text) AndAlso Math.Abs(CDbl(txtPosition.Text)) < Long.MaxValue) Then
+            txtPosition.Focus()
+            Exit Sub
+        End If
         If iValid = 63 Then
             If (iChanged And 1) = 1 Then
                 ' The label command goes out before the position, so the position follows the
@@ -62,7 +66,7 @@ Public Class frmSetPosition
                 iChanged = iChanged And 254
             Else
                 PgmUV.UV_Name = txtLabel.Text
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
                 iValid = iValid Or 1
                 txtLabel.ForeColor = System.Drawing.Color.Blue
