@@ -58,6 +58,7 @@ Public Class frmSlewAt
         ' This reset must stay after the fills above. Setting those control values fires the
         ' change handlers, which may already have set or cleared bits.
         iValid = &H3F
+        If txtSlewVel.Text.Trim.Length = 0 Then iValid = iValid And &HDF
         iChanged = 0
         If ckbUseCurrentSettings.CheckState = CheckState.Checked Then
             EnableControls(False)
@@ -134,7 +135,7 @@ Public Class frmSlewAt
         If IsNumeric(txt.Text) Then        'numeric value??
             ' CLng rounds half to even, so "2.5" is stored as 2 and "0.4" rounds to 0 and is
             ' rejected. This applies to all four motion boxes.
-            If CLng(txt.Text) > 0 Then     'yes, check limits
+            If CDbl(txt.Text) > 0 AndAlso CDbl(txt.Text) < Long.MaxValue AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
                 iValid = iValid Or &H2 'set Vaild bit for Accel
                 LocalAccel.MO_Value = CLng(txt.Text)        'update local instance of current
                 If LocalAccel.MO_Value <> CurrentAccel.MO_Value Then
@@ -163,7 +164,7 @@ Public Class frmSlewAt
         Dim txt As TextBox
         txt = txtDecel
         If IsNumeric(txt.Text) Then        'numeric value??
-            If CLng(txt.Text) > 0 Then     'yes, check limits
+            If CDbl(txt.Text) > 0 AndAlso CDbl(txt.Text) < Long.MaxValue AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
                 iValid = iValid Or &H4 'set Vaild bit for Decel
                 LocalDecel.MO_Value = CLng(txt.Text)        'update local instance of current
                 If LocalDecel.MO_Value <> CurrentDecel.MO_Value Then
@@ -190,7 +191,7 @@ Public Class frmSlewAt
         Dim txt As TextBox
         txt = txtVI
         If IsNumeric(txt.Text) Then        'numeric value??
-            If CLng(txt.Text) > 0 Then     'yes, check limits
+            If CDbl(txt.Text) > 0 AndAlso CDbl(txt.Text) < Long.MaxValue AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
                 iValid = iValid Or &H8 'set Vaild bit for VI
                 LocalVI.MO_Value = CLng(txt.Text)        'update local instance of current
                 If LocalVI.MO_Value <> CurrentVI.MO_Value Then
@@ -217,7 +218,7 @@ Public Class frmSlewAt
         Dim txt As TextBox
         txt = txtVM
         If IsNumeric(txt.Text) Then        'numeric value??
-            If CLng(txt.Text) > 0 Then     'yes, check limits
+            If CDbl(txt.Text) > 0 AndAlso CDbl(txt.Text) < Long.MaxValue AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
                 iValid = iValid Or &H10 'set Vaild bit for VM
                 LocalVM.MO_Value = CLng(txt.Text)        'update local instance of current
                 If LocalVM.MO_Value <> CurrentVM.MO_Value Then
@@ -244,10 +245,15 @@ Public Class frmSlewAt
     Private Sub txtSlewVel_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSlewVel.TextChanged
         Dim txt As TextBox
         txt = txtSlewVel
-        ' Any text counts as valid here, because the menu entries put a variable or user-variable
+        ' Any non-blank text counts as valid here, because the menu entries put a variable or user-variable
         ' name into this box instead of a number.
-        iValid = iValid Or &H20
-        txt.ForeColor = Color.Blue
+        If txt.Text.Trim.Length > 0 Then
+            iValid = iValid Or &H20
+            txt.ForeColor = Color.Blue
+        Else
+            iValid = iValid And &HDF
+            txt.ForeColor = Color.Red
+        End If
         txt = Nothing
     End Sub
 
