@@ -198,8 +198,8 @@ Public Class userctlEditor
                             ' With the caret exactly at the end of the leading spaces, one TabSize
                             ' of spaces is removed at once. For TabSize 4 and iCol 8, columns 5 to
                             ' 8 go and the indent level drops from 8 to 4. When fewer than TabSize
-                            ' columns remain, only the level is lowered and the key is still
-                            ' swallowed.
+                            ' columns remain, the level is lowered and the key deletes as usual,
+                            ' except at column 0.
                             If DOCView.AIndnt Or DOCView.TabEn Then         'Check on Tracking Indents
                                 If iCol = iIndentLevel Then                 '.....and Just Backspaced Over a New Line
                                     iIndentLevel -= DOCView.TabSize         'Move to New Indentation Level
@@ -213,7 +213,7 @@ Public Class userctlEditor
                                         .SelectedText = ""
                                         .HideSelection = False
                                     End If
-                                    e.Handled = True                        'Don't Delete the Crlf
+                                    e.Handled = (iCol = 0 Or iCol >= DOCView.TabSize) 'Don't Delete the Crlf
                                 End If
                             End If
                         End If
@@ -415,7 +415,7 @@ Public Class userctlEditor
 
             ' The span includes the one-character line break, so a line of 64 characters spans 65
             ' and turns the line number red.
-            If .GetFirstCharIndexFromLine(iLine + 1) - .GetFirstCharIndexFromLine(iLine) > 64 Then
+            If iNextLineStart(iLine + 1) - .GetFirstCharIndexFromLine(iLine) > 64 Then
                 tsslLineNum.ForeColor = Color.Red
             Else
                 tsslLineNum.ForeColor = Color.Black
@@ -459,6 +459,7 @@ Public Class userctlEditor
     ''' </summary>
     Friend Sub ToggleBrkPt()
         With rtbEditor
+            Dim bWasModified As Boolean = .Modified
             'Get Current Line
             iLine = .GetLineFromCharIndex(.SelectionStart)
 
@@ -489,7 +490,7 @@ Public Class userctlEditor
             'Position Start
             .SelectionStart = .GetFirstCharIndexFromLine(iLine)
             'Set Length to be Full Line
-            .SelectionLength = .GetFirstCharIndexFromLine(iLine + 1) - .SelectionStart
+            .SelectionLength = iNextLineStart(iLine + 1) - .SelectionStart
             'Set Selection Color
             Select Case BP(iLine).State
                 Case BPSTATE.BP_ACTIVE
@@ -506,8 +507,8 @@ Public Class userctlEditor
             End Select
 
             .SelectionLength = 0                   'Clear Selection
-            ' Colouring is not an edit, so the change marker must not appear.
-            .Modified = False
+            ' Colouring is not an edit, so the change marker keeps its earlier state.
+            .Modified = bWasModified
         End With
     End Sub
 
@@ -556,8 +557,9 @@ Public Class userctlEditor
         'Mark as Current Execution Line
         If iLine > 0 Then
             With rtbEditor
+                Dim bWasModified As Boolean = .Modified
                 .SelectionStart = .GetFirstCharIndexFromLine(iLine - 1)
-                .SelectionLength = .GetFirstCharIndexFromLine(iLine) - .SelectionStart
+                .SelectionLength = iNextLineStart(iLine) - .SelectionStart
 
                 If bHighLight Then
                     .SetSelectionBold(True)
@@ -569,11 +571,18 @@ Public Class userctlEditor
 
                 .SelectionLength = 0
                 .Refresh()
-                ' Bolding is formatting only, so the document must stay unmodified.
-                .Modified = False
+                ' Bolding is formatting only, so the change marker keeps its earlier state.
+                .Modified = bWasModified
             End With
         End If
     End Sub
+
+    Friend Function iNextLineStart(ByVal iLn As Integer) As Integer
+        iNextLineStart = rtbEditor.GetFirstCharIndexFromLine(iLn)
+        If iNextLineStart < 0 Then
+            iNextLineStart = rtbEditor.TextLength
+        End If
+    End Function
 
     ''' <summary>
     ''' Each piece of clipboard text that ends in a line break goes through MakeLoad_Cmd. A piece
@@ -591,7 +600,7 @@ Public Class userctlEditor
                 iRCr = InStr(strText, vbCr)
                 iCr = InStr(strText, vbLf)
                 Do While (iRCr Or iCr)
-                    If (iRCr < iCr) And iRCr Then
+                    If (iRCr > 0) And ((iRCr < iCr) Or (iCr = 0)) Then
                         MakeLoad_Cmd(Mid(strText, 1, iRCr), "", False, False)
                         strText = Mid(strText, iRCr + 1)
                         bAfterCr = True
@@ -655,13 +664,14 @@ Public Class userctlEditor
                         'Reload the Program Lines
                         strProgLines = .Lines
                         ' Lines are fed back one by one through MakeLoad_Cmd so formatting follows
-                        ' the new settings. Modified is reset afterwards because the text itself
+                        ' the new settings. Modified is restored afterwards because the text itself
                         ' is unchanged.
+                        Dim bOldModified As Boolean = .Modified
                         .Text = ""
                         For iNdx = 0 To strProgLines.GetUpperBound(0)
                             MakeLoad_Cmd(strProgLines(iNdx), "", True, False)
                         Next
-                        .Modified = False
+                        .Modified = bOldModified
                         'Restore Settings
                         DOCView.AIndnt = bOldAIndnt
                         DOCView.TabEn = bOldTabEn
@@ -849,8 +859,8 @@ Public Class userctlEditor
         Dim strValue As String
         With Doc_Win(iActiveDoc)
             If strName.Length > 0 Then
-                strValue = strReadSet_Var(True, strName, "", True, "", "")
-                If InStr(strValue, "Error:") = 1 Then
+                strValue = strReadSet_Var(True, strName, "", False, "", "")
+                If strValue = "Error" Then
                 Else
                     If (.WatchCt > 0) Then
                         For ndx = 1 To .WatchCt
