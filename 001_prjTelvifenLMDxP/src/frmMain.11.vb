@@ -193,7 +193,7 @@ Partial Public Class frmMain
         ' the time-out in the status bar and goes on to write the settings anyway.
         Do Until blnInInterrupt = False 'Wait for being out of the serial COM event handler
             Application.DoEvents()
-            If DateAndTime.Timer - timeoutTime > 2.5 Then tsslCyriRioStat.Text = " CyriRio status:  Time out error*" : Exit Do 'Time-out condition
+            If DateAndTime.Timer - timeoutTime > 2.5 Or DateAndTime.Timer < timeoutTime Then tsslCyriRioStat.Text = " CyriRio status:  Time out error*" : Exit Do 'Time-out condition
         Loop
 
         WriteSettings()     'SUBROUTINE: Write user settings to drive and EEPROM

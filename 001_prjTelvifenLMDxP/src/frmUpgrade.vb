@@ -514,7 +514,7 @@ Public Class frmUpgrade
                 tsslRx.Text = "•"
                 strIn = frmMain.SerialPort1.ReadExisting()
                 strComm = strComm & strIn
-                If frmMain.SerialPort1.IsOpen() = False Or DateAndTime.Timer - iTimeOut > 5 Then
+                If frmMain.SerialPort1.IsOpen() = False Or DateAndTime.Timer - iTimeOut > 5 Or DateAndTime.Timer < iTimeOut Then
                     Exit Sub
                 End If
             Loop

@@ -224,7 +224,7 @@ Partial Friend Class Form1
                 RetVal = PCAN_USB.Read(ReadResult)
                 System.Windows.Forms.Application.DoEvents()
                 Diff_Time = (DateAndTime.Timer * 1000) - Start_Wait_for_resp_Time
-            Loop Until RetVal = 0 Or (Diff_Time >= 1311)
+            Loop Until RetVal = 0 Or (Diff_Time >= 1311) Or (Diff_Time < 0)
             'Send baud code
             RetVal = CAN_Tx_Msg0_7(&H7E5, 0, True, 3, &H13, 0, Temp, 0, 0, 0, 0, 0)
             Start_Wait_for_resp_Time = DateAndTime.Timer * 1000
@@ -232,21 +232,21 @@ Partial Friend Class Form1
                 RetVal = PCAN_USB.Read(ReadResult)
                 System.Windows.Forms.Application.DoEvents()
                 Diff_Time = (DateAndTime.Timer * 1000) - Start_Wait_for_resp_Time
-            Loop Until RetVal = 0 Or (Diff_Time >= 1311)
+            Loop Until RetVal = 0 Or (Diff_Time >= 1311) Or (Diff_Time < 0)
             RetVal = CAN_Tx_Msg0_7(&H7E5, 0, True, 1, &H17, 0, 0, 0, 0, 0, 0, 0)
             Start_Wait_for_resp_Time = DateAndTime.Timer * 1000
             Do
                 RetVal = PCAN_USB.Read(ReadResult)
                 System.Windows.Forms.Application.DoEvents()
                 Diff_Time = (DateAndTime.Timer * 1000) - Start_Wait_for_resp_Time
-            Loop Until RetVal = 0 Or (Diff_Time >= 1311)
+            Loop Until RetVal = 0 Or (Diff_Time >= 1311) Or (Diff_Time < 0)
             RetVal = CAN_Tx_Msg0_7(&H7E5, 0, True, 2, &H4, 0, 0, 0, 0, 0, 0, 0)
             Start_Wait_for_resp_Time = DateAndTime.Timer * 1000
             Do
                 RetVal = PCAN_USB.Read(ReadResult)
                 System.Windows.Forms.Application.DoEvents()
                 Diff_Time = (DateAndTime.Timer * 1000) - Start_Wait_for_resp_Time
-            Loop Until RetVal = 0 Or (Diff_Time >= 1311)
+            Loop Until RetVal = 0 Or (Diff_Time >= 1311) Or (Diff_Time < 0)
         End If
     End Sub
 

@@ -89,7 +89,7 @@ Partial Module Module1
             glbElapsedTimeS = Int(Timer * 1000 / 1000) - glbExerciseBase
             ' Val returns 0 for text that is not numeric, so an empty cycle time starts a new
             ' cycle on every pass.
-            If glbElapsedTimeS >= Val(Form1.Text1CycleTimeS.Text) Then
+            If glbElapsedTimeS >= Val(Form1.Text1CycleTimeS.Text) Or glbElapsedTimeS < 0 Then
 
 
                 glbElapsedTimeS = -1                                                    'start new cycle

@@ -321,7 +321,7 @@ Partial Module Module1
 
                     dTimeLac = (Timer * 1000) - tTimeLac
 
-                Loop Until ((CAN_Rx_Sdo = 0) Or (dTimeLac >= 1311) Or (CAN_Rx_Sdo = &H1C20))
+                Loop Until ((CAN_Rx_Sdo = 0) Or (dTimeLac >= 1311) Or (dTimeLac < 0) Or (CAN_Rx_Sdo = &H1C20))
 
                 If (CAN_Rx_Sdo <> 0) Then
                     reply_ok = False
@@ -388,7 +388,7 @@ Partial Module Module1
 
                     dTime = (Timer * 1000) - tstart
 
-                Loop Until ((CAN_Rx_Misc = 0) Or (dTime >= TimeoutMs))
+                Loop Until ((CAN_Rx_Misc = 0) Or (dTime >= TimeoutMs) Or (dTime < 0))
 
                 ' tTime is set when reading stops, in seconds since midnight, even on timeout.
                 tTime = Timer
@@ -521,7 +521,7 @@ Partial Module Module1
             Do
                 System.Windows.Forms.Application.DoEvents()
                 dTime = (Timer * 1000) - tNow
-            Loop Until ((reply = 0) Or (dTime >= 511))
+            Loop Until ((reply = 0) Or (dTime >= 511) Or (dTime < 0))
 
             ' Tag "W" writes and then reads the status back in the same call. If the call is
             ' entered with Tag "R", i stays 0 and subindex 0 is read.
@@ -560,7 +560,7 @@ Partial Module Module1
             Do
                 System.Windows.Forms.Application.DoEvents()
                 dTime = (Timer * 1000) - tNow
-            Loop Until ((reply = 0) Or (dTime >= 511))
+            Loop Until ((reply = 0) Or (dTime >= 511) Or (dTime < 0))
 
             ' As in Store_To_NVM_Protocal, a write is followed by a read of subindex 1, and the
             ' tag is then cleared.

@@ -42,7 +42,7 @@ Partial Module Module1
         Do
             CAN_Read_Msg_Or_Timeout = CANLight.Read(Msg)
             System.Windows.Forms.Application.DoEvents()
-        Loop Until CAN_Read_Msg_Or_Timeout = 0 Or (Timer * 1000 - tStart) >= TimeoutMs
+        Loop Until CAN_Read_Msg_Or_Timeout = 0 Or (Timer * 1000 - tStart) >= TimeoutMs Or (Timer * 1000 < tStart)
     End Function
 
     ''' <summary>

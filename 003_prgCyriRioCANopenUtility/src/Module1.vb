@@ -150,7 +150,7 @@ Partial Module Module1
                     Cnt = Cnt + 1
                     ' Polls without pausing. It stops on ErrRet 0 or 7200, or after 2311 ms once
                     ' at least two polls were made. DoEvents runs only after 311 ms.
-                    If ErrRet = 0 Or ErrRet = 7200 Or (TimeDelMs >= 2311 And Cnt >= 2) Then Exit Do
+                    If ErrRet = 0 Or ErrRet = 7200 Or ((TimeDelMs >= 2311 Or TimeDelMs < 0) And Cnt >= 2) Then Exit Do
                 Loop
                 ' Text1Overtime keeps the longest wait seen so far, and each new maximum is
                 ' counted.
