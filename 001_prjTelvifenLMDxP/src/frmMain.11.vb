@@ -513,7 +513,7 @@ Partial Public Class frmMain
                 'Restore Defaults button pressed
                 intPress = MsgBox("Are you sure you want to restore to factory defaults?" & vbCrLf & _
                                   "       Previous data values will be lost.", _
-                                  MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, _
+                                  MsgBoxStyle.YesNo + MsgBoxStyle.Question, _
                                   "Restore Defaults")
 
                 If intPress = vbYes Then

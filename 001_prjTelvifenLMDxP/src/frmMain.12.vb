@@ -120,7 +120,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
             intPress = MsgBox("Are you sure you want to restore to application defaults?" & vbNewLine & _
-              "       Previous data values will be lost.", vbYesNo + vbCritical + vbQuestion, "Restore Defaults")
+              "       Previous data values will be lost.", vbYesNo + vbQuestion, "Restore Defaults")
             If intPress = vbYes Then
                 cmdRecall.Enabled = False
                 Dim delay As Integer

@@ -989,7 +989,7 @@ Module StartUpModule
         If Doc_Win(iDocPtr).Changed Then
             'If changes have occured, query the user if they want to save those changes.
             Select Case MDMsgBox("Save changes to Document?", _
-                MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, _
+                MsgBoxStyle.YesNo Or MsgBoxStyle.Question, _
                 "Document Changed")
                 'If the user opts to save, determine if the file exists and if so save as.
                 Case MsgBoxResult.Yes

@@ -93,7 +93,7 @@ Public Class frmFind
                 Else
                     Dim iResponse As MsgBoxResult
 
-                    iResponse = MDMsgBox("At end of program, continue from begining?", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Find Results")
+                    iResponse = MDMsgBox("At end of program, continue from begining?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Find Results")
 
                     ' 6 is MsgBoxResult.Yes; on No the index stays at the end, so the next search
                     ' fails again.
@@ -118,7 +118,7 @@ Public Class frmFind
         Else
             Dim iResponse As MsgBoxResult
 
-            iResponse = MDMsgBox("At end of program, continue from begining?", MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Replace Results")
+            iResponse = MDMsgBox("At end of program, continue from begining?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Replace Results")
 
             If iResponse = 6 Then
                 iIndex = 0
