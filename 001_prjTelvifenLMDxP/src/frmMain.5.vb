@@ -12,6 +12,7 @@ Partial Public Class frmMain
     ''' </summary>
     Sub Previous()
         Dim blnSet As Boolean = True
+        Dim blnWriteFailed As Boolean = False
 
         Try
             ' The blank line separates this restore's entries in the log from earlier text.
@@ -435,12 +436,13 @@ Partial Public Class frmMain
             End If
 
         Catch excError As Exception
+            blnWriteFailed = True
+            MsgBox("Write mnemonic error. The settings after the failing one were not written." & vbCrLf & vbCrLf & excError.Message, MsgBoxStyle.Critical, "Error")
         End Try
-        ' This runs even after an exception. A failed restore therefore still ends at 100 in green
-        ' with the restore option disabled, and every setting after the failing one stays
-        ' unwritten.
+        ' This runs even after an exception, with the restore option disabled. The bar ends at
+        ' 100, in red if the writes were stopped and in green otherwise.
         ssbProgBar.Value = 100
-        ssbProgBar.ForeColor = Color.Green
+        ssbProgBar.ForeColor = If(blnWriteFailed, Color.Red, Color.Green)
         radRestoPrev.Enabled = False
         radRestoPrev.Checked = False
     End Sub
