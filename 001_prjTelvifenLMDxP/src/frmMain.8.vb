@@ -110,11 +110,8 @@ Partial Public Class frmMain
             txtMSEL.ForeColor = Color.Black
             'nupdnDE - not to be done this way, dec value no use, and base2conv is too confusing
             ' and since there is no ordinal value ID, its just an 8 bit reg
-            If CLng(Hex(iDE)) And 1 Then
-                ' Bit 0 of iDE picks the radio button. Hex() gives the hex digits, and CLng reads
-                ' them back as a decimal number whose parity matches iDE. For example, 17 gives
-                ' "11", which reads as 11; that is odd, so the drive is shown enabled. A hex digit
-                ' A to F makes CLng throw, which lands in the Catch.
+            If (iDE And &H1) <> 0 Then
+                ' Bit 0 of iDE picks the radio button.
                 radDEenb.Checked = True
             Else
                 radDEdis.Checked = True
