@@ -119,7 +119,7 @@ Public Class frmAttenOut
 
                 With PgmUV
                     .UV_Name = txtLabel.Text
-                    .UV_Comment = ""
+                    .UV_Comment = txtPgmComment.Text
                     .UV_Value = 0
                 End With
             End If

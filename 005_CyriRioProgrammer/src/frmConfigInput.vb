@@ -286,7 +286,7 @@ Public Class frmConfigInput
             Else
                 iValid = iValid Or 2    'the Label is valid
                 txtLabel.ForeColor = Color.Blue
-                PgmUV.UV_Name = txtLabel.Text : PgmUV.UV_Comment = "" : PgmUV.UV_Value = CStr(0)
+                PgmUV.UV_Name = txtLabel.Text : PgmUV.UV_Comment = txtPgmComment.Text : PgmUV.UV_Value = CStr(0)
             End If
         Else
             ' An empty label is allowed, and then no label command is sent.

@@ -277,9 +277,7 @@ Public Class frmConfigOutput
                 iValid = iValid Or 2
                 txtLabel.ForeColor = Color.Blue
                 PgmUV.UV_Name = txtLabel.Text
-                ' Each valid edit clears UV_Comment, so only program comment text typed after the
-                ' label is kept in PgmUV.
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
             End If
         Else

@@ -58,7 +58,7 @@ Public Class frmInpTrip
                 iChanged = iChanged And &HFE
             Else
                 PgmUV.UV_Name = txtLabel.Text
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
                 iValid = iValid Or 1
 

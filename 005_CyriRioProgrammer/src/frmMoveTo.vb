@@ -359,9 +359,7 @@ Public Class frmMoveTo
                 iChanged = iChanged And &HFE
             Else
                 PgmUV.UV_Name = txtLabel.Text
-                ' This drops any program comment typed earlier until txtPgmComment changes again.
-                ' The tab order puts the label first.
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
                 iValid = iValid Or &H1
                 txtLabel.ForeColor = Color.Blue

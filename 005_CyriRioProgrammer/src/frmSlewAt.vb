@@ -369,9 +369,7 @@ Public Class frmSlewAt
                 iChanged = iChanged And &HFE        'clear Label Changed bit
             Else        'new valid lablel
                 PgmUV.UV_Name = txtLabel.Text
-                ' A new label clears UV_Comment, so a program comment typed before the label is
-                ' lost unless txtPgmComment is edited again.
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
                 iValid = iValid Or &H1
                 txtLabel.ForeColor = Color.Blue

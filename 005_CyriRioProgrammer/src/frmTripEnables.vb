@@ -106,7 +106,7 @@ Public Class frmTripEnables
                 ' At this point the name is stored as typed. It becomes uppercase only after the
                 ' box loses focus.
                 PgmUV.UV_Name = txtLabel.Text
-                PgmUV.UV_Comment = ""
+                PgmUV.UV_Comment = txtPgmComment.Text
                 PgmUV.UV_Value = 0
                 iValid = iValid Or 1
                 txtLabel.ForeColor = Color.Blue
