@@ -11,9 +11,10 @@ Public Class frmBranchTo
             txtLabel.Enabled = False
             txtPgmComment.Enabled = False
         End If
-        ' Bit 0 tracks the new label and bit 1 the destination; both start valid, and Set needs
-        ' the value 3.
+        ' Bit 0 tracks the new label and bit 1 the destination; both start valid but for an empty
+        ' destination, and Set needs the value 3.
         iValid = 3
+        If cboDestinationLbl.Text.Length = 0 Then iValid = iValid And 1
     End Sub
     Private Sub btnSet_Click(sender As Object, e As EventArgs) Handles btnSet.Click
         If iValid = 3 Then
@@ -34,7 +35,7 @@ Public Class frmBranchTo
         With cboDestinationLbl
             Dim sLinkLbl As String = .Text.ToUpper
             ' A destination equal to the label typed above is rejected.
-            If bTestLabel(sLinkLbl) And sLinkLbl <> txtLabel.Text Then
+            If sLinkLbl.Length > 0 AndAlso bTestLabel(sLinkLbl) And sLinkLbl <> txtLabel.Text Then
                 Lbl = wFindLabel(sLinkLbl, True, DummyUV, 1)
                 ' Table 0 means no match and shows blue, Table 3 is accepted in black, and any
                 ' other table shows red.

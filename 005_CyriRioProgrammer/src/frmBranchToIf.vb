@@ -24,8 +24,9 @@ Public Class frmBranchToIf
             txtPgmComment.Enabled = False
         End If
         ' Set last, so any bits cleared by events raised while the lists were filled are reset to
-        ' all valid.
+        ' all valid, but for an empty destination.
         iValid = &HFF
+        If cboDestinationLbl.Text.Length = 0 Then iValid = iValid And &HFD
     End Sub
 
     Private Sub btnSet_Click(sender As Object, e As EventArgs) Handles btnSet.Click
@@ -59,7 +60,7 @@ Public Class frmBranchToIf
             strLabel = .Text.ToUpper
             ' The destination must pass bTestLabel and must differ from the text in the new label
             ' box.
-            If bTestLabel(strLabel) And (strLabel <> txtLabel.Text) Then
+            If strLabel.Length > 0 AndAlso bTestLabel(strLabel) And (strLabel <> txtLabel.Text) Then
                 udtFindLbl = wFindLabel(strLabel, True, DummyUV, ANSI_Win(iActiveCom).Device)
                 ' Table 0 means the label was not found, so it is marked blue as a new label.
                 ' Table 3 is accepted as is; any other table is marked as a duplicate.

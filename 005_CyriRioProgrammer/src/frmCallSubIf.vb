@@ -21,9 +21,10 @@ Public Class frmCallSubIf
             txtLabel.Enabled = False
             txtPgmComment.Enabled = False
         End If
-        ' All bits start set, so Set works before any field is touched. Bits are only cleared by
-        ' an edit that fails its check.
+        ' All bits start set but for an empty destination, so Set works before any field is
+        ' touched once a destination is shown. Bits are only cleared by an edit that fails its check.
         iValid = 7
+        If cboDestinationLbl.Text.Length = 0 Then iValid = iValid And 5
 
     End Sub
 
@@ -60,7 +61,7 @@ Public Class frmCallSubIf
         With cboDestinationLbl
             strLabel = .Text.ToUpper
             ' The destination must pass bTestLabel and must not equal the label being created.
-            If (bTestLabel(strLabel) = True And strLabel <> txtLabel.Text) Then
+            If (strLabel.Length > 0 AndAlso bTestLabel(strLabel) = True And strLabel <> txtLabel.Text) Then
                 LblReturn = wFindLabel(strLabel, True, DummyUV, ANSI_Win(iActiveCom).Device)
                 ' Table 0 (not found) is accepted and queued as a new label in blue. Table 3 is
                 ' accepted as existing. Any other table rejects it.
