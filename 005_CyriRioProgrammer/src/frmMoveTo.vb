@@ -309,8 +309,8 @@ Public Class frmMoveTo
             End If
         Else 'Updating label only?
             ' With current settings kept, only the label bit can produce a command. The motion
-            ' fields are ignored apart from their validity bits.
-            If iValid = &H3F Then
+            ' fields are ignored, so only the label and position bits are checked.
+            If (iValid And &H21) = &H21 Then
                 If (iChanged And 1) = 1 Then
                     MakeLoad_Cmd("Lb " & PgmUV.UV_Name, PgmUV.UV_Comment, True, False)
                 End If

@@ -323,9 +323,9 @@ Public Class frmSlewAt
                 Exit Sub
             End If
         Else        'using current motion settings --ok to use label and comment
-            ' This branch still checks all six valid bits. A motion box left invalid before the
-            ' box was checked again still blocks Set.
-            If iValid = &H3F Then        'ok to use label and comment
+            ' The disabled motion boxes are not used, so only the label and slew velocity bits are
+            ' checked.
+            If (iValid And &H21) = &H21 Then        'ok to use label and comment
                 If (iChanged And &H1) = &H1 Then        'Label Changed
                     MakeLoad_Cmd("Lb " & PgmUV.UV_Name, PgmUV.UV_Comment, True, False)
 
