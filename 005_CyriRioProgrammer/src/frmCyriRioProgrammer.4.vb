@@ -176,7 +176,7 @@ Partial Public Class frmCyriRioProgrammer
             ' one-based and the line break is included. For "MOV\nEND\n" and iLine 2 this gives 4
             ' characters from index 4, "END\n". iLine 0 yields an empty string. The caret is left
             ' at the line start.
-            .rtbEditor.SelectionLength = .rtbEditor.GetFirstCharIndexFromLine(iLine) - .rtbEditor.SelectionStart
+            .rtbEditor.SelectionLength = .iNextLineStart(iLine) - .rtbEditor.SelectionStart
             strVal = .rtbEditor.SelectedText
             .rtbEditor.SelectionLength = 0
         End With
