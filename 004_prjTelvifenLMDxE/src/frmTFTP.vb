@@ -82,7 +82,7 @@ Public Class frmTFTP
         Dim strMode As String = ""
         Dim iLenOfMsg As Integer = 0
         Dim ucOpcode(2) As Byte
-        Dim tftpd_fid As Integer = 1
+        Dim tftpd_fid As Integer = 0
         Dim strBufChar As String = ""
         Dim iHibyte As Integer = 0
         Dim iLoByte As Integer = 0
@@ -248,6 +248,8 @@ Public Class frmTFTP
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            If tftpd_fid > 0 Then FileClose(tftpd_fid)
         End Try
     End Sub
 
@@ -255,7 +257,7 @@ Public Class frmTFTP
     Public Sub cmdBrowse_Click(sender As Object, e As EventArgs) Handles cmdBrowse.Click
         Try
             dlgOpenFileFirmware.Filter = "Ethernet upgrade files(*.S19)|*.S19;"
-            dlgOpenFileFirmware.InitialDirectory = strTftpd_path
+            dlgOpenFileFirmware.InitialDirectory = If(IO.File.Exists(strTftpd_path), IO.Path.GetDirectoryName(strTftpd_path), strTftpd_path)
             If dlgOpenFileFirmware.ShowDialog = Windows.Forms.DialogResult.OK Then
                 strTftpd_path = dlgOpenFileFirmware.FileName
                 ' Only the file name is kept here for the RRQ comparison; strTftpd_path keeps the
