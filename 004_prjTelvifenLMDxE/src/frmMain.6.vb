@@ -31,6 +31,7 @@ Partial Public Class frmMain
                 cmdConnect.Text = "Connect"
                 cmdConnect.ForeColor = Color.Black
                 txtConnectBox.Text = ""
+                cmdUDP_Brdcst.Enabled = True
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
