@@ -447,15 +447,17 @@ NoFileFormClose:
         FileClose(FileNum)
         ' End CANupgrader.ini
         On Error GoTo 0
-        ' Cancelling the close and hiding keeps the form object alive, so
+        ' Cancelling a user close and hiding keeps the form object alive, so
         ' frmCyriRioCANopenIntLIGHT can keep using its controls and the Me.Visible = False paths.
-        Cancel = True
-        Me.Hide()
+        If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
+            Cancel = True
+            Me.Hide()
+        End If
         eventArgs.Cancel = Cancel
     End Sub
     Private Sub Form1_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        ' Runs only if a later handler lets the close go through, since this form's own handler
-        ' always cancels it.
+        ' Runs only for a close that the user did not start, since this form's own handler
+        ' cancels a user close.
         Timer1.Enabled = False
     End Sub
 End Class
