@@ -240,4 +240,18 @@ Public Class DriveTests
             End Sub)
         Assert.Equal(Color.Red, Run(Function() Frm.txtUnlock.ForeColor))
     End Sub
+
+    ''' <summary>A Set whose writes stop, here on a closed port, says so and ends the bar in red.</summary>
+    <Fact>
+    Public Sub Set_WithPortClosed_SaysTheWritesStopped()
+        Run(Sub()
+                Frm.tsslblComStat.PerformClick()
+                Frm.mnuRCLdisable.PerformClick()
+                Frm.nupdnHT.Value = 600
+                Frm.cmdSet.PerformClick()
+                Frm.mnuRCLdisable.PerformClick()
+            End Sub)
+        Assert.Contains("Write mnemonic error", TakeMsgs())
+        Assert.Equal(Color.Red, Run(Function() Frm.ssbProgBar.ForeColor))
+    End Sub
 End Class

@@ -73,6 +73,12 @@ Public Class EditorTests
                 Frm.txtC2.Text = Format(lngC2)
                 Assert.Equal(Color.Black, Frm.txtC2.ForeColor)
                 Frm.txtC1.Text = Format(lngC1)
+
+                ' A number past Long's range is refused as any out-of-range control value is.
+                Dim strCTL As String = Frm.txtCTLft.Text
+                Frm.txtCTLft.Text = "99999999999999999999"
+                Assert.Equal(Color.Red, Frm.txtCTLft.ForeColor)
+                Frm.txtCTLft.Text = strCTL
             End Sub)
     End Sub
 
