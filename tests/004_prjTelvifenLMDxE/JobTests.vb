@@ -226,6 +226,20 @@ Public Class JobTests
         Assert.Equal("", TakeMsgs())
     End Sub
 
+    ''' <summary>
+    ''' A wait that a handler run inside another wait starts (the TFTP server's send does) ends both.
+    ''' </summary>
+    <Fact>
+    Public Sub MsDelay_ANestedWaitEndsTheOuterOneToo()
+        Dim done = False
+        Main.BeginInvoke(New Action(Sub()
+                                        Main.BeginInvoke(New Action(Sub() Main.msDelay(20)))
+                                        Main.msDelay(200)
+                                        done = True
+                                    End Sub))
+        Assert.True(WaitFor(Function() done))
+    End Sub
+
     <Fact>
     Public Sub PacketWatch_ShowsSentAndReceivedBytes()
         Use(3, 503)
