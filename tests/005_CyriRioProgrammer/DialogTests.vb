@@ -55,6 +55,18 @@ Public Class DialogTests
         Assert.Equal({"VA Qz = 3"}, Lines(ed))
         Assert.Equal(TBLTYPE.GBL_LBL, Run(Function() wFindLabel("QZ", True, DummyUV, 1).Table))
     End Sub
+    ''' <summary>Call Sub refuses an empty destination and takes the label that it shows.</summary>
+    <Fact>
+    Public Sub CallSubNeedsADestination()
+        Dim ed As userctlEditor = NewProgram()
+        SetDialog(Of Form)(Frm.btnCallSub)
+        Assert.Empty(Lines(ed))
+        Assert.Contains("One or more Values are Invalid!", TakeMsgs())
+        Run(Sub() MakeLoad_Cmd("Lb AA", "", True, False))
+        SetDialog(Of Form)(Frm.btnCallSub)
+        Assert.Equal({"Lb Aa", "CL Aa"}, Lines(ed))
+    End Sub
+
     <Fact>
     Public Sub UnlockRefusesEveryCode()
         Dim result As DialogResult = DialogResult.None

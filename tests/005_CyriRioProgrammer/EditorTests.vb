@@ -50,6 +50,18 @@ Public Class EditorTests
         Assert.DoesNotContain(brk, Run(Function() PixelsOnLine(ed, 2)))
     End Sub
 
+    ''' <summary>On the last line too, and an unsaved program keeps its change marker.</summary>
+    <Fact>
+    Public Sub ToggleBreakpointOnTheLastLineKeepsTheChangeMarker()
+        Dim ed As userctlEditor = ProgramOf("Ma 1000", "Mr 5")
+        Run(Sub()
+                ed.rtbEditor.Modified = True
+                ed.rtbEditor.SelectionStart = ed.rtbEditor.TextLength
+                ed.toggleBP.PerformClick()
+            End Sub)
+        Assert.Equal("True|True", Run(Function() ed.rtbEditor.Modified & "|" & Doc_Win(iActiveDoc).Changed))
+    End Sub
+
     ''' <summary>The colours of one pixel row through a line of the editor, as it paints itself.</summary>
     Private Function PixelsOnLine(ed As userctlEditor, iLine As Integer) As Integer()
         Dim rtb As RichTextBoxEx = ed.rtbEditor

@@ -138,6 +138,21 @@ Public Class JobTests
             End Sub)
         Assert.Equal({"Ma 100", "Mr 5", "Ma 100", "Mr 5"}, Lines(ed))
     End Sub
+
+    ''' <summary>Text whose lines end in CR alone is pasted too (the paste never ended).</summary>
+    <Fact>
+    Public Sub PasteOfLinesEndedByCrAlone()
+        Dim ed As userctlEditor = ProgramOf("ma 100")
+        Dim done As Boolean = False
+        Frm.BeginInvoke(New Action(Sub()
+                                       Clipboard.SetText("mr 5" & vbCr & "mr 6" & vbCr)
+                                       ed.rtbEditor.Select(ed.rtbEditor.TextLength, 0)
+                                       Frm.paste.PerformClick()
+                                       done = True
+                                   End Sub))
+        Assert.True(Until(Function() done))
+        Assert.Equal({"Ma 100", "Mr 5", "Mr 6"}, Lines(ed))
+    End Sub
 End Class
 
 ''' <summary>
