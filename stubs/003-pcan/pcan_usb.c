@@ -54,7 +54,7 @@ typedef struct {
 #define ERR_QRCVEMPTY 0x20
 #define ERR_ILLHANDLE 0x1C00
 #define PROFILE_VELOCITY 100000.0 /* steps/s in profile position mode */
-#define INTERNAL_PER_STEP 1.6777216 /* 5215h/5216h units, as Module1.3.vb divides them */
+#define INTERNAL_PER_STEP 1.6777216 /* 5215h/5216h units, as Module1.BackgroundForms.vb divides them */
 
 /* Adapter bit-rate codes by LSS bit-timing index (table 0); no adapter code reaches 800 kbit/s. */
 static const int baud_code[9] = {0x14, -1, 0x1C, 0x11C, 0x31C, 0x432F, 0x472F, 0x532F, 0x672F};
@@ -70,7 +70,7 @@ typedef struct {
 
 static const Obj objs[] = {
     {0x1009, 0, 0, RO, 0, "1.0"},       /* hardware version */
-    {0x100A, 0, 0, RO, 0, "V5.43"},     /* software version, compared as text (Module1.5.vb) */
+    {0x100A, 0, 0, RO, 0, "V5.43"},     /* software version, compared as text (Module1.ObjectDictionary.vb) */
     {0x1010, 0, 1, RO, 1, 0},
     {0x1010, 1, 4, RW, 1, 0},           /* save: 1 = saves on command, 0 once saved */
     {0x1011, 1, 4, RW, 1, 0},           /* restore defaults: 1, 0 once done */
