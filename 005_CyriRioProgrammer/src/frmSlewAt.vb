@@ -53,8 +53,8 @@ Public Class frmSlewAt
         ' Setting SelectedIndex raises SelectedIndexChanged when the index changes, which parses
         ' the selected text back into LocalMsel.
         cboMicrostepPerRev.SelectedIndex = iGetMselIndex(LocalMsel.MO_Value)        'msel 
-        Call FillVarsT(tscboVariable, Doc_Win(iActiveDoc).Device)      'issue 574
-        Call FillUserVarsT(tscboUserVar)        'issue 574
+        Call FillVarsT(tscboVariable, Doc_Win(iActiveDoc).Device)
+        Call FillUserVarsT(tscboUserVar)
         ' This reset must stay after the fills above. Setting those control values fires the
         ' change handlers, which may already have set or cleared bits.
         iValid = &H3F
