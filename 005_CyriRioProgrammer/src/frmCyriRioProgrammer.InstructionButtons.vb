@@ -158,7 +158,7 @@ Partial Public Class frmCyriRioProgrammer
         ReturnFocusToEditor()
     End Sub
 
-    Private Sub btnHoming_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHoming.Click
+    Private Sub btnHoming_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHoming.Click
         frmHoming.ShowDialog(Me)
         ReturnFocusToEditor()
     End Sub

@@ -34,7 +34,7 @@ Public Class frmFuncKeys
     ''' <summary>
     ''' Edits exist only in strGrpName and strFunc, so dropping the form discards them.
     ''' </summary>
-    Private Sub btnCancel_Click1(sender As Object, e As EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.Dispose()
     End Sub
 
