@@ -76,8 +76,7 @@ Partial Public Class frmMain
                 UpgradeMCodeFirmwareToolStripMenuItem.Visible = True
             End If
 
-            ' With the order above, index 3 is tabConfig.
-            tabMain.SelectedIndex = 3
+            tabMain.SelectedIndex = TABCFG_IDX
 
             lblPNIOdn.Visible = False
             txtPNIOdn.Visible = False

@@ -253,7 +253,7 @@ Partial Public Class frmMain
         Dim ucVals(6) As Byte
         Try
             'check to verify we are on the tcp tab
-            If tabMain.SelectedIndex <> 1 Then 'TCP must be the active tab
+            If tabMain.SelectedIndex <> TABSEM_IDX Then 'TCP must be the active tab
                 MsgBox("Selected tab must be 'SEM Port', with unit in upgrade mode and connected to port 503 via TCP.", MsgBoxStyle.Critical, "Error")
                 Exit Sub
             End If

@@ -464,11 +464,11 @@ Partial Public Class frmMain
 
         Select Case tabMain.SelectedIndex
             ' This only warns; the port box is left unchanged.
-            Case 0, 2 'Tabs that require port 502
+            Case TABMANUAL_IDX, TABMODBUS_IDX 'Tabs that require port 502
                 If txtPortNo.Text <> "502" Then
                     MsgBox("This tab requires communication over port 502, (MODBUS/TCP port)", MsgBoxStyle.Critical, "Port Conflict")
                 End If
-            Case 1, 3 ' Tabs that require port 503
+            Case TABSEM_IDX, TABCFG_IDX ' Tabs that require port 503
                 If txtPortNo.Text <> "503" Then
                     MsgBox("This tab requires communication over port 503, (MCode/TCP port)", MsgBoxStyle.Critical, "Port Conflict")
                 End If
@@ -479,7 +479,7 @@ Partial Public Class frmMain
     Private Sub radProtoUDP_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radProtoUDP.CheckedChanged
 
         ' Modbus tabs force TCP back on and stop there, before the connected check.
-        If radProtoUDP.Checked And (tabMain.SelectedIndex = 0 Or tabMain.SelectedIndex = 2) Then
+        If radProtoUDP.Checked And (tabMain.SelectedIndex = TABMANUAL_IDX Or tabMain.SelectedIndex = TABMODBUS_IDX) Then
             'MODBUS/TCP, port 502, requires stream socket communication, (TCP protocol)
             MsgBox("MODBUS/TCP, port 502, requires stream socket communication, (TCP protocol).", MsgBoxStyle.Critical, "Protocol Conflict")
             radProtoTCP.Checked = True

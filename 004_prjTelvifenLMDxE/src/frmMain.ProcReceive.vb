@@ -38,7 +38,7 @@ Partial Public Class frmMain
             ' Tabs other than 1, 3, 4 and 5 show the reply as a Modbus TCP header. The transaction
             ' ID is in bytes 0-1, protocol in 2-3, length in 4-5, unit in 6 and function in 7. A
             ' reply shorter than 8 bytes throws and ends in the Catch.
-            If tabMain.SelectedIndex <> 1 And tabMain.SelectedIndex <> 3 And tabMain.SelectedIndex <> 4 And tabMain.SelectedIndex <> 5 Then
+            If tabMain.SelectedIndex <> TABSEM_IDX And tabMain.SelectedIndex <> TABCFG_IDX And tabMain.SelectedIndex <> TABEIP_IDX And tabMain.SelectedIndex <> TABPNIO_IDX Then
                 txtRcvFnc.Text = "0x" & Hex(ucTmpBytes(7))
                 txtRcvData.Text = "TransID:0x" & Hex(ucTmpBytes(0)) & Hex(ucTmpBytes(1)).PadLeft(2, "0"c)
                 txtRcvData.Text = txtRcvData.Text & "; Protocol:0x" & Hex(ucTmpBytes(2)) & Hex(ucTmpBytes(3)).PadLeft(2, "0"c)
@@ -69,7 +69,7 @@ Partial Public Class frmMain
                 If Val(lblDebugTime.Text) > Val(lblMaxTime.Text) Then lblMaxTime.Text = lblDebugTime.Text
                 If chkERpause.Checked = True And ucTmpBytes(7) > 128 Then System.Windows.Forms.Application.DoEvents()
             Else
-                If tabMain.SelectedIndex = 1 Then
+                If tabMain.SelectedIndex = TABSEM_IDX Then
                     For I = 0 To UpLim
                         If UpLim > I Then
                             ' Byte 10 is dropped so that a carriage return alone starts a new
@@ -84,7 +84,7 @@ Partial Public Class frmMain
                             Exit For
                         End If
                     Next I
-                ElseIf tabMain.SelectedIndex = 3 Then 'Details
+                ElseIf tabMain.SelectedIndex = TABCFG_IDX Then 'Details
                     If ucTmpBytes(0) = &H40 Then '@version incoming
                         If ucTmpBytes(1) = &H56 And ucTmpBytes(2) = &H45 And ucTmpBytes(3) = &H52 Then
                             ' Seven version characters follow the three tag bytes, so this reply
@@ -317,7 +317,7 @@ Partial Public Class frmMain
                         End If
                     Else 'Omit any Ethernet string.
                     End If
-                ElseIf tabMain.SelectedIndex = 4 Then 'Assembly Objects
+                ElseIf tabMain.SelectedIndex = TABEIP_IDX Then 'Assembly Objects
                     ' Values sit at a four-byte stride, two characters each, starting at index 3.
                     ' Slot s uses bytes 3+4s and 4+4s, so cboAOins112_8 (slot 16) reads bytes 67
                     ' and 68. Slots 3, 4 and 15 are not read. The reply must hold at least 85
@@ -377,7 +377,7 @@ Partial Public Class frmMain
                         End If
                         cmdSetIOtest.Enabled = True
                     End If
-                ElseIf tabMain.SelectedIndex = 5 Then 'IO Upicker
+                ElseIf tabMain.SelectedIndex = TABPNIO_IDX Then 'IO Upicker
                     If ucTmpBytes(0) = &H83 And ucTmpBytes(1) = &H3B Then
                         For Each uctrlObj In Me.tabIOouts.Controls
                             If TypeOf uctrlObj Is Label Then
@@ -418,11 +418,11 @@ Partial Public Class frmMain
 
             ' Replies on tab 2 and tab 6 were already decoded as a header above; this step runs
             ' after that.
-            If tabMain.SelectedIndex = 6 Or tabMain.SelectedIndex = 2 Then 'We are sending out of this App only from a SendTo-RxTx tab.
+            If tabMain.SelectedIndex = TABTEST_IDX Or tabMain.SelectedIndex = TABMODBUS_IDX Then 'We are sending out of this App only from a SendTo-RxTx tab.
                 ' ucRespData must be at least as long as the reply, or Array.Copy throws and the
                 ' Catch shows it.
                 Array.Copy(ucTmpBytes, ucRespData, ucTmpBytes.Length)
-                If tabMain.SelectedIndex = 2 Then
+                If tabMain.SelectedIndex = TABMODBUS_IDX Then
                     Call ReceiveMODBUS(strCaller)
                     ' Cleared after each handled reply so the next reply is not passed the same
                     ' caller.

@@ -23,7 +23,7 @@ Partial Public Class frmMain
         Try
             ' The handler only acts while tab index 5 is selected, so changes to the selection on
             ' other tabs are ignored.
-            If Not (tabMain.SelectedIndex = 5) Then Exit Sub
+            If Not (tabMain.SelectedIndex = TABPNIO_IDX) Then Exit Sub
             ' The list is cleared and Add is disabled before any rebuild, so a register with no
             ' matching label leaves both empty.
             Dim cboMnem As ComboBox = If(blnOuts, cboPNmnem, cboPNmnem2)
