@@ -118,7 +118,7 @@ Partial Public Class frmCyriRioProgrammer
         Dim drResult As System.Windows.Forms.DialogResult
         With PrintDialog1
             ' TabType is indexed from 1, hence SelectedIndex + 1.
-            If TabType(tbEditor_Terminal.SelectedIndex + 1).Type = 1 Then
+            If TabType(tbEditor_Terminal.SelectedIndex + 1).Type = TabID.eDocument Then
                 .AllowSelection = False
                 .AllowCurrentPage = False
                 .AllowSomePages = False
@@ -144,7 +144,7 @@ Partial Public Class frmCyriRioProgrammer
         Dim rtb As RichTextBoxEx
         ' Only editor tabs (Type 1) draw anything. Other tabs print one empty page because
         ' HasMorePages stays False.
-        If TabType(tbEditor_Terminal.SelectedIndex + 1).Type = 1 Then
+        If TabType(tbEditor_Terminal.SelectedIndex + 1).Type = TabID.eDocument Then
             rtb = CTLe(TabType(tbEditor_Terminal.SelectedIndex + 1).TypePtr).rtbEditor
             ' FormatRange returns the index of the first character that did not fit, so the next
             ' PrintPage resumes there. BeginPrint resets it to 0 for each job.

@@ -15,7 +15,7 @@ Partial Public Class frmCyriRioProgrammer
         For i = 1 To iTabCt
             If i = iTab Then                                                                         ' Tab to be removed found
                 bChangeTerminal = True
-                If TabType(iTab).Type = 1 Then                                                       ' processing Editor
+                If TabType(iTab).Type = TabID.eDocument Then                                                       ' processing Editor
                     iTabType = 1
                     If Doc_Win(TabType(iTab).TypePtr).Changed Then
                         QuerySaveEdit(TabType(iTab).TypePtr, Doc_Win(TabType(iTab).TypePtr).Name)    ' Check to single save
@@ -115,7 +115,7 @@ Partial Public Class frmCyriRioProgrammer
         tbEditor_Terminal.SelectedIndex = 0
         ' The first tab decides the starting state. Breakpoints are enabled only when it is an
         ' editor.
-        If TabType(1).Type = 1 Then
+        If TabType(1).Type = TabID.eDocument Then
             iActiveDoc = TabType(1).TypePtr
             tsbtnBP.Enabled = True
         Else
@@ -150,7 +150,7 @@ Partial Public Class frmCyriRioProgrammer
     Private Sub copy_Click(ByVal sender As Object, _
                            ByVal e As System.EventArgs) Handles copy.Click, tsbtnCopy.Click
 
-        If TabType(iSelectedTab).Type = 1 Then                                                  ' in editor
+        If TabType(iSelectedTab).Type = TabID.eDocument Then                                                  ' in editor
             With CTLe(iActiveDoc).rtbEditor
                 If .SelectionLength > 0 Then .Copy()
             End With
@@ -186,7 +186,7 @@ Partial Public Class frmCyriRioProgrammer
     Private Sub paste_Click(ByVal sender As Object, _
                             ByVal e As System.EventArgs) Handles paste.Click, tsbtnPaste.Click
 
-        If TabType(iSelectedTab).Type = 1 Then                                                  ' in editor
+        If TabType(iSelectedTab).Type = TabID.eDocument Then                                                  ' in editor
             With CTLe(iActiveDoc)
                 .PasteClipboard()
             End With
@@ -231,7 +231,7 @@ Partial Public Class frmCyriRioProgrammer
     Private Sub tsbtnProperties_Click(ByVal sender As Object, _
                                       ByVal e As System.EventArgs) Handles tsbtnProperties.Click
         ' SelectedIndex is 0-based while TabType is 1-based, hence the + 1.
-        If TabType(tbEditor_Terminal.SelectedIndex + 1).Type = 1 Then
+        If TabType(tbEditor_Terminal.SelectedIndex + 1).Type = TabID.eDocument Then
             CTLe(iActiveDoc).Get_Set_Editor_Settings()
         Else
             CTLt(iActiveCom).Get_Set_Terminal_Settings(sender)

@@ -11,7 +11,7 @@ Public Class frmErrorLists
 
             lvErrorList.Columns(0).Width = 38
 
-            If TabType(.iSelectedTab).Type = 1 Then
+            If TabType(.iSelectedTab).Type = TabID.eDocument Then
                 iTemp = .iSelectedTab
                 iTemp = Doc_Win(TabType(.iSelectedTab).TypePtr).Device
             Else
