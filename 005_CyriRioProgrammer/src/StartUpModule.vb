@@ -1363,7 +1363,7 @@ L0:
         Dim VAR As USER_VAR
         Dim FL As FNDLBL
         Dim iTab As Integer
-        Dim yrtf As New RichTextBoxEx
+        Dim yrtf As RichTextBoxEx
         Dim strLbl As String = ""
         Dim strRtn As String = ""
         Dim strVa As String = ""
@@ -1383,7 +1383,6 @@ L0:
         strRtn = ""
         strVa = ""
         strSu = ""
-        yrtf = New RichTextBoxEx
         ' yrtf refers to the active document's editor, so every insertion below changes the
         ' document itself.
         yrtf = CTLe(iActiveDoc).rtbEditor
@@ -2006,8 +2005,7 @@ L0:
         End If
     End Sub
     Friend Sub FillWVars(ByRef cboVar As ComboBox, ByVal iDevice As Integer)
-        Dim IRWV(0) As MCode_VAR
-        IRWV = IRWVars
+        Dim IRWV() As MCode_VAR = IRWVars
         Dim i As Integer
         If Not IsNothing(IRWV) Then
             With cboVar.Items
@@ -2027,8 +2025,7 @@ L0:
         'Purpose:   Update variables in variables combo box.
         'Inputs:    cboVar.            ComboBox where variables are placed.
         '           iDevice.           Type of device we want variables for.  
-        Dim IRWV(0) As MCode_VAR
-        IRWV = IRWVars
+        Dim IRWV() As MCode_VAR = IRWVars
         Dim i As Integer
         If Not IsNothing(IRWV) Then
             With cboVar.Items
@@ -2048,8 +2045,7 @@ L0:
     ''' Applies the same filter as FillVars, for a tool-strip combo box.
     ''' </summary>
     Friend Sub FillVarsT(ByRef tscboVar As ToolStripComboBox, ByVal iDevice As Integer)
-        Dim IRWV(0) As MCode_VAR
-        IRWV = IRWVars
+        Dim IRWV() As MCode_VAR = IRWVars
         Dim i As Integer
         If Not IsNothing(IRWV) Then
             With tscboVar.Items
