@@ -1,5 +1,4 @@
 #Disable Warning BC42105 ' Function doesn't return a value on all code paths
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 

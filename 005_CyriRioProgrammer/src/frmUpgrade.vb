@@ -298,7 +298,7 @@ Public Class frmUpgrade
 
                 ReDim Preserve Sline(Pt)
                 istring1 = Microsoft.VisualBasic.Mid(strTemp, 2, 1)
-                istring2 = CStr("&H" & Mid(strTemp, 3, 2))
+                istring2 = "&H" & Mid(strTemp, 3, 2)
                 m = CInt(istring1)
                 n = CInt(istring2)
                 If m = 3 And n = &H15 Then
@@ -307,7 +307,7 @@ Public Class frmUpgrade
                     iinst = Pt
                     strMem_ADD_Loc = LineInput(VER)
                     m = Microsoft.VisualBasic.Mid(strMem_ADD_Loc, 2, 1)
-                    n = CStr("&H" & Mid(strMem_ADD_Loc, 3, 2))
+                    n = "&H" & Mid(strMem_ADD_Loc, 3, 2)
                     Dim lAddr As Long = CType("&H" & Mid(strMem_ADD_Loc, 5, 8), Long)
                     If m = 3 And n = &H15 And lAddr = (lADD_Loc + 16) Then
                         strTemp &= Mid(strMem_ADD_Loc, 13, strMem_ADD_Loc.Length - 14)
@@ -320,7 +320,7 @@ Public Class frmUpgrade
 
                     Dim iChecksum As UInt32 = 0
                     For iADD_Ctr = 3 To strTemp.Length Step 2
-                        Dim iByte As Integer = CInt(CStr("&H" & Mid(strTemp, iADD_Ctr, 2)))
+                        Dim iByte As Integer = CInt("&H" & Mid(strTemp, iADD_Ctr, 2))
                         iChecksum = iChecksum + iByte
                     Next
                     'Add Checksum into line
