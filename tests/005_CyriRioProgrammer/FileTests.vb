@@ -22,7 +22,7 @@ Public Class FileTests
                 ed.rtbEditor.Text = String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(i) "Mr " & i))
                 GetType(Control).GetMethod("OnClick", NP).Invoke(Frm.tbEditor_Terminal, {EventArgs.Empty})
             End Sub)
-        Dialog(Sub() Frm.mnuPrint.PerformClick(), Sub(f) CType(f.AcceptButton, Button).PerformClick())
+        Dialog(Sub() Frm.mnuPrint.PerformClick(), Sub(f) f.AcceptButton.PerformClick())
         WaitFor(Function() File.Exists(Printed) AndAlso File.ReadAllText(Printed).Contains("%%EOF"), 20000)
         Assert.InRange(File.ReadAllLines(Printed).Count(Function(l) l.StartsWith("%%Page: ")), 2, 19)
         ' The pages hold the program: cairo shows each line as a TJ array of its pieces, e.g.

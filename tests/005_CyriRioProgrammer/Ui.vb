@@ -24,7 +24,7 @@ Public Module Ui
         If TypeOf f Is frmMDMsgBox AndAlso f.Visible Then
             Dim box As frmMDMsgBox = CType(f, frmMDMsgBox)
             KeepMsg(box.Text & ": " & box.lblMessage.Text)
-            CType(box.AcceptButton, Button).PerformClick()
+            box.AcceptButton.PerformClick()
         ElseIf f.Modal AndAlso onDialog IsNot Nothing Then
             Dim act As Action(Of Form) = onDialog
             onDialog = Nothing
