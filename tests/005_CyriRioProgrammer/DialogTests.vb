@@ -55,6 +55,23 @@ Public Class DialogTests
         Assert.Equal({"VA Qz = 3"}, Lines(ed))
         Assert.Equal(TBLTYPE.GBL_LBL, Run(Function() wFindLabel("QZ", True, DummyUV, 1).Table))
     End Sub
+    ''' <summary>An overwritten user variable reaches the program's variables on Set, not on Cancel.</summary>
+    <Fact>
+    Public Sub UserVariableOverwriteTakesEffectOnSetOnly()
+        Dim ed As userctlEditor = ProgramOf("VA Qq = 1")
+        For Each strButton As String In {"btnCancel", "btnSet"}
+            Dialog(Sub() Frm.btnUserVariables.PerformClick(),
+                   Sub(f)
+                       Dim d As frmGlobalUserVars = CType(f, frmGlobalUserVars)
+                       d.txtName.Text = "QQ"
+                       d.txtValue.Text = "5"
+                       Click(d, "btnNew")
+                       Click(d, strButton)
+                   End Sub)
+            Assert.Equal(If(strButton = "btnSet", "5", "1"), Run(Function() ed.GlobalUV(1).UV_Value))
+        Next
+    End Sub
+
     ''' <summary>Call Sub refuses an empty destination and takes the label that it shows.</summary>
     <Fact>
     Public Sub CallSubNeedsADestination()
