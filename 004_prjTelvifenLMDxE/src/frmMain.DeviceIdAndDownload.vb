@@ -6,7 +6,8 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' The box shows the local end point, then the remote one. cmdSetAsyObj is disabled on connect
-    ''' and blnFreshConn is set. On disconnect only the button and box are reset.
+    ''' and blnFreshConn is set. On disconnect only the button and box are reset and broadcast is
+    ''' enabled again.
     ''' </summary>
     Private Sub ProcConnected(ByVal blnConnected As Boolean, ByVal sock As System.Net.Sockets.Socket) Handles csSock.Connected
         'Process the connected event - update label or button.

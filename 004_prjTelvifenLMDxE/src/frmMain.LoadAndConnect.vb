@@ -374,12 +374,7 @@ Partial Public Class frmMain
 
             End If
         Catch ex As System.Exception
-            If Not csSock.IsConnected Then
-                cmdConnect.Text = "Connect"
-                cmdConnect.ForeColor = Color.Black
-                txtConnectBox.Text = ""
-                cmdUDP_Brdcst.Enabled = True
-            End If
+            If Not csSock.IsConnected Then ProcConnected(False, Nothing)
             MsgBox(ex.ToString)
         End Try
 
