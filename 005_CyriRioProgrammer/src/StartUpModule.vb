@@ -1672,6 +1672,13 @@ L0:
     End Sub
 
     ''' <summary>
+    ''' Whether strText is a number that CLng can take: IsNumeric, and inside Long's range.
+    ''' </summary>
+    Friend Function bIsLongNumber(ByVal strText As String) As Boolean
+        Return IsNumeric(strText) AndAlso Math.Abs(CDbl(strText)) < Long.MaxValue
+    End Function
+
+    ''' <summary>
     ''' Checks whether strName has the shape of a name. The first character must not be a digit.
     ''' Without parentheses a name has at most 3 characters, and a third character requires
     ''' characters 2 and 3 to form a number from 0 to 31: V31 passes, V32 and Vab fail. With "(" in

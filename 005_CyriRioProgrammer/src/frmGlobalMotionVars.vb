@@ -150,7 +150,7 @@ Public Class frmGlobalMotionVars
 
     Private Sub txtAccel_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAccel.TextChanged
         Dim txt As TextBox = txtAccel
-        If IsNumeric(txt.Text) AndAlso Math.Abs(CDbl(txt.Text)) < Long.MaxValue Then
+        If bIsLongNumber(txt.Text) Then
             ' A decimal passes IsNumeric, and CLng rounds halves to even. So "2.5" becomes 2, and
             ' "0.4" becomes 0, which is rejected.
             If CLng(txt.Text) > 0 Then
@@ -178,7 +178,7 @@ Public Class frmGlobalMotionVars
 
     Private Sub txtDecel_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDecel.TextChanged
         Dim txt As TextBox = txtDecel
-        If IsNumeric(txt.Text) AndAlso Math.Abs(CDbl(txt.Text)) < Long.MaxValue Then
+        If bIsLongNumber(txt.Text) Then
             If CLng(txt.Text) > 0 Then
                 iValid = iValid Or &H2
                 LocalDecel.MO_Value = CLng(txt.Text)
@@ -202,7 +202,7 @@ Public Class frmGlobalMotionVars
 
     Private Sub txtVI_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVI.TextChanged
         Dim txt As TextBox = txtVI
-        If IsNumeric(txt.Text) AndAlso Math.Abs(CDbl(txt.Text)) < Long.MaxValue Then
+        If bIsLongNumber(txt.Text) Then
             If CLng(txt.Text) > 0 Then
                 iValid = iValid Or &H4
                 LocalVI.MO_Value = CLng(txt.Text)
@@ -226,7 +226,7 @@ Public Class frmGlobalMotionVars
 
     Private Sub txtVM_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVM.TextChanged
         Dim txt As TextBox = txtVM
-        If IsNumeric(txt.Text) AndAlso Math.Abs(CDbl(txt.Text)) < Long.MaxValue Then
+        If bIsLongNumber(txt.Text) Then
             If CLng(txt.Text) > 0 Then
                 iValid = iValid Or &H8
                 LocalVM.MO_Value = CLng(txt.Text)

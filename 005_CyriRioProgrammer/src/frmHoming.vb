@@ -116,7 +116,7 @@ Public Class frmHoming
 
     Private Sub txtAccel_TextChanged(sender As Object, e As System.EventArgs) Handles txtAccel.TextChanged
         With txtAccel
-            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
+            If bIsLongNumber(.Text) Then
                 ' IsNumeric also accepts decimals, and CLng rounds them. "2.5" becomes 2, and
                 ' "0.4" becomes 0, which fails the check below.
                 If CLng(.Text) > 0 Then
@@ -144,7 +144,7 @@ Public Class frmHoming
 
     Private Sub txtDecel_TextChanged(sender As Object, e As System.EventArgs) Handles txtDecel.TextChanged
         With txtDecel
-            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
+            If bIsLongNumber(.Text) Then
                 If CLng(.Text) > 0 Then
                     iValid = iValid Or &H4
                     LocalDecel.MO_Value = CLng(.Text)
@@ -170,7 +170,7 @@ Public Class frmHoming
 
     Private Sub txtVI_TextChanged(sender As Object, e As System.EventArgs) Handles txtVI.TextChanged
         With txtVI
-            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
+            If bIsLongNumber(.Text) Then
                 If CLng(.Text) > 0 Then
                     iValid = iValid Or &H8
                     LocalVI.MO_Value = CLng(.Text)
@@ -196,7 +196,7 @@ Public Class frmHoming
 
     Private Sub txtVM_TextChanged(sender As Object, e As System.EventArgs) Handles txtVM.TextChanged
         With txtVM
-            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
+            If bIsLongNumber(.Text) Then
                 If CLng(.Text) > 0 Then
                     iValid = iValid Or &H10
                     LocalVM.MO_Value = CLng(.Text)

@@ -138,7 +138,7 @@ Public Class frmMoveTo
 
     Private Sub txtAccel_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAccel.TextChanged
         With txtAccel
-            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
+            If bIsLongNumber(.Text) Then
                 ' IsNumeric accepts fractions and CLng rounds them, so "0.4" becomes 0 and is
                 ' marked invalid. "2.5" becomes 2, because ties round to even.
                 If CLng(.Text) > 0 Then
@@ -166,7 +166,7 @@ Public Class frmMoveTo
 
     Private Sub txtDecel_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDecel.TextChanged
         With txtDecel
-            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
+            If bIsLongNumber(.Text) Then
                 If CLng(.Text) > 0 Then
                     iValid = iValid Or 4
                     LocalDecel.MO_Value = CLng(.Text)
@@ -192,7 +192,7 @@ Public Class frmMoveTo
 
     Private Sub txtVI_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVI.TextChanged
         With txtVI
-            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
+            If bIsLongNumber(.Text) Then
                 If CLng(.Text) > 0 Then
                     iValid = iValid Or 8
                     LocalVI.MO_Value = CLng(.Text)
@@ -218,7 +218,7 @@ Public Class frmMoveTo
 
     Private Sub txtVM_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVM.TextChanged
         With txtVM
-            If IsNumeric(.Text) AndAlso Math.Abs(CDbl(.Text)) < Long.MaxValue Then
+            If bIsLongNumber(.Text) Then
                 If CLng(.Text) > 0 Then
                     iValid = iValid Or &H10
                     LocalVM.MO_Value = CLng(.Text)

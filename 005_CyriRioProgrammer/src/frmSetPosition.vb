@@ -14,7 +14,7 @@ Public Class frmSetPosition
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
         Dim lPos As Long
 
-        If txtPosition.Text.Length > 0 AndAlso Not (IsNumeric(txtPosition.Text) AndAlso Math.Abs(CDbl(txtPosition.Text)) < Long.MaxValue) Then
+        If txtPosition.Text.Length > 0 AndAlso Not bIsLongNumber(txtPosition.Text) Then
             txtPosition.Focus()
             Exit Sub
         End If

@@ -135,7 +135,7 @@ Public Class frmSlewAt
         If IsNumeric(txt.Text) Then        'numeric value??
             ' CLng rounds half to even, so "2.5" is stored as 2 and "0.4" rounds to 0 and is
             ' rejected. This applies to all four motion boxes.
-            If CDbl(txt.Text) > 0 AndAlso CDbl(txt.Text) < Long.MaxValue AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
+            If bIsLongNumber(txt.Text) AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
                 iValid = iValid Or &H2 'set Vaild bit for Accel
                 LocalAccel.MO_Value = CLng(txt.Text)        'update local instance of current
                 If LocalAccel.MO_Value <> CurrentAccel.MO_Value Then
@@ -164,7 +164,7 @@ Public Class frmSlewAt
         Dim txt As TextBox
         txt = txtDecel
         If IsNumeric(txt.Text) Then        'numeric value??
-            If CDbl(txt.Text) > 0 AndAlso CDbl(txt.Text) < Long.MaxValue AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
+            If bIsLongNumber(txt.Text) AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
                 iValid = iValid Or &H4 'set Vaild bit for Decel
                 LocalDecel.MO_Value = CLng(txt.Text)        'update local instance of current
                 If LocalDecel.MO_Value <> CurrentDecel.MO_Value Then
@@ -191,7 +191,7 @@ Public Class frmSlewAt
         Dim txt As TextBox
         txt = txtVI
         If IsNumeric(txt.Text) Then        'numeric value??
-            If CDbl(txt.Text) > 0 AndAlso CDbl(txt.Text) < Long.MaxValue AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
+            If bIsLongNumber(txt.Text) AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
                 iValid = iValid Or &H8 'set Vaild bit for VI
                 LocalVI.MO_Value = CLng(txt.Text)        'update local instance of current
                 If LocalVI.MO_Value <> CurrentVI.MO_Value Then
@@ -218,7 +218,7 @@ Public Class frmSlewAt
         Dim txt As TextBox
         txt = txtVM
         If IsNumeric(txt.Text) Then        'numeric value??
-            If CDbl(txt.Text) > 0 AndAlso CDbl(txt.Text) < Long.MaxValue AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
+            If bIsLongNumber(txt.Text) AndAlso CLng(txt.Text) > 0 Then     'yes, check limits
                 iValid = iValid Or &H10 'set Vaild bit for VM
                 LocalVM.MO_Value = CLng(txt.Text)        'update local instance of current
                 If LocalVM.MO_Value <> CurrentVM.MO_Value Then
