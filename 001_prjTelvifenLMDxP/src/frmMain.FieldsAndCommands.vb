@@ -534,6 +534,7 @@ Partial Public Class frmMain
                         MsgBox("Stop motion before setting factory defaults.", MsgBoxStyle.Exclamation, "Restore Defaults While in Motion Error")
                     Else : cmdFindCom_Click(0, e)
                     End If
+                    cmdRecall.Enabled = True
 
                     'Grey out Restore previous button and uncheck
                     radRestoPrev.Enabled = False    'Grey out Restore previous settings button
@@ -565,6 +566,7 @@ Partial Public Class frmMain
 
         Catch myException As Exception
             MsgBox(myException.ToString)
+            cmdRecall.Enabled = True
         End Try
 
     End Sub

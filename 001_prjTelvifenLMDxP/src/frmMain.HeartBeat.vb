@@ -63,6 +63,7 @@ Partial Public Class frmMain
                     Else
                         txtER.ForeColor = Color.Red
                     End If
+                    txtER.Text = strER
                     'Get Instantaneous amps
                     serWrite("PR IT" & Chr(iMsgTerm))
                     msDelay(75)

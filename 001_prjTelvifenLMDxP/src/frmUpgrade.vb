@@ -156,6 +156,7 @@ Public Class frmUpgrade
             Select Case btnUpgrade.Text
                 Case "Upgrade", "Failed"
                     txtDebug.Text = ""
+                    bAbort = False
                     btnUpgrade.Text = "Abort"
                     If Not bUpgrade_Connect() Then
                         btnUpgrade.Text = "Failed"
@@ -369,7 +370,7 @@ Public Class frmUpgrade
         tsslRx.Text = ""
         tsslTx.Text = ""
 
-        bReturn = Not bError
+        bReturn = Not bError And Not bAbort
         Return bReturn
     End Function
 

@@ -113,11 +113,22 @@ Public Class DriveTests
                 Frm.cmdSL.PerformClick()
                 Frm.tabMain.SelectedTab = Frm.tbgDeviceID
                 Frm.radRestoDef.Checked = True
-                Frm.cmdRestore.PerformClick()
+                Frm.chkPScan.Checked = True
             End Sub)
+        ' Restore goes in between two scan pulses, as a click does: the drive refuses it with error
+        ' 72, which the next pulse shows, and Recall can be used again.
+        Assert.True(WaitFor(Function() Run(Function()
+                                               If blnInInterrupt Then Return False
+                                               Frm.cmdRestore.PerformClick()
+                                               Return True
+                                           End Function)))
         Assert.Contains("Stop motion before setting factory defaults.", TakeMsgs())
+        Assert.True(Run(Function() Frm.cmdRecall.Enabled))
+        Assert.True(WaitFor(Function() Run(Function() Frm.txtER.Text) = "72"))
+        Run(Sub() Frm.chkPScan.Checked = False)
+        WaitFor(Function() Not Run(Function() blnInInterrupt))
         Run(Sub()
-                Frm.mnuFaultFrame.PerformClick()
+                If Not Frm.fraError.Visible Then Frm.mnuFaultFrame.PerformClick()
                 Frm.cmdERreset.PerformClick()
             End Sub)
         Assert.Equal("0", Run(Function() Frm.txtER.Text))

@@ -78,6 +78,33 @@ Public Class UpgradeAndFilesTests
     End Sub
 
     ''' <summary>
+    ''' Abort during the transfer ends the run as Failed, not Done, and the retry that Failed offers
+    ''' runs to the end.
+    ''' </summary>
+    <Fact>
+    Public Sub Upgrade_AbortedRunFailsAndTheRetryCompletes()
+        StartDrive()
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "upgrade" & Guid.NewGuid.ToString("N") & ".mot")
+        File.WriteAllLines(strFile, strRecords.Concat(Enumerable.Repeat(strRecords(2), 100)))
+        upgradeStep = WithFile(Frm.ofdOpenUpgrade, strFile, Sub() Frm.mnuUpgrade.PerformClick())
+        WaitFor(Function() Application.OpenForms.OfType(Of frmUpgrade).Any, 10000)
+        Dim upg As frmUpgrade = Run(Function() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault)
+        Dim firstRun As IAsyncResult = upg.BeginInvoke(New Action(Sub() upg.btnUpgrade.PerformClick()))
+        Try
+            Assert.True(WaitFor(Function() Run(Function() upg.tsslProgressBar.Value) > 0, 20000))
+            Run(Sub() upg.btnUpgrade.PerformClick())
+            Assert.True(firstRun.AsyncWaitHandle.WaitOne(20000))
+            Assert.Equal("Failed", Run(Function() upg.btnUpgrade.Text))
+            Run(Sub() upg.btnUpgrade.PerformClick())
+            Assert.Equal("Done", Run(Function() upg.btnUpgrade.Text))
+        Finally
+            Run(Sub() upg.btnCancel.PerformClick())
+            upgradeStep.AsyncWaitHandle.WaitOne(5000)
+            File.Delete(strFile)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Save writes the screen's values; after the fields are put back, Open brings the saved values
     ''' back, marks the ones that differ from the drive's Blue, and saves to the same file again.
     ''' </summary>
