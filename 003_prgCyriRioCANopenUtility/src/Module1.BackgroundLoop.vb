@@ -523,13 +523,13 @@ Partial Module Module1
                 dTime = (Timer * 1000) - tNow
             Loop Until ((reply = 0) Or (dTime >= 511) Or (dTime < 0))
 
-            ' Tag "W" writes and then reads the status back in the same call. If the call is
-            ' entered with Tag "R", i stays 0 and subindex 0 is read.
+            ' Tag "W" writes and then reads the status back in the same call; Tag "R" alone reads it.
             Form1.Cmd1SaveWindow.Tag = "R"
 
         End If
 
         If Form1.Cmd1SaveWindow.Tag = "R" Then
+            i = 1
             Form1.Text1Idx1010h1Status.Text = fHex(Read_Index(&H1010, i, True), 4)
             Form1.Text1Idx1010h1Status.Text = fHex(Read_Index(&H1010, i, True), 4)
             Form1.Cmd1SaveWindow.Tag = ""
