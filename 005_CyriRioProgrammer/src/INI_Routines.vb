@@ -522,9 +522,9 @@ Module INI_Routines
 
         strSecName = "LastOpened"
 
-        ' History is written only when RemFileHistory is greater than 0. Otherwise [LastOpened]
-        ' stays empty in the new file.
-        If iCyriRioPgmmr_Rem_FileHistory > 0 Then
+        ' History is written only when RemFileHistory is not 0 (the default -1 remembers it), as
+        ' AddFile keeps it. Otherwise [LastOpened] stays empty in the new file.
+        If iCyriRioPgmmr_Rem_FileHistory <> 0 Then
 
             ' strFile_History is used from index 1. FileHistoryCt in [Setup] gives the number of
             ' entries.

@@ -808,8 +808,8 @@ Module StartUpModule
     ''' Shows the save dialog when iMode is SAVE_FILE, otherwise the open dialog. The chosen name
     ''' goes into the variable picked by iDest: 1 capture, 2 comm, 3 preferences, 4 upgrade, 5
     ''' active document, 6 new file, 7 source/destination. Returns Yes when a name was stored, No
-    ''' when an upgrade file is rejected, and Cancel otherwise, including for iDest 0 and an empty
-    ''' name.
+    ''' when an upgrade file is rejected, and Cancel otherwise, including for a cancelled dialog,
+    ''' iDest 0 and an empty name.
     ''' </summary>
     Friend Function drGet_File(ByVal iMode As Integer, ByVal iDest As Integer, ByVal strFileName As String) As DialogResult
         Dim drShow As DialogResult
@@ -828,7 +828,7 @@ Module StartUpModule
             End If
         End With
         With Dialog
-            If Not IsNothing(.FileName) Then
+            If Not IsNothing(.FileName) And drShow = DialogResult.OK Then
                 If .filename.length > 0 Then
                     ' Opening needs an existing file; saving may name a new one.
                     If File.Exists(.filename) Or iMode = SAVE_FILE Then

@@ -184,7 +184,7 @@ Partial Public Class frmCyriRioProgrammer
                 gbGlobal.Text = "Global"
 
                 bPgmming(iActiveDoc) = False
-                bGlobal(iActiveDoc) = False
+                bGlobal(iActiveDoc) = True
 
             End If
         End With

@@ -76,7 +76,8 @@ Public Class frmFind
 
                 If .SelectionLength > 0 Then
                     ' The selection, normally the last match found, is overwritten before
-                    ' searching onward.
+                    ' searching onward; the search start moves with the text after it.
+                    iIndex += cboReplace.Text.Length - .SelectionLength
                     .SelectedText = cboReplace.Text
                 End If
 

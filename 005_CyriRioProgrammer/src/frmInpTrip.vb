@@ -24,10 +24,11 @@ Public Class frmInpTrip
             txtPgmComment.Enabled = False
         End If
 
-        ' Both bits start set, so the form counts as valid until a TextChanged handler clears a
-        ' bit.
+        ' Both bits start set but for an empty destination, so the form counts as valid until a
+        ' TextChanged handler clears a bit.
         iValid = 3 'iValid is a one byte vector.  A bit is set for each component that is valid
         ' bit 0 = label valid,  bit 1 = Destination Label Valid 
+        If cboDestinationLbl.Text.Length = 0 Then iValid = iValid And 1
 
         cboInput.SelectedIndex = 0
     End Sub
@@ -103,7 +104,7 @@ Public Class frmInpTrip
             Dim FNDL As FNDLBL, sString As String
             sString = .Text.ToUpper
             ' A destination equal to the label typed above is rejected.
-            If bTestLabel(sString) And (sString <> txtLabel.Text) Then 'text field changed, validate the label
+            If sString.Length > 0 AndAlso bTestLabel(sString) And (sString <> txtLabel.Text) Then 'text field changed, validate the label
                 FNDL = wFindLabel(sString, True, DummyUV, ANSI_Win(iActiveCom).Device)
                 If (FNDL.Table = 0) Then
                     TripUV.UV_Name = sString

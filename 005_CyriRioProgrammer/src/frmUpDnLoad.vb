@@ -287,8 +287,9 @@ Public Class frmUpDnLoad
         iFileNum = 0
 
         ' Every runtime error in this handler falls through to the next statement, so a failed
-        ' Open, Connect, Read or file call does not stop the sequence, and the handler still
-        ' reaches the closing steps and the Dispose at the end.
+        ' Read or file call does not stop the sequence, and the handler still reaches the closing
+        ' steps and the Dispose at the end. A port that does not open or connect is reported and
+        ' ends the upload as Abort does, the file named for it left as it was over serial.
         On Error Resume Next
 
 
@@ -331,6 +332,7 @@ Public Class frmUpDnLoad
                         ' number, because a serial port can have only one open handle.
                         .PortOpen = False
                         spUpDn.Open()
+                        If Not spUpDn.IsOpen Then bAbort = True : MDMsgBox("Upload Aborted:" & vbCrLf & Err.Description, MsgBoxStyle.OkOnly, "Terminal Connection")
                     End With
                 End If
 
@@ -340,7 +342,7 @@ Public Class frmUpDnLoad
                 ' active editor, which is cleared after it offers to save changes.
                 If strTo.Length = 0 Then
                     iFileNum = FreeFile()
-                    FileOpen(iFileNum, strSrcDestFile, OpenMode.Output)
+                    If Not bAbort Then FileOpen(iFileNum, strSrcDestFile, OpenMode.Output)
                 Else
                     ' terminal view
                     If CTLe(iActiveDoc).rtbEditor.Modified Then
@@ -358,6 +360,7 @@ Public Class frmUpDnLoad
                     If ANSI_Win(iActiveCom).TCPIPEnabled Then
                         tClient = New TcpClient
                         tClient.Connect(ANSI_Win(iActiveCom).IPAddress, 503)
+                        If Not tClient.Connected Then bAbort = True : MDMsgBox("Upload Aborted:" & vbCrLf & Err.Description, MsgBoxStyle.OkOnly, "Terminal Connection")
                         tClient.ReceiveTimeout = 1000
                         nwStream = tClient.GetStream
 
@@ -542,6 +545,7 @@ Public Class frmUpDnLoad
                         If ANSI_Win(iActiveCom).TCPIPEnabled Then
                             tClient = New TcpClient
                             tClient.Connect(ANSI_Win(iActiveCom).IPAddress, 503)
+                            If Not tClient.Connected Then bAbort = True : MDMsgBox("Upload Aborted:" & vbCrLf & Err.Description, MsgBoxStyle.OkOnly, "Terminal Connection")
                             tClient.ReceiveTimeout = 1000
                             nwStream = tClient.GetStream
 

@@ -181,6 +181,7 @@ Public Class frmUpgrade
                 End If
                 btnUpgrade.Enabled = True
             Case "Upgrade"
+                bAbort = False
                 btnUpgrade.Text = "Abort"
                 Focus()
                 Application.DoEvents()
@@ -257,7 +258,7 @@ Public Class frmUpgrade
                     Case 1
                         strComm = ""
                         Send_To_Comm("::E26,33" & vbCr)
-                        While strComm.Length < 26
+                        While strComm.Length < 26 And Not (bAbort)
                             Application.DoEvents()
                         End While
 
@@ -337,9 +338,9 @@ Public Class frmUpgrade
             If bFactory Then
                 dStart = Microsoft.VisualBasic.Timer
             End If
-            iPCt = 1
+            iPCt = 0
             bTimedOut = False
-            While (iPCt <= Pt) And Not (bAbort) And Not (bTimedOut) And Not (bError)
+            While (iPCt < Pt) And Not (bAbort) And Not (bTimedOut) And Not (bError)
                 iPCt += 1
                 strTemp = Sline(iPCt)
                 tsslProgressBar.Value = 100.0F * (iPCt / Pt)
@@ -359,7 +360,7 @@ Public Class frmUpgrade
                 strComm = ""
                 Send_To_Comm(strTemp & vbCr)
                 Select Case m
-                    Case 1 To 6
+                    Case 0 To 6
                         While Not (bTimedOut)
                             While (strComm.Length <= strTemp.Length) And Not (bTimedOut)
                                 Application.DoEvents()
@@ -416,7 +417,7 @@ Public Class frmUpgrade
         Timer2.Stop()
         Timer3.Stop()
         tsslRx.Text = "" : tsslTx.Text = ""
-        bUpgrade = Not bError
+        bUpgrade = Not bError And Not bAbort
 
         On Error GoTo 0
 

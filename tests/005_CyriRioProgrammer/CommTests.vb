@@ -54,11 +54,11 @@ Public Class CommTests
         If failure IsNot Nothing Then Throw New Exception("dialog step failed", failure)
     End Sub
 
-    ''' <summary>Answers a file dialog of the main form with a file name, as the user does.</summary>
+    ''' <summary>Answers a file dialog of the main form with a file name, as the user does: types it and presses Open or Save.</summary>
     Private Function FileChosen(dlg As FileDialog, name As String) As Action(Of Form)
         Return Sub(f)
-                   dlg.FileName = name
-                   f.DialogResult = DialogResult.OK
+                   CType(GetType(FileDialog).GetField("fileNameComboBox", NP).GetValue(dlg), ComboBox).Text = name
+                   CType(GetType(FileDialog).GetField("openSaveButton", NP).GetValue(dlg), Button).PerformClick()
                End Sub
     End Function
 
@@ -168,6 +168,9 @@ Public Class CommTests
         Ask(term, "pr ms", "256")
         Run(Sub() Frm.mnuStopCapture.PerformClick())
         Assert.Contains("256", IO.File.ReadAllText(file))
+        ' Cancel in the dialog, which shows that file again, starts no capture.
+        Dialogs(Sub() Frm.mnuCapture.PerformClick(), Sub(f) f.DialogResult = DialogResult.Cancel)
+        Assert.Contains("256", IO.File.ReadAllText(file))
     End Sub
 
     ''' <summary>Find at delay 0.5 s: the device answers only at 9600, and Accept keeps that rate.</summary>
@@ -237,6 +240,18 @@ Public Class CommTests
         Assert.Equal(" LB AA", lines(iPg + 1))
         Assert.Equal("'[END]", lines.Last)
         Assert.True(Run(Function() ANSI_Win(1).Connected))
+        ' Over a port that does not open, the upload says so and writes no file.
+        Run(Sub()
+                CTLt(1).ckbConnect.Checked = False
+                CTLt(1).Get_Set_Terminal_Settings(Nothing)
+                CTLt(1).nudPort.Value = 8
+                CTLt(1).btnSetOK.PerformClick()
+                CTLt(1).ckbConnect.Checked = True
+            End Sub)
+        TakeMsgs()
+        Transfer(Frm.mnuUpload, Nothing, FileChosen(Frm.sfdEditor, file & "2"))
+        Assert.Contains("Upload Aborted", TakeMsgs())
+        Assert.False(IO.File.Exists(file & "2"))
     End Sub
 
     <Fact>
@@ -286,13 +301,15 @@ Public Class CommTests
 
     ''' <summary>
     ''' Opens frmUpgrade as Update Firmware does once the unlock code is taken, and runs Connect, Upgrade
-    ''' and Done with a file of version major.minor whose two contiguous S315 records go as one S325.
+    ''' and Done with a file of version major.minor whose two contiguous S315 records go as one S325
+    ''' (over serial after an S0 header; over TCP the version record comes first).
     ''' </summary>
     Private Sub Upgrade(tcp As Boolean, major As Integer, minor As Integer)
         Dim term As userctlTerminal = Terminal(tcp)
         Dim file As String = Path.Combine(Work, "LMDxM_test.SEM")
-        IO.File.WriteAllLines(file, {SRec("S0", "0000"), SRec("S3", "00001000" & New String("1"c, 32)),
-                                     SRec("S3", "00001010" & New String("2"c, 32)), SRec("S3", "FFFF7FC0" & major.ToString("X2") & "00" & minor.ToString("X2") & "00"), SRec("S7", "00000000")})
+        Dim records() As String = {SRec("S3", "FFFF7FC0" & major.ToString("X2") & "00" & minor.ToString("X2") & "00"), SRec("S3", "00001000" & New String("1"c, 32)),
+                                   SRec("S3", "00001010" & New String("2"c, 32)), SRec("S7", "00000000")}
+        IO.File.WriteAllLines(file, If(tcp, records, {SRec("S0", "0000")}.Concat(records)))
         Dim state As String = ""
         Run(Sub() strUpgd_File = file)
         Dialogs(Sub() Global.CyriRioProgrammer.My.MyProject.Forms.frmUpgrade.ShowDialog(Frm),

@@ -72,11 +72,14 @@ Public Class DialogTests
         Next
     End Sub
 
-    ''' <summary>Call Sub refuses an empty destination and takes the label that it shows.</summary>
+    ''' <summary>Call Sub and Input Trip refuse an empty destination; Call Sub takes the label that it shows.</summary>
     <Fact>
-    Public Sub CallSubNeedsADestination()
+    Public Sub CallSubAndInputTripNeedADestination()
         Dim ed As userctlEditor = NewProgram()
         SetDialog(Of Form)(Frm.btnCallSub)
+        Assert.Empty(Lines(ed))
+        Assert.Contains("One or more Values are Invalid!", TakeMsgs())
+        SetDialog(Of Form)(Frm.btnInputTrip)
         Assert.Empty(Lines(ed))
         Assert.Contains("One or more Values are Invalid!", TakeMsgs())
         Run(Sub() MakeLoad_Cmd("Lb AA", "", True, False))

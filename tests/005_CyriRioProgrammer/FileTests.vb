@@ -34,6 +34,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub SettingsWrittenOnExitReadBackAsWritten()
+        NewProgram()
         Run(Sub()
                 strINI_FileName = Path.Combine(Work, "exit.ltm")
                 Edit_Win(1).TabEn = True
@@ -45,6 +46,8 @@ Public Class FileTests
         Assert.False(GetIniBol("Documents", "AIndent", -1))
         Assert.Equal(Run(Function() Edit_Win(1).BrkNFGnd.ToArgb), GetIniInt("Documents", "BrkNFGnd", 0))
         Assert.Equal("Terminal1", GetIniString("Comm_1", "Name", ""))
+        ' The file history is remembered by default.
+        Assert.Equal(Run(Function() strFile_History(1)), GetIniString("LastOpened", "FILE1", ""))
     End Sub
 
     <Fact>

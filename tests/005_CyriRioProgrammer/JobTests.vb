@@ -34,6 +34,9 @@ Public Class JobTests
         Run(Sub() Frm.btnStartPgmming.PerformClick())
         Assert.Equal({"PG 200", "Lb Aa", "TP = 500, Bb", "H", "PG"}, Lines(ed))
         Assert.Equal("Start Programming", Run(Function() Frm.btnStartPgmming.Text))
+        ' Back in Global, a variable goes to the global list.
+        Run(Sub() MakeLoad_Cmd("VA Zz = 3", "", True, False))
+        Assert.Contains("ZZ", Run(Function() ed.GlobalUV.Take(ed.iGlobalUV_Ct + 1).Skip(1).Select(Function(v) v.UV_Name.ToUpper).ToArray))
         Assert.Equal("Aa", Run(Function() ed.ProgUV(1).UV_Name))
         Assert.Equal("2", Run(Function() ed.ProgUV(1).UV_Value))
         Assert.Contains("Aa", Run(Function() Frm.tscboSelectProgram.Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray))
@@ -61,21 +64,33 @@ Public Class JobTests
         Assert.Equal({"Te = 10"}, Lines(ed))
     End Sub
 
-    <Fact>
-    Public Sub ReplaceAllReplacesEveryMatchAndSaysSoOnce()
-        Dim ed As userctlEditor = ProgramOf("ma 10", "ma 20")
+    ''' <summary>Opens Replace at the program's start, fills what to find and its replacement, and presses the buttons named.</summary>
+    Private Sub Replace(strFind As String, strReplace As String, ParamArray buttons() As String)
         Run(Sub()
-                ed.rtbEditor.Select(0, 0)
+                CTLe(iActiveDoc).rtbEditor.Select(0, 0)
                 Frm.replace.PerformClick()
                 Dim find As frmFind = Application.OpenForms.OfType(Of frmFind).First
-                find.cboFind.Text = "Ma"
-                find.cboReplace.Text = "Mr"
-                find.btnReplaceAll.PerformClick()
+                find.cboFind.Text = strFind
+                find.cboReplace.Text = strReplace
+                For Each strButton As String In buttons
+                    Click(find, strButton)
+                Next
                 find.btnCancel.PerformClick()
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceOneByOneAndReplaceAllReachEveryMatch()
+        Dim ed As userctlEditor = ProgramOf("ma 10", "ma 20")
+        Replace("Ma", "Mr", "btnReplaceAll")
         Threading.Thread.Sleep(300)
         Assert.Equal({"Mr 10", "Mr 20"}, Lines(ed))
         Assert.Equal("Replace All: Replaced 2 occurances of ""Mr"".", TakeMsgs())
+        ' Replace, one match at a time, with a shorter text searches on from the end of it.
+        ed = ProgramOf("ma 100000", "ma 100000")
+        Replace("100000", "1", "btnReplace", "btnReplace", "btnReplace")
+        Assert.Equal({"Ma 1", "Ma 1"}, Lines(ed))
+        Assert.Equal("Find Results: At end of program, continue from begining?", TakeMsgs())
     End Sub
 
     ''' <summary>A whole word is bounded by any character that is not a letter or digit.</summary>
