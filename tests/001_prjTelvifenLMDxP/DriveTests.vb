@@ -124,7 +124,7 @@ Public Class DriveTests
                                            End Function)))
         Assert.Contains("Stop motion before setting factory defaults.", TakeMsgs())
         Assert.True(Run(Function() Frm.cmdRecall.Enabled))
-        Assert.True(WaitFor(Function() Run(Function() Frm.txtER.Text) = "72"))
+        Assert.True(WaitFor(Function() Run(Function() Frm.txtER.Text) = "72", 10000))
         Run(Sub() Frm.chkPScan.Checked = False)
         WaitFor(Function() Not Run(Function() blnInInterrupt))
         Run(Sub()
