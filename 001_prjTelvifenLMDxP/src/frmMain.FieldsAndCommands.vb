@@ -534,7 +534,6 @@ Partial Public Class frmMain
                         MsgBox("Stop motion before setting factory defaults.", MsgBoxStyle.Exclamation, "Restore Defaults While in Motion Error")
                     Else : cmdFindCom_Click(0, e)
                     End If
-                    cmdRecall.Enabled = True
 
                     'Grey out Restore previous button and uncheck
                     radRestoPrev.Enabled = False    'Grey out Restore previous settings button
@@ -566,8 +565,9 @@ Partial Public Class frmMain
 
         Catch myException As Exception
             MsgBox(myException.ToString)
-            cmdRecall.Enabled = True
         End Try
+        ' Recall is available again however the restore ended.
+        cmdRecall.Enabled = True
 
     End Sub
 

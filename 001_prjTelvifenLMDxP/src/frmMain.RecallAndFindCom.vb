@@ -147,15 +147,15 @@ Partial Public Class frmMain
                     cmdFindCom_Click(0, e)
                 End If
                 ' The restore-previous option is cleared after either outcome, since the values it
-                ' referred to may no longer match the drive; Recall is available again after either.
-                cmdRecall.Enabled = True
+                ' referred to may no longer match the drive.
                 radRestoPrev.Enabled = False
                 radRestoPrev.Checked = False
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
-            cmdRecall.Enabled = True
         End Try
+        ' Recall is available again however the restore ended.
+        cmdRecall.Enabled = True
     End Sub
 
     ''' <summary>

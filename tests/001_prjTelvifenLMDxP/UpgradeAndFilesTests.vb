@@ -32,16 +32,23 @@ Public Class UpgradeAndFilesTests
             End Sub)
     End Function
 
+    ''' <summary>Writes the lines to a new file (its name is returned) and picks it through Help ▸ Upgrade.</summary>
+    Private Function OpenUpgrade(strLines As IEnumerable(Of String), ByRef upg As frmUpgrade) As String
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "upgrade" & Guid.NewGuid.ToString("N") & ".mot")
+        File.WriteAllLines(strFile, strLines)
+        upgradeStep = WithFile(Frm.ofdOpenUpgrade, strFile, Sub() Frm.mnuUpgrade.PerformClick())
+        WaitFor(Function() Application.OpenForms.OfType(Of frmUpgrade).Any, 10000)
+        upg = Run(Function() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault)
+        Return strFile
+    End Function
+
     ''' <summary>
     ''' Picks the file through Help ▸ Upgrade, presses Upgrade and returns what the dialog shows:
     ''' button, file version, drive version, serial number, the first line of its log, the messages.
     ''' </summary>
     Private Function Upgrade(strLines() As String) As String
-        Dim strFile As String = Path.Combine(Path.GetTempPath(), "upgrade" & Guid.NewGuid.ToString("N") & ".mot")
-        File.WriteAllLines(strFile, strLines)
-        upgradeStep = WithFile(Frm.ofdOpenUpgrade, strFile, Sub() Frm.mnuUpgrade.PerformClick())
-        WaitFor(Function() Application.OpenForms.OfType(Of frmUpgrade).Any, 10000)
-        Dim upg As frmUpgrade = Run(Function() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault)
+        Dim upg As frmUpgrade = Nothing
+        Dim strFile As String = OpenUpgrade(strLines, upg)
         Run(Sub() upg.btnUpgrade.PerformClick())
         Upgrade = Run(Function() upg.btnUpgrade.Text & "|" & upg.txtNewVer.Text & "|" & upg.txtCurVer.Text & "|" & upg.txtSN.Text & "|" & upg.txtDebug.Lines(0) & "|" & TakeMsgs())
         File.Delete(strFile)
@@ -84,11 +91,8 @@ Public Class UpgradeAndFilesTests
     <Fact>
     Public Sub Upgrade_AbortedRunFailsAndTheRetryCompletes()
         StartDrive()
-        Dim strFile As String = Path.Combine(Path.GetTempPath(), "upgrade" & Guid.NewGuid.ToString("N") & ".mot")
-        File.WriteAllLines(strFile, strRecords.Concat(Enumerable.Repeat(strRecords(2), 100)))
-        upgradeStep = WithFile(Frm.ofdOpenUpgrade, strFile, Sub() Frm.mnuUpgrade.PerformClick())
-        WaitFor(Function() Application.OpenForms.OfType(Of frmUpgrade).Any, 10000)
-        Dim upg As frmUpgrade = Run(Function() Application.OpenForms.OfType(Of frmUpgrade).FirstOrDefault)
+        Dim upg As frmUpgrade = Nothing
+        Dim strFile As String = OpenUpgrade(strRecords.Concat(Enumerable.Repeat(strRecords(2), 100)), upg)
         Dim firstRun As IAsyncResult = upg.BeginInvoke(New Action(Sub() upg.btnUpgrade.PerformClick()))
         Try
             Assert.True(WaitFor(Function() Run(Function() upg.tsslProgressBar.Value) > 0, 20000))
