@@ -17,6 +17,7 @@ Public Class UpgradeAndFilesTests
 
     Public Sub New()
         Ui.Start()
+        TakeMsgs()
     End Sub
 
     ''' <summary>
