@@ -217,6 +217,7 @@ Public Class frmUpgrade
         strComm = ""
         Send_To_Comm("::e" & vbCr)
         msDelay(200)
+        bTimedOut = False
         Timer4.Interval = 3000
         Timer4.Start()
         ReceiveData()
@@ -227,14 +228,14 @@ Public Class frmUpgrade
             Application.DoEvents()
         Loop
 
-        If strComm.Length > 1 Then
+        If strComm.Length > 3 Then
             ' The reply must hold ACK+XON just before its last two characters.
             If Mid(strComm, strComm.Length - 3, 2) = AckXon Then
                 strComm = ""
                 Send_To_Comm("::E26,33" & vbCr)
                 msDelay(150)
                 ReceiveData()
-                If strComm.Length > 1 Then
+                If strComm.Length > 2 Then
                     If Mid(strComm, strComm.Length - 2, 2) <> AckXon Then
                         bError = True
                         txtDebug.Text = "Failed to erase E26,33 - returning" & vbCrLf

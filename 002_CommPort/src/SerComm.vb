@@ -217,7 +217,7 @@ Public Class SerComm
 
         Set(ByVal Value As Integer)
             ' each bit is a different type of port
-            ' 2^0 = SERIAL; 2^1 = KEYBOARD
+            ' 2^0 = KEYBOARD; 2^1 = SERIAL
 
             If Value >= 0 And Value <= 3 Then
 
@@ -669,11 +669,10 @@ Public Class SerComm
 
         Get
 
-            ' The same upper-bound rule applies: the array has BytesToRead + 1 elements and is
-            ' returned whole. At least its last element is one Read did not fill, and it stays 0.
-            Dim bytBuffer(SerPort.BytesToRead) As Byte
+            ' The array holds the bytes waiting; with none it is empty, as Read would wait for one.
+            Dim bytBuffer(SerPort.BytesToRead - 1) As Byte
 
-            SerPort.Read(bytBuffer, 0, bytBuffer.Length)
+            If bytBuffer.Length > 0 Then SerPort.Read(bytBuffer, 0, bytBuffer.Length)
 
             Return bytBuffer
 
@@ -1093,6 +1092,8 @@ Public Class SerComm
                     bytChars = System.Text.Encoding.GetEncoding(0).GetBytes(Chr(e.KeyCode))
 
                     If SerPort.IsOpen Then SerPort.Write(bytChars, 0, bytChars.Length)
+                    ' Sent here, so the key's KeyPress must not send it again.
+                    e.SuppressKeyPress = True
 
                 Else
                     ' raise event
@@ -1937,6 +1938,7 @@ Public Class SerComm
 
                                 bESC_Seq = False
                                 bESC_Rdy = False
+                                strESC_Cmd = ""
                                 strChar = ""
 
                             End If
@@ -1945,14 +1947,15 @@ Public Class SerComm
                         ' Else, keep a pending escape sequence open.
                         Case CAP_ON, CAP_OFF
 
-                        ' Any other character ends a pending sequence but is still displayed;
-                        ' strESC_Cmd is left as it was.
+                        ' Any other character ends a pending sequence and drops it, but is still
+                        ' displayed.
                         Case Else
 
                             If bESC_Seq Then
                                 ' set bSEQ off if one of the following characters is entered
 
                                 bESC_Seq = False
+                                strESC_Cmd = ""
 
                             End If
 
@@ -2193,12 +2196,17 @@ L_ERR:
     Public Event OnComm(ByVal iEvent As Integer, ByVal iEventType As Integer)
     Private Sub SerPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerPort.DataReceived
 
-        ' Comparing with False is a comparison with 0, so OnComm(DATA_RECEIVED) is raised only
-        ' when AutoProcess is 0. SerialPort raises DataReceived, ErrorReceived and PinChanged on a
-        ' worker thread, so OnComm handlers that touch the display must go through Disp.
-        If _iAutoProcess = False Then
+        ' OnComm(DATA_RECEIVED) is raised unless bit 1 of AutoProcess (Comm.) is set; then the
+        ' control shows the bytes itself. SerialPort raises DataReceived, ErrorReceived and
+        ' PinChanged on a worker thread, so OnComm handlers that touch the display must go through
+        ' Disp.
+        If (_iAutoProcess And 2) = 0 Then
 
             RaiseEvent OnComm(DATA_RECEIVED, e.EventType)
+
+        Else
+
+            Disp = Input
 
         End If
 
@@ -2207,8 +2215,10 @@ L_ERR:
 
         If Not SerPort.IsOpen Then
             tmrRxPoll.Enabled = False
-        ElseIf SerPort.BytesToRead > 0 And _iAutoProcess = False Then
+        ElseIf SerPort.BytesToRead > 0 And (_iAutoProcess And 2) = 0 Then
             RaiseEvent OnComm(DATA_RECEIVED, System.IO.Ports.SerialData.Chars)
+        ElseIf SerPort.BytesToRead > 0 Then
+            Disp = Input
         End If
 
     End Sub

@@ -86,9 +86,8 @@ Public Class frmConfigInput
         End If
         If bFoundType(LocalIO.IO_Type, iLine) Then
             cboType.ForeColor = Color.Red
-            ' Keeps only the label bit, so the type and input bits are both cleared; Set stays
-            ' refused until a clear type and a new input selection set them again.
-            iValid = iValid And 2
+            ' Clears only the type bit; Set stays refused until a clear type sets it again.
+            iValid = iValid And 6
         Else
             iValid = iValid Or 1    'the Type is valid
             Select Case iLine
@@ -280,8 +279,7 @@ Public Class frmConfigInput
             ' A label is rejected when bTestLabel fails or when wFindLabel returns a Table above
             ' 0.
             If (Not bTestLabel(txtLabel.Text.ToUpper)) Or (wFindLabel(txtLabel.Text.ToUpper, True, DummyUV, ANSI_Win(iActiveCom).Device).Table > 0) Then
-                ' Keeps only the type bit, so the label and input bits are cleared.
-                iValid = iValid And 1   'the Label is invalid
+                iValid = iValid And 5   'the Label is invalid
                 txtLabel.ForeColor = Color.Red
             Else
                 iValid = iValid Or 2    'the Label is valid

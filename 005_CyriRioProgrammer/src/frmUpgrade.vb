@@ -81,12 +81,12 @@ Public Class frmUpgrade
 
     End Sub
     Private Sub Winsock1_Error(ByVal sender As Object, ByVal e As AxMSWinsockLib.DMSWinsockControlEvents_ErrorEvent) Handles Winsock1.Error
-        MsgBox("Terminal: " & ANSI_Win(iActiveCom).Window.Name & vbCrLf & "WinSock Error: " & Format(e.number, "") & ": """ & e.description & """", MsgBoxStyle.Information, "Winsock Error")
+        MsgBox("Terminal: " & ANSI_Win(iComCt).Window.Name & vbCrLf & "WinSock Error: " & Format(e.number, "") & ": """ & e.description & """", MsgBoxStyle.Information, "Winsock Error")
         Connect_Comm(False)
     End Sub
     Private Sub Send_To_Comm(strData As String)
         tsslTx.Text = "•" 'bullet
-        If ANSI_Win(iActiveCom).TCPIPEnabled Then
+        If ANSI_Win(iComCt).TCPIPEnabled Then
             Winsock1.SendData(strData)
         Else
             spUpgrade.Write(strData)
@@ -96,10 +96,10 @@ Public Class frmUpgrade
     Public Sub Connect_Comm(bConnect As Boolean)
         On Error Resume Next
         If bConnect Then
-            If ANSI_Win(iActiveCom).TCPIPEnabled Then
+            If ANSI_Win(iComCt).TCPIPEnabled Then
                 If spUpgrade.IsOpen Then spUpgrade.Close()
                 Winsock1.Protocol = 0 'sckTCPProtocol
-                Winsock1.Connect(ANSI_Win(iActiveCom).IPAddress, 503)
+                Winsock1.Connect(ANSI_Win(iComCt).IPAddress, 503)
                 Delay_MSec(2000)
                 If Winsock1.CtlState <> 7 Then
                     MDMsgBox("Did not connect", MsgBoxStyle.Exclamation, "")
@@ -116,7 +116,7 @@ Public Class frmUpgrade
             End If
             Timer2.Start() : Timer3.Start()
         Else
-            If ANSI_Win(iActiveCom).TCPIPEnabled Then
+            If ANSI_Win(iComCt).TCPIPEnabled Then
                 Winsock1.Close()
             Else
                 If spUpgrade.IsOpen Then spUpgrade.Close()
@@ -158,10 +158,10 @@ Public Class frmUpgrade
             Case "Connect", "Retry"
                 btnUpgrade.Enabled = False
                 If btnUpgrade.Text = "Connect" Then
-                    CTLt(iActiveCom).Send_To_Comm("ug 2956102" & vbCr, False)
+                    CTLt(iComCt).Send_To_Comm("ug 2956102" & vbCr, False)
                     Delay_MSec(500)
                     CTLt(iComCt).Connect_Comm(False)
-                    If ANSI_Win(iActiveCom).TCPIPEnabled Then
+                    If ANSI_Win(iComCt).TCPIPEnabled Then
                         Delay_MSec(2000)
                     Else
                         Delay_MSec(1000)
@@ -169,7 +169,7 @@ Public Class frmUpgrade
                 End If
                 MDMsgBox("Cycle Power on Drive!" & vbCrLf & "Then Press OK", MsgBoxStyle.Exclamation, "Upgrading")
                 UseWaitCursor = True
-                If ANSI_Win(iActiveCom).TCPIPEnabled Then
+                If ANSI_Win(iComCt).TCPIPEnabled Then
                     Delay_MSec(10000)
                 Else
                     Delay_MSec(1000)
@@ -195,14 +195,14 @@ Public Class frmUpgrade
             Case "Abort"
                 bAbort = True
             Case "Done"
-                If ANSI_Win(iActiveCom).TCPIPEnabled Then
+                If ANSI_Win(iComCt).TCPIPEnabled Then
                     Send_To_Comm("}" & Chr(Asc("0")) & Chr(Asc("2")) & ":" & Chr(Asc("1")) & Chr(Asc("1")))
                     Delay_MSec(500)
                     Connect_Comm(False)
                     Delay_MSec(1000)
                     MDMsgBox("Cycle Power on Drive!" & vbCrLf & "Then Press OK", MsgBoxStyle.Exclamation, "Upgrading")
                     UseWaitCursor = True
-                    If ANSI_Win(iActiveCom).TCPIPEnabled Then
+                    If ANSI_Win(iComCt).TCPIPEnabled Then
                         Delay_MSec(10000)
                     Else
                         Delay_MSec(1000)
@@ -212,7 +212,7 @@ Public Class frmUpgrade
                     Send_To_Comm(Chr(3))
                     Delay_MSec(200)
                     Connect_Comm(False)
-                    If ANSI_Win(iActiveCom).TCPIPEnabled Then
+                    If ANSI_Win(iComCt).TCPIPEnabled Then
                         Delay_MSec(2000)
                     Else
                         Delay_MSec(1000)
@@ -252,9 +252,9 @@ Public Class frmUpgrade
             Application.DoEvents()
         End While
 
-        If strComm.Length > 1 Then
+        If strComm.Length > 3 Then
             If Mid(strComm, strComm.Length - 3, 2) = AckXon Then
-                Select Case ANSI_Win(iActiveCom).Device
+                Select Case ANSI_Win(iComCt).Device
                     Case 1
                         strComm = ""
                         Send_To_Comm("::E26,33" & vbCr)
@@ -426,7 +426,7 @@ Public Class frmUpgrade
         Dim iminstatepos As Integer
         Dim iMajorVer, iMinorVer As Integer
         bUpgrade_Connect = False
-        If ANSI_Win(iActiveCom).TCPIPEnabled Then
+        If ANSI_Win(iComCt).TCPIPEnabled Then
             tsslPortSettings.Text = ANSI_Win(iComCt).IPAddress
         Else
             spUpgrade.PortName = "Com" & ANSI_Win(iComCt).Port.ToString
@@ -516,6 +516,8 @@ Public Class frmUpgrade
     End Sub
     Private Sub spUpgrade_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs) Handles spUpgrade.DataReceived
         Dim strTemp As String
+        ' The port raises this on a worker thread; strComm, the timer and the status bar belong to the UI thread.
+        If InvokeRequired Then BeginInvoke(New Action(Sub() spUpgrade_DataReceived(sender, e))) : Exit Sub
         If spUpgrade.IsOpen Then
             While spUpgrade.IsOpen And spUpgrade.BytesToRead > 0
                 Timer4.Stop()

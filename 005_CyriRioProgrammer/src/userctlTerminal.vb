@@ -206,8 +206,6 @@ Public Class userctlTerminal
     Private Sub vellenoComm_OnComm(ByVal iEvent As Integer, ByVal iEventType As Integer) Handles vellenoComm.OnComm
         If iEvent = CommPort.SerComm.DATA_RECEIVED And vellenoComm.PortOpen Then
             Dim bytIn() As Byte = vellenoComm.Input
-            ' Input returns one byte more than was waiting, left 0.
-            If bytIn.Length > 0 AndAlso bytIn(bytIn.Length - 1) = 0 Then Array.Resize(bytIn, bytIn.Length - 1)
             Show_Received(bytIn)
         End If
     End Sub

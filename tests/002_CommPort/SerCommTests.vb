@@ -79,6 +79,19 @@ Public Class SerCommTests
         Assert.True(frm.scTerm.PortOpen)
         Assert.True(WaitFor(Function() Screen.Text.Contains("world")), "screen: " & Screen.Text)
         Assert.Contains("hello", Screen.Text)
+        ' With Comm. auto-processing (AutoProcess 2) the control shows what comes in itself.
+        frm.scTerm.AutoProcess = 2
+        far.Write("again")
+        Assert.True(WaitFor(Function() Screen.Text.Contains("again")), "screen: " & Screen.Text)
+        ' Input gives the bytes waiting, and none, at once, when none wait.
+        frm.scTerm.PortOpen = False
+        Dim sc As New CommPort.SerComm With {.CommPort = 7, .RTimeOut = 1000}
+        sc.PortOpen = True
+        far.Write("ab")
+        Assert.True(WaitFor(Function() sc.InBufferCount = 2))
+        Assert.Equal(Encoding.ASCII.GetBytes("ab"), sc.Input)
+        Assert.Empty(sc.Input)
+        sc.PortOpen = False
     End Sub
 
     <Fact>
@@ -92,6 +105,15 @@ Public Class SerCommTests
             got.Append(Chr(far.ReadByte()))
         End While
         Assert.Equal("pr ver" & vbCr, got.ToString())
+        ' With keyboard auto-processing the control sends keys itself: Enter, as the window system
+        ' gives it (its key-down, then its character), goes out once.
+        frm.scTerm.AutoProcess = 1
+        Dim processKey As MethodInfo = GetType(Control).GetMethod("ProcessKeyMessage", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each msg As Integer In {&H100, &H102}   ' WM_KEYDOWN, WM_CHAR
+            processKey.Invoke(Screen, {Message.Create(Screen.Handle, msg, New IntPtr(13), IntPtr.Zero)})
+        Next
+        onKeyPress.Invoke(Screen, New Object() {New KeyPressEventArgs("b"c)})
+        Assert.Equal(vbCr & "b", Chr(far.ReadByte()) & Chr(far.ReadByte()))
     End Sub
 
     <Fact>
@@ -104,6 +126,8 @@ Public Class SerCommTests
         Assert.Equal(Color.FromArgb(128, 0, 0).ToArgb(), rtf.SelectionColor.ToArgb())
         Assert.True(rtf.SelectionFont.Bold)
         Assert.EndsWith("N", rtf.Text)   ' a lone parameter (ESC[0m) once stopped here with an error box
+        frm.scTerm.WriteDisp(Encoding.ASCII.GetBytes("[x"))
+        Assert.EndsWith("N[x", rtf.Text)   ' a bracket after a sequence is plain text
     End Sub
 
     <Fact>

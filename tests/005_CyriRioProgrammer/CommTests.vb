@@ -302,10 +302,15 @@ Public Class CommTests
     ''' <summary>
     ''' Opens frmUpgrade as Update Firmware does once the unlock code is taken, and runs Connect, Upgrade
     ''' and Done with a file of version major.minor whose two contiguous S315 records go as one S325
-    ''' (over serial after an S0 header; over TCP the version record comes first).
+    ''' (over serial after an S0 header; over TCP the version record comes first, and a second,
+    ''' unconnected terminal is the active one, so Terminal1 is picked in the dialog).
     ''' </summary>
     Private Sub Upgrade(tcp As Boolean, major As Integer, minor As Integer)
         Dim term As userctlTerminal = Terminal(tcp)
+        If tcp Then
+            Run(Sub() Frm.mnuNewTerminalTab.PerformClick())
+            SelectTab(Run(Function() ANSI_Win(2).Tab - 1))
+        End If
         Dim file As String = Path.Combine(Work, "LMDxM_test.SEM")
         Dim records() As String = {SRec("S3", "FFFF7FC0" & major.ToString("X2") & "00" & minor.ToString("X2") & "00"), SRec("S3", "00001000" & New String("1"c, 32)),
                                    SRec("S3", "00001010" & New String("2"c, 32)), SRec("S7", "00000000")}
@@ -315,6 +320,7 @@ Public Class CommTests
         Dialogs(Sub() Global.CyriRioProgrammer.My.MyProject.Forms.frmUpgrade.ShowDialog(Frm),
                 Sub(f)
                     Dim up As frmUpgrade = CType(f, frmUpgrade)
+                    up.cboTerminal.SelectedIndex = 0
                     up.btnUpgrade.PerformClick()
                     state = up.btnUpgrade.Text & " " & up.txtCurVer.Text & " " & up.txtSN.Text & " " & up.txtNewVer.Text
                     If up.btnUpgrade.Text = "Upgrade" Then up.btnUpgrade.PerformClick()
@@ -329,6 +335,10 @@ Public Class CommTests
         ' Done over TCP leaves the bridge at 115200 ("}02:11"), and the controller restarts at 9600.
         If tcp Then Type(term, "}02:96")
         Assert.Contains(strVersion, Ask(term, "pr vr", strVersion))
+        If tcp Then
+            SelectTab(Run(Function() ANSI_Win(2).Tab - 1))
+            Run(Sub() Frm.closetab.PerformClick())
+        End If
     End Sub
 
     <Fact>

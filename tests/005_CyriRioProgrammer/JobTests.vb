@@ -53,6 +53,27 @@ Public Class JobTests
         Assert.Equal("Ti = 2, Cc", l(1))
     End Sub
 
+    ''' <summary>Config Inputs sets a line once a taken type and a refused label are put right.</summary>
+    <Fact>
+    Public Sub ConfigInputSetsOnceATakenTypeAndABadLabelAreCorrected()
+        Dim ed As userctlEditor = NewProgram()
+        SetDialog(Frm.btnConfigInputs, Sub(d As frmConfigInput)
+                                           d.cboInput.SelectedIndex = d.cboInput.Items.IndexOf("I2")
+                                           d.cboType.SelectedIndex = 1     ' HOME
+                                       End Sub)
+        SetDialog(Frm.btnStartPgmming, Sub(d As frmStartPgmming) d.txtAddress.Text = "200")
+        SetDialog(Frm.btnConfigInputs, Sub(d As frmConfigInput)
+                                           d.cboInput.SelectedIndex = d.cboInput.Items.IndexOf("I3")
+                                           d.cboType.SelectedIndex = 1     ' HOME, which I2 has
+                                           d.cboType.SelectedIndex = 2     ' LIMIT Plus
+                                           d.txtLabel.Text = "vm"          ' a reserved word
+                                           d.txtLabel.Text = "qa"
+                                       End Sub)
+        Run(Sub() Frm.btnStartPgmming.PerformClick())
+        Assert.Equal("", TakeMsgs())
+        Assert.Equal({"IS = 2, 1, 1", "PG 200", "Lb Qa", "IS = 3, 2, 1", "PG"}, Lines(ed))
+    End Sub
+
     <Fact>
     Public Sub TripEnablesFollowTheBoxes()
         Dim ed As userctlEditor = NewProgram()

@@ -24,7 +24,6 @@ Public Class frmExample
     Private Sub scTerm_OnComm(ByVal iEvent As Integer, ByVal iEventType As Integer) Handles scTerm.OnComm
         If iEvent = CommPort.SerComm.DATA_RECEIVED Then
             Dim bytIn() As Byte = scTerm.Input
-            ReDim Preserve bytIn(bytIn.Length - 2)    ' Input ends with one unfilled byte
             scTerm.Disp = bytIn
         ElseIf iEvent = CommPort.SerComm.COMM_ERROR Then
             ' the port did not open (or close): said on the screen, where typing would show
