@@ -2215,10 +2215,12 @@ L_ERR:
 
         If Not SerPort.IsOpen Then
             tmrRxPoll.Enabled = False
-        ElseIf SerPort.BytesToRead > 0 And (_iAutoProcess And 2) = 0 Then
-            RaiseEvent OnComm(DATA_RECEIVED, System.IO.Ports.SerialData.Chars)
         ElseIf SerPort.BytesToRead > 0 Then
-            Disp = Input
+            If (_iAutoProcess And 2) = 0 Then
+                RaiseEvent OnComm(DATA_RECEIVED, System.IO.Ports.SerialData.Chars)
+            Else
+                Disp = Input
+            End If
         End If
 
     End Sub
